@@ -1,0 +1,55 @@
+Partial Class SpintaMuroForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents c_ec7_grv As OmniaIS.CtrNumero
+    Friend WithEvents c_ec7_gfi As OmniaIS.CtrNumero
+    Friend WithEvents c_ec7_gqs As OmniaIS.CtrNumero
+    Friend WithEvents c_ec7_ggs As OmniaIS.CtrNumero
+    Friend WithEvents c_dm88_cht As OmniaIS.CtrNumero
+    Friend WithEvents c_dm88_cmr As OmniaIS.CtrNumero
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents c_mcalc1 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_mcalc0 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_dm88_ckp As OmniaIS.CtrNumero
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents c_dm88_qlim As OmniaIS.CtrNumero
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents c_ni_cs As System.Windows.Forms.ComboBox
+    Friend WithEvents c_ni_zn As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents c_ni_r As OmniaIS.CtrNumero
+    Friend WithEvents c_mcalc2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents c_ni_kvneg As System.Windows.Forms.RadioButton
+    Friend WithEvents c_ni_kvpos As System.Windows.Forms.RadioButton
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents c_ec8_gammafi As OmniaIS.CtrNumero
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents c_ec8_kvneg As System.Windows.Forms.RadioButton
+    Friend WithEvents c_ec8_kvpos As System.Windows.Forms.RadioButton
+    Friend WithEvents c_ec8_cs As System.Windows.Forms.ComboBox
+    Friend WithEvents c_ec8_ts As System.Windows.Forms.ComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents c_ec8_r As OmniaIS.CtrNumero
+    Friend WithEvents c_mcalc3 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_ec8_ag As OmniaIS.CtrNumero
+    Friend WithEvents c_cna_att As System.Windows.Forms.CheckBox
+    Friend WithEvents c_status_info As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents c_status_mouse As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents c_dm88_cis As OmniaIS.CtrNumero
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents c_msg_box As OmniaIS.AppMsgMessageBox
+    Friend WithEvents c_tool_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_tool_inp_lab As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents c_tool_inp_txt As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents c_cmcad_ott As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_cmcad_rid As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_cmcad_zoomin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_cmcad_zoomout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_cmcad_tra As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class GeoRelForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_cmcad_gri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_cmcad_grix As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_grix0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_salvafile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents c_cmd_coda As OmniaIS.AppCodaComandi
+    Friend WithEvents c_aprifile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents c_colstr As OmniaIS.CtrPanColonna
+    Friend WithEvents c_tenstr0 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panstr0 As System.Windows.Forms.Panel
+    Friend WithEvents c_str_esp As System.Windows.Forms.Button
+    Friend WithEvents c_str_imp As System.Windows.Forms.Button
+    Friend WithEvents c_str_svu As System.Windows.Forms.Button
+    Friend WithEvents c_stra As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_str_agg As System.Windows.Forms.Button
+    Friend WithEvents c_str_eli As System.Windows.Forms.Button
+    Friend WithEvents c_tenstr1 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panstr1 As System.Windows.Forms.Panel
+    Friend WithEvents FallbackSaveButton As System.Windows.Forms.Button
+    Friend WithEvents FallbackAddButton As System.Windows.Forms.Button
+    Friend WithEvents FallbackDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents c_fald As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_colpro As OmniaIS.CtrPanColonna
+    Friend WithEvents c_tenpro0 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panpro0 As System.Windows.Forms.Panel
+    Friend WithEvents TemplateListExportButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateListImportButton As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_nome As System.Windows.Forms.TextBox
+    Friend WithEvents TemplateListComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TemplateListSaveButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateSaveButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateListAddButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateListDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateGrid As OmniaIS.CtrGriStringhe
+    Friend WithEvents TemplateAddButton As System.Windows.Forms.Button
+    Friend WithEvents TemplateDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents c_tenpro1 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panpro1 As System.Windows.Forms.Panel
+    Friend WithEvents ConfigListExportButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigListImportButton As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_nome As System.Windows.Forms.TextBox
+    Friend WithEvents ConfigListComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ConfigListSaveButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigSaveButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigListAddButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigListDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigAddButton As System.Windows.Forms.Button
+    Friend WithEvents ConfigDeleteButton As System.Windows.Forms.Button
+End Class

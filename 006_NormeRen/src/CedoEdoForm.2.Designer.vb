@@ -1,0 +1,61 @@
+Partial Class CedoEdoForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents c_menu As System.Windows.Forms.MenuStrip
+    Friend WithEvents c_tscont As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents c_status As System.Windows.Forms.StatusStrip
+    Friend WithEvents c_splcont As System.Windows.Forms.SplitContainer
+    Friend WithEvents c_tool As System.Windows.Forms.ToolStrip
+    Friend WithEvents c_menu_file As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_file_nuovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_file_apri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_sep0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_menu_file_salva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_file_salva_cn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_menu_file_crearel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_file_stampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_menu_file_esci As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_mod As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_mod_copiamod As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_mod_incollamod As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_imp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_imp_person As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_imp_opzioni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_info As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_info_manu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_menu_info_cont As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_tool_nuovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_apri As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_salva As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_stampa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_sep0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_tool_copia As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_incolla As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tool_sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_tool_info As System.Windows.Forms.ToolStripButton
+    Friend WithEvents c_tabcad As System.Windows.Forms.TabControl
+    Friend WithEvents c_tabcad_cad As System.Windows.Forms.TabPage
+    Friend WithEvents c_tabcad_rel As System.Windows.Forms.TabPage
+    Friend WithEvents c_tabctr As System.Windows.Forms.TabControl
+    Friend WithEvents c_tabctr_str As System.Windows.Forms.TabPage
+    Friend WithEvents c_tabctr_fon As System.Windows.Forms.TabPage
+    Friend WithEvents c_cad As OmniaIS.CtrMiniCad
+    Friend WithEvents c_web As System.Windows.Forms.WebBrowser
+    Friend WithEvents c_str_eli As System.Windows.Forms.Button
+    Friend WithEvents c_str_agg As System.Windows.Forms.Button
+    Friend WithEvents c_stra As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_fal_att As System.Windows.Forms.CheckBox
+    Friend WithEvents c_fal_z0 As OmniaIS.CtrNumero
+    Friend WithEvents c_car As OmniaIS.CtrGriStringhe
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents c_mvMCalc2 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_mvMCalc1 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_mvMCalc0 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_car_z As OmniaIS.CtrNumero
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class CedoGranForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents c_cmcad_gri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_cmcad_grix As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_grix0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_menu_imp_cmdanntut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_imp_cmdannult As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_spt_esp As System.Windows.Forms.Button
+    Friend WithEvents c_spt_imp As System.Windows.Forms.Button
+    Friend WithEvents c_menu_file_impdol As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_tencal3 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_pancal3 As System.Windows.Forms.Panel
+    Friend WithEvents c_tencal2 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_pancal2 As System.Windows.Forms.Panel
+    Friend WithEvents c_tencal1 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_pancal1 As System.Windows.Forms.Panel
+    Friend WithEvents c_cml_val As OmniaIS.CtrNumero
+    Friend WithEvents c_cml_ver As System.Windows.Forms.CheckBox
+    Friend WithEvents c_cmi_val As OmniaIS.CtrNumero
+    Friend WithEvents c_cmi_ver As System.Windows.Forms.CheckBox
+    Friend WithEvents c_menu_file_saltut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_mbur_spi As System.Windows.Forms.CheckBox
+    Friend WithEvents c_mbur_spi_zi As OmniaIS.CtrNumero
+    Friend WithEvents c_cpt_esp As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_imp As System.Windows.Forms.Button
+    Friend WithEvents c_menu_imp_opzrel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_imp_opzdol3d As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_menu_file_aggdol As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents c_fon_h As OmniaIS.CtrNumero
+    Friend WithEvents c_fon_d As OmniaIS.CtrNumero
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents c_fon_fo1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents c_fon_fo0 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_fon_ly As OmniaIS.CtrNumero
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents c_fon_bx As OmniaIS.CtrNumero
+    Friend WithEvents c_str_esp As System.Windows.Forms.Button
+    Friend WithEvents c_str_imp As System.Windows.Forms.Button
+    Friend WithEvents c_str_svu As System.Windows.Forms.Button
+    Friend WithEvents c_stra As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_str_agg As System.Windows.Forms.Button
+    Friend WithEvents c_str_eli As System.Windows.Forms.Button
+    Friend WithEvents c_fal_svu As System.Windows.Forms.Button
+    Friend WithEvents c_fal_agg As System.Windows.Forms.Button
+    Friend WithEvents c_fal_eli As System.Windows.Forms.Button
+End Class
