@@ -6,14 +6,17 @@
 Friend Module Dialoghi
 
     ''' <summary>
-    ''' Gives each of the next modal forms, in the order they open, to its action.
+    ''' Gives each of the next modal forms, in the order they open within 10 s, to its action.
     ''' </summary>
     Friend Sub Rispondi(ParamArray azioni As Action(Of Form)())
         Dim coda As New Queue(Of Action(Of Form))(azioni)
         Dim fatte As New List(Of Form)
         Dim t As New Timer With {.Interval = 50}
+        Dim scadenza As Date = Date.Now.AddSeconds(10)
         AddHandler t.Tick,
             Sub()
+                ' A box that never opened must not be answered in a later test.
+                If Date.Now > scadenza Then t.Stop()
                 Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not fatte.Contains(x))
                 If f Is Nothing Then Return
                 fatte.Add(f)

@@ -1,0 +1,32 @@
+' Stand-in for the missing OmniaIS library, written from the way this project calls it.
+
+Namespace OmniaIS
+
+    ''' <summary>
+    ''' A point of the plane in world units. It never changes once made.
+    ''' </summary>
+    Public Class G2dPunto
+
+        Private ReadOnly m_x As Double
+        Private ReadOnly m_y As Double
+
+        Public Sub New(ByVal x As Double, ByVal y As Double)
+            m_x = x
+            m_y = y
+        End Sub
+
+        Public ReadOnly Property x As Double
+            Get
+                Return m_x
+            End Get
+        End Property
+
+        Public ReadOnly Property y As Double
+            Get
+                Return m_y
+            End Get
+        End Property
+
+    End Class
+
+End Namespace

@@ -1,0 +1,26 @@
+Imports System.Reflection
+Imports OmniaIS
+Imports OmniaIS.Est
+
+''' <summary>
+''' Starts a program behind its licence check, as Main does but with LivelloProtezione.Nessuna,
+''' or at another level to see it in DEMO.
+''' </summary>
+Friend Module Programmi
+
+    ''' <summary>
+    ''' Calls a Private function of a program's start module.
+    ''' </summary>
+    Friend Function Chiama(modulo As Type, nome As String, ParamArray argomenti As Object()) As Object
+        Return modulo.GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, argomenti)
+    End Function
+
+    Friend Function DatiCedoEdo(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(NormeRen.CedoEdo), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        NormeRen.CedoEdo.g_dp = New EstDatiProgramma("", livello, "IS CedoEdo", "pg", "cde", "", "19",
+                                                     New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.ProGeo}, "0001",
+                                                     genera, New String() {"NormeRen", "NormeRen_Relazione"}, Nothing, Nothing)
+        Return NormeRen.CedoEdo.g_dp
+    End Function
+
+End Module
