@@ -364,10 +364,30 @@ Namespace OmniaIS
         End Sub
 
         ''' <summary>
+        ''' A view command: it may suspend another command and be suspended.
+        ''' </summary>
+        Public MustInherit Class ComandoVista
+            Inherits AppComando
+
+            Friend Sub New(ByVal cad As CtrMiniCad, ByVal finestra As Boolean, ByVal ParamArray richieste As String())
+                MyBase.New(cad, finestra, richieste)
+            End Sub
+
+            Public Overrides Function PuoSospendere(ByVal info As IAppCmdInformazioni) As Boolean
+                Return True
+            End Function
+
+            Public Overrides Function PuoEssereSospeso(ByVal info As IAppCmdInformazioni) As Boolean
+                Return True
+            End Function
+
+        End Class
+
+        ''' <summary>
         ''' Fits the view to the drawing; it needs no input.
         ''' </summary>
         Public Class CadOttimizza
-            Inherits AppComando
+            Inherits ComandoVista
 
             Public Sub New(ByVal cad As CtrMiniCad)
                 MyBase.New(cad, False)
@@ -384,21 +404,13 @@ Namespace OmniaIS
                 Return String.Empty
             End Function
 
-            Public Overrides Function PuoSospendere(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
-            Public Overrides Function PuoEssereSospeso(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
         End Class
 
         ''' <summary>
         ''' Two corners; the window between them fills the view.
         ''' </summary>
         Public Class CadZoomIn
-            Inherits AppComando
+            Inherits ComandoVista
 
             Public Sub New(ByVal cad As CtrMiniCad)
                 MyBase.New(cad, True, Angolo1, Angolo2)
@@ -418,21 +430,13 @@ Namespace OmniaIS
                 Return String.Empty
             End Function
 
-            Public Overrides Function PuoSospendere(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
-            Public Overrides Function PuoEssereSospeso(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
         End Class
 
         ''' <summary>
         ''' Two corners; what the view shows now shrinks into the window between them.
         ''' </summary>
         Public Class CadZoomOut
-            Inherits AppComando
+            Inherits ComandoVista
 
             Public Sub New(ByVal cad As CtrMiniCad)
                 MyBase.New(cad, True, Angolo1, Angolo2)
@@ -466,21 +470,13 @@ Namespace OmniaIS
                 Return String.Empty
             End Function
 
-            Public Overrides Function PuoSospendere(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
-            Public Overrides Function PuoEssereSospeso(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
         End Class
 
         ''' <summary>
         ''' Two points; the drawing moves by the vector from the first to the second.
         ''' </summary>
         Public Class CadPan
-            Inherits AppComando
+            Inherits ComandoVista
 
             Public Sub New(ByVal cad As CtrMiniCad)
                 MyBase.New(cad, False, "Punto base:", "Secondo punto:")
@@ -495,14 +491,6 @@ Namespace OmniaIS
             Protected Overrides Function OnEsegui() As String
                 Cad.VistaTrasla(Punti(1).x - Punti(0).x, Punti(1).y - Punti(0).y)
                 Return String.Empty
-            End Function
-
-            Public Overrides Function PuoSospendere(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
-            End Function
-
-            Public Overrides Function PuoEssereSospeso(ByVal info As IAppCmdInformazioni) As Boolean
-                Return True
             End Function
 
         End Class

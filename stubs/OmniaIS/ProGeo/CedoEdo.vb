@@ -198,7 +198,7 @@ Namespace OmniaIS.ProGeo
         End Function
 
         Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad
+            Using cad As New CtrMiniCad With {.BackColor = Color.White}
                 cad.CadLivelli.Attiva("Disegno")
                 Disegna(cad, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
                 cad.Disegna(g, r)
