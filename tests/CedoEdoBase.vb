@@ -81,6 +81,11 @@ Public MustInherit Class CedoEdoBase
         If f IsNot Nothing AndAlso Not f.IsDisposed Then
             If Not CedoEdo.g_dp.DemoAttiva Then Rispondi(Premi("No"))
             f.Close()
+            ' Mono's context menu leaves its items to the finalizer, which would then reach the
+            ' display after the run has closed it.
+            For Each v As ToolStripItem In f.c_cmcad.Items.Cast(Of ToolStripItem)().ToList()
+                v.Dispose()
+            Next
             f.Dispose()
         End If
         Directory.Delete(cartella, True)

@@ -11,6 +11,7 @@ Friend Module Dialoghi
     Friend Sub Rispondi(ParamArray azioni As Action(Of Form)())
         Dim coda As New Queue(Of Action(Of Form))(azioni)
         Dim fatte As New List(Of Form)
+        Dim vista As Form = Nothing
         Dim t As New Timer With {.Interval = 50}
         Dim scadenza As Date = Date.Now.AddSeconds(10)
         AddHandler t.Tick,
@@ -18,7 +19,12 @@ Friend Module Dialoghi
                 ' A box that never opened must not be answered in a later test.
                 If Date.Now > scadenza Then t.Stop()
                 Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not fatte.Contains(x))
-                If f Is Nothing Then Return
+                ' A box is answered on the tick after the one that found it, once it is laid out
+                ' and its buttons can be clicked.
+                If f Is Nothing OrElse f IsNot vista Then
+                    vista = f
+                    Return
+                End If
                 fatte.Add(f)
                 Dim a As Action(Of Form) = coda.Dequeue()
                 If coda.Count = 0 Then t.Stop()

@@ -70,6 +70,14 @@ Namespace OmniaIS
             Controls.Add(c_valori)
             Controls.Add(c_albero)
             Controls.Add(pul)
+        End Sub
+
+        ''' <summary>
+        ''' Opens on the first folder; chosen here, since the tree picks its own node when it is
+        ''' first shown.
+        ''' </summary>
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            MyBase.OnShown(e)
             c_albero.SelectedNode = Cartelle(c_albero.Nodes).FirstOrDefault()
         End Sub
 
