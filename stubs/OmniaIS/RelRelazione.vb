@@ -70,12 +70,6 @@ Namespace OmniaIS
             Titolo(nome, 1)
         End Sub
 
-        Friend ReadOnly Property Indicazioni As Model.IndicazioniRelazione
-            Get
-                Return m_ind
-            End Get
-        End Property
-
         Friend Sub Titolo(ByVal testo As String, ByVal livello As Integer)
             m_corpo.AppendFormat("<h{0}>{1}</h{0}>", livello, WebUtility.HtmlEncode(testo)).AppendLine()
         End Sub

@@ -153,20 +153,11 @@ Namespace OmniaIS
         Inherits Component
         Implements IAppCmdInformazioni
 
+        ''' <summary>
+        ''' Raised after a command has run; the programs read nothing from it.
+        ''' </summary>
         Public Class AppComandoEventArgs
             Inherits EventArgs
-
-            Private ReadOnly m_cmd As AppComando
-
-            Friend Sub New(ByVal cmd As AppComando)
-                m_cmd = cmd
-            End Sub
-
-            Friend ReadOnly Property Comando As AppComando
-                Get
-                    Return m_cmd
-                End Get
-            End Property
 
         End Class
 
@@ -333,7 +324,7 @@ Namespace OmniaIS
             If esegui Then
                 Dim err As String = cmd.Esegui()
                 If err <> String.Empty Then MessageBox.Show(err, cmd.Nome, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                RaiseEvent IsCmdEseguito(Me, New AppComandoEventArgs(cmd))
+                RaiseEvent IsCmdEseguito(Me, New AppComandoEventArgs())
             End If
             If Numero > 0 Then Attivo.AggiornaElastico()
             If aggiorna Then Richiesta(String.Empty)

@@ -157,12 +157,6 @@ Namespace OmniaIS
             End Set
         End Property
 
-        Friend ReadOnly Property Chiusa As Boolean
-            Get
-                Return m_chiusa
-            End Get
-        End Property
-
         ''' <summary>
         ''' Folds the panel to its bar, or opens it at the height it had. The content is hidden
         ''' while folded, so that it keeps its size and layout.
