@@ -108,6 +108,11 @@ Namespace OmniaIS
         ''' </summary>
         Public ReadOnly Property DirProgra As String
 
+        ''' <summary>
+        ''' The working folder, where DolmenWin's exchange file stands: the current folder at start.
+        ''' </summary>
+        Public Property DirLavoro As String = Environment.CurrentDirectory
+
         Public Property UnitaMisura As New UMisConvenzioni
 
         ''' <summary>

@@ -1,0 +1,83 @@
+' Stand-in for the missing OmniaIS library, written from the way this project calls it.
+'
+' DolmenWin, the structural program that these programs import from and export to, is a host
+' these machines lack. Its data stand in this one plain text file, read and written here:
+'
+'   struttur.str, in the working folder (EstDatiProgramma.DirLavoro)
+'
+' One record a line, its fields separated by tabs: the kind of record first, then its fields.
+' Numbers are written with a point for decimals. Empty lines and lines that start with # are
+' skipped. The kinds of record, with their fields, are:
+'
+'   (each program that reads or writes a kind lists it here)
+
+Imports System.Globalization
+Imports System.IO
+
+Namespace OmniaIS
+
+    ''' <summary>
+    ''' Reads and writes the records of DolmenWin's exchange file.
+    ''' </summary>
+    Friend NotInheritable Class DolmenScambio
+
+        Friend Const NomeFile As String = "struttur.str"
+
+        Private Sub New()
+        End Sub
+
+        Friend Shared Function Percorso(ByVal dp As EstDatiProgramma) As String
+            Return Path.Combine(dp.DirLavoro, NomeFile)
+        End Function
+
+        ''' <summary>
+        ''' The records of the kind tipo whose first fields equal chiave, each as the fields that
+        ''' follow the key. Throws when the file is missing.
+        ''' </summary>
+        Friend Shared Function Leggi(ByVal dp As EstDatiProgramma, ByVal tipo As String, ByVal ParamArray chiave() As String) As List(Of String())
+            Dim fn As String = Percorso(dp)
+            If Not File.Exists(fn) Then Throw New FileNotFoundException("File di scambio di DolmenWin non trovato: " & fn & ".", fn)
+            Dim l As New List(Of String())
+            For Each r In Records(File.ReadAllLines(fn))
+                If Corrisponde(r, tipo, chiave) Then l.Add(r.Skip(1 + chiave.Length).ToArray())
+            Next
+            Return l
+        End Function
+
+        ''' <summary>
+        ''' Replaces the records of the kind tipo whose first fields equal chiave with righe, each
+        ''' written after the kind and the key. The other records stay.
+        ''' </summary>
+        Friend Shared Sub Scrivi(ByVal dp As EstDatiProgramma, ByVal tipo As String, ByVal chiave() As String, ByVal righe As IEnumerable(Of String()))
+            Dim fn As String = Percorso(dp)
+            Dim testo As New List(Of String)
+            If File.Exists(fn) Then testo.AddRange(File.ReadAllLines(fn).Where(Function(s) Not Corrisponde(s.Split(ControlChars.Tab), tipo, chiave)))
+            For Each r In righe
+                testo.Add(String.Join(ControlChars.Tab, {tipo}.Concat(chiave).Concat(r)))
+            Next
+            File.WriteAllLines(fn, testo)
+        End Sub
+
+        Private Shared Function Records(ByVal righe As IEnumerable(Of String)) As IEnumerable(Of String())
+            Return From s In righe Where s.Trim() <> "" AndAlso Not s.StartsWith("#") Select s.Split(ControlChars.Tab)
+        End Function
+
+        Private Shared Function Corrisponde(ByVal r As String(), ByVal tipo As String, ByVal chiave() As String) As Boolean
+            If r.Length < 1 + chiave.Length OrElse r(0) <> tipo Then Return False
+            For i As Integer = 0 To chiave.Length - 1
+                If r(1 + i) <> chiave(i) Then Return False
+            Next
+            Return True
+        End Function
+
+        Friend Shared Function Num(ByVal s As String) As Double
+            Return Double.Parse(s, CultureInfo.InvariantCulture)
+        End Function
+
+        Friend Shared Function Testo(ByVal d As Double) As String
+            Return d.ToString("R", CultureInfo.InvariantCulture)
+        End Function
+
+    End Class
+
+End Namespace
