@@ -11,7 +11,7 @@ Namespace OmniaIS
     ''' parameters and the name of the file it works on, with the services that ask the user for
     ''' files and save them.
     ''' </summary>
-    Public Class EstDatiProgramma
+    Partial Public Class EstDatiProgramma
 
         Private Shared s_corrente As EstDatiProgramma
 
