@@ -38,6 +38,26 @@ Module PaliSol
 
 #Region " Generazione parametri globali "
 
+    ' Indici delle categorie di parametri globali, nell'ordine passato a EstDatiProgramma in Main
+    Friend Enum ParGloIdx
+        Opzioni = 0
+        Relazione = 1
+    End Enum
+
+    ' Indici dei parametri della relazione, contati per tipo come in GeneraParametriGlobaliDefaultRelazione
+    Friend Enum PargloRel
+        PrintScr = 0
+        DPI = 0
+        MaxImgLarg = 0
+        MaxImgAlt = 1
+        StiImgHFont = 1
+        StiImgFont = 0
+        StiParHFont = 2
+        StiParFont = 1
+        StiTabHFont = 3
+        StiTabFont = 2
+    End Enum
+
     Private Function GeneraParametriGlobaliDefault(ByVal nomcat As String) As OmniaIS.PrmParametri
         ' These names must match the category names passed to EstDatiProgramma in Main; any other
         ' name yields Nothing.

@@ -10,6 +10,7 @@
 ' skipped. The kinds of record, with their fields, are:
 '
 '   (each program that reads or writes a kind lists it here)
+'   VINCOLO_RIGIDEZZA name row(1-6) k1..k6: 6×6 stiffness of a support, ux uy uz rx ry rz (kN, m, rad); IS PaliSol writes it
 
 Imports System.Globalization
 Imports System.IO
@@ -49,7 +50,13 @@ Namespace OmniaIS
         ''' written after the kind and the key. The other records stay.
         ''' </summary>
         Friend Shared Sub Scrivi(ByVal dp As EstDatiProgramma, ByVal tipo As String, ByVal chiave() As String, ByVal righe As IEnumerable(Of String()))
-            Dim fn As String = Percorso(dp)
+            Scrivi(Percorso(dp), tipo, chiave, righe)
+        End Sub
+
+        ''' <summary>
+        ''' As above, in the exchange file fn.
+        ''' </summary>
+        Friend Shared Sub Scrivi(ByVal fn As String, ByVal tipo As String, ByVal chiave() As String, ByVal righe As IEnumerable(Of String()))
             Dim testo As New List(Of String)
             If File.Exists(fn) Then testo.AddRange(File.ReadAllLines(fn).Where(Function(s) Not Corrisponde(s.Split(ControlChars.Tab), tipo, chiave)))
             For Each r In righe

@@ -47,10 +47,11 @@ Namespace OmniaIS
     ''' </summary>
     Public Class RelStileImg
         ''' <summary>
-        ''' Automatico centres an image on the page.
+        ''' Automatico centres an image on the page, Left puts it on the left margin.
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
+            Left
         End Enum
     End Class
 
@@ -134,7 +135,8 @@ Namespace OmniaIS
             s.AppendLine("<style>")
             s.AppendFormat("body, p, h1, h2, h3 {{ font-family: '{0}'; }} p {{ font-size: {1}pt; }}", m_ind.StiParNomeFont, m_ind.StiParAltezzaTesto).AppendLine()
             s.AppendFormat("table {{ border-collapse: collapse; font-family: '{0}'; font-size: {1}pt; }} th, td {{ border: 1px solid #888; padding: 2px 6px; text-align: right; }}", m_ind.StiTabNomeFont, m_ind.StiTabAltezzaTesto).AppendLine()
-            s.AppendFormat(inv, "div.img {{ text-align: center; }} img {{ max-width: {0}cm; max-height: {1}cm; }}", m_ind.MaxLarghezzaImmagini, m_ind.MaxAltezzaImmagini).AppendLine()
+            s.AppendFormat(inv, "div.img {{ text-align: {2}; }} img {{ max-width: {0}cm; max-height: {1}cm; }}", m_ind.MaxLarghezzaImmagini, m_ind.MaxAltezzaImmagini,
+                           If(m_ind.StiImgAllineamento = RelStileImg.RelAllImmagine.Left, "left", "center")).AppendLine()
             s.AppendFormat("div.did {{ font-family: '{0}'; font-size: {1}pt; }}", m_ind.StiImgNomeFont, m_ind.StiImgAltezzaTesto).AppendLine()
             s.AppendLine("</style></head><body>")
             s.Append(m_corpo)

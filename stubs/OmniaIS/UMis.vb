@@ -21,10 +21,15 @@ Namespace OmniaIS
             p = 0
             Lunghezza = 1
             Densita = 2
+            ' IS PaliSol: a length in plan, a pressure and a change of a pressure with depth.
+            LunghezzaXY = 1
+            Forza_Area = 3
+            VarArea_Z = 2
         End Enum
 
         Public Enum TipoDimensione
             Generico
+            NonSpecificata = 0
         End Enum
 
         ''' <summary>
@@ -41,6 +46,10 @@ Namespace OmniaIS
                 NumFisso
                 Automatico
                 Decimali
+                ' IS PaliSol: Normale and CifreSignificative write as Automatico, Cifre as Decimali.
+                Normale = Automatico
+                CifreSignificative = Automatico
+                Cifre = Decimali
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -99,6 +108,9 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
+        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("MPa", 1000), New Unita("daN/cm²", 10)}
+        Friend Shared ReadOnly TabMomento As Unita() = {New Unita("kN·m", 1), New Unita("daN·m", 0.01)}
+        Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
 
     End Class
 
@@ -129,6 +141,7 @@ Namespace OmniaIS
             Select Case d
                 Case UMis.Dimensione.Lunghezza : Return UMis.TabLunghezza
                 Case UMis.Dimensione.Densita : Return UMis.TabPesoDiVolume
+                Case UMis.Dimensione.Forza_Area : Return UMis.TabPressione
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function
@@ -138,6 +151,12 @@ Namespace OmniaIS
         Public Shared ReadOnly Property Forza As New UMisGrandezza("Forza", UMis.TabForza, 1)
         Public Shared ReadOnly Property PesoDiVolume As New UMisGrandezza("Peso di volume", UMis.TabPesoDiVolume, 1)
         Public Shared ReadOnly Property InversoPressione As New UMisGrandezza("Inverso di pressione", UMis.TabInversoPressione, 1)
+        Public Shared ReadOnly Property Pressione As New UMisGrandezza("Pressione", UMis.TabPressione, 1)
+        Public Shared ReadOnly Property Coppia As New UMisGrandezza("Coppia", UMis.TabMomento, 1)
+        ''' <summary>
+        ''' A plane angle, kept in degrees.
+        ''' </summary>
+        Public Shared ReadOnly Property AngoloPiano As New UMisGrandezza("Angolo piano", UMis.TabAngolo, 1)
 
         Public ReadOnly Property Nome As String
             Get
@@ -176,9 +195,22 @@ Namespace OmniaIS
             Lunghezza
             PesoDiVolume
             Forza
+            ' IS PaliSol
+            LunghezzaTerrain
+            LunghezzaPaliDiametro
+            ModuloElasticoPressione
+            GiacituraMomentoVolumico
+            Momento
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer
+
+        ''' <summary>
+        ''' Every kind in its first unit but the diameters of piles, in cm.
+        ''' </summary>
+        Public Sub New()
+            m_indici(Tipologia.LunghezzaPaliDiametro) = 1
+        End Sub
 
         Public Function IndiceTipologia(ByVal t As Tipologia) As Integer
             Return m_indici(t)

@@ -131,6 +131,24 @@ Namespace OmniaIS
         End Function
 
         ''' <summary>
+        ''' True makes the command start again for new input each time it has run, until it is
+        ''' closed or cancelled.
+        ''' </summary>
+        Friend Ripeti As Boolean
+
+        ''' <summary>
+        ''' The queue that runs the command, set when it starts.
+        ''' </summary>
+        Friend Coda As AppCodaComandi
+
+        ''' <summary>
+        ''' Forgets the input, before the command starts again.
+        ''' </summary>
+        Friend Overridable Sub Riparti()
+            m_punti.Clear()
+        End Sub
+
+        ''' <summary>
         ''' Shows the rubber band from the last point picked while more points are wanted.
         ''' </summary>
         Friend Overridable Sub AggiornaElastico()
@@ -151,7 +169,7 @@ Namespace OmniaIS
     ''' </summary>
     Public Class AppCodaComandi
         Inherits Component
-        Implements IAppCmdInformazioni
+        Implements IAppCmdInformazioni, IAppInfoComandi
 
         ''' <summary>
         ''' Raised after a command has run; the programs read nothing from it.
@@ -247,6 +265,7 @@ Namespace OmniaIS
                     AnnullaTutto(False)
                 End If
             End If
+            cmd.Coda = Me
             m_pila.Add(cmd)
             Avanza()
         End Sub
@@ -325,6 +344,10 @@ Namespace OmniaIS
                 Dim err As String = cmd.Esegui()
                 If err <> String.Empty Then MessageBox.Show(err, cmd.Nome, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 RaiseEvent IsCmdEseguito(Me, New AppComandoEventArgs())
+                If cmd.Ripeti Then
+                    cmd.Riparti()
+                    m_pila.Add(cmd)
+                End If
             End If
             If Numero > 0 Then Attivo.AggiornaElastico()
             If aggiorna Then Richiesta(String.Empty)

@@ -27,6 +27,13 @@ Namespace OmniaIS
             End Get
         End Property
 
+        ''' <summary>
+        ''' The point with both coordinates rounded to the given decimals.
+        ''' </summary>
+        Public Function Arrotondato(ByVal cifre As Integer) As G2dPunto
+            Return New G2dPunto(Math.Round(m_x, cifre), Math.Round(m_y, cifre))
+        End Function
+
     End Class
 
 End Namespace

@@ -1,5 +1,6 @@
 ' Stand-in for the missing OmniaIS library, written from the way this project calls it.
 
+Imports System.Collections.ObjectModel
 Imports System.Globalization
 
 Namespace OmniaIS
@@ -13,9 +14,16 @@ Namespace OmniaIS
     Public Class CtrGriStringhe
         Inherits UserControl
 
+        ''' <summary>
+        ''' Reale is a Numero, Testo a Stringa; an Elenco cell holds the index of one of the texts
+        ''' of its column's TipoDatoElenco, shows that text and takes it written by the user.
+        ''' </summary>
         Public Enum TabTipoDato
             Stringa
             Numero
+            Reale = Numero
+            Testo = Stringa
+            Elenco
         End Enum
 
         ''' <summary>
@@ -31,6 +39,7 @@ Namespace OmniaIS
             Private m_grandezza As UMisGrandezza = UMisGrandezza.Nessuna
             Private m_indice As Integer
             Private ReadOnly m_opzioni As New UMis.OpzTestoNumero
+            Private m_elenco As String() = {}
 
             Friend Sub New(ByVal griglia As CtrGriStringhe, ByVal colonna As DataGridViewColumn)
                 m_griglia = griglia
@@ -109,6 +118,19 @@ Namespace OmniaIS
             End Property
 
             ''' <summary>
+            ''' The texts that an Elenco cell may hold.
+            ''' </summary>
+            Public Property TipoDatoElenco As String()
+                Get
+                    Return m_elenco
+                End Get
+                Set(ByVal value As String())
+                    m_elenco = value
+                    m_griglia.Griglia.InvalidateColumn(Colonna.Index)
+                End Set
+            End Property
+
+            ''' <summary>
             ''' The name of the unit of a number column, "" for a text column.
             ''' </summary>
             Friend ReadOnly Property NomeUnita As String
@@ -161,31 +183,18 @@ Namespace OmniaIS
         ''' starts True; a handler sets it False to refuse the value.
         ''' </summary>
         Public Class ISGriTextChangingEventArgs
-            Inherits EventArgs
+            Inherits ISGriIndexEventArgs
 
-            Private ReadOnly m_icol As Integer
-            Private ReadOnly m_irig As Integer
             Private ReadOnly m_stringa As String
             Private ReadOnly m_numero As Double
+            Private ReadOnly m_elenco As Integer
 
-            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal stringa As String, ByVal numero As Double)
-                m_icol = icol
-                m_irig = irig
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal stringa As String, ByVal numero As Double, Optional ByVal elenco As Integer = -1)
+                MyBase.New(icol, irig)
                 m_stringa = stringa
                 m_numero = numero
+                m_elenco = elenco
             End Sub
-
-            Public ReadOnly Property ICol As Integer
-                Get
-                    Return m_icol
-                End Get
-            End Property
-
-            Public ReadOnly Property IRig As Integer
-                Get
-                    Return m_irig
-                End Get
-            End Property
 
             ''' <summary>
             ''' The text as the user wrote it.
@@ -203,6 +212,15 @@ Namespace OmniaIS
             Public ReadOnly Property ValoreNumeroNuovo As Double
                 Get
                     Return m_numero
+                End Get
+            End Property
+
+            ''' <summary>
+            ''' In an Elenco column, the index of the text written; -1 elsewhere.
+            ''' </summary>
+            Public ReadOnly Property ValoreElencoStringheNuovo As Integer
+                Get
+                    Return m_elenco
                 End Get
             End Property
 
@@ -431,9 +449,9 @@ Namespace OmniaIS
             AdattaTitoli()
         End Sub
 
-        Public ReadOnly Property GriTitoloColonne(ByVal i As Integer) As GriColonna
+        Public ReadOnly Property GriTitoloColonne As ReadOnlyCollection(Of GriColonna)
             Get
-                Return m_colonne(i)
+                Return m_colonne.AsReadOnly()
             End Get
         End Property
 
@@ -486,6 +504,19 @@ Namespace OmniaIS
                 Return If(TypeOf v Is Double, CDbl(v), 0.0)
             End Get
             Set(ByVal value As Double)
+                Griglia.Rows(r).Cells(c).Value = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The index that an Elenco cell holds; 0 for a cell that holds none.
+        ''' </summary>
+        Public Property GriValoreIndice(ByVal r As Integer, ByVal c As Integer) As Integer
+            Get
+                Dim v As Object = Griglia.Rows(r).Cells(c).Value
+                Return If(TypeOf v Is Integer, CInt(v), 0)
+            End Get
+            Set(ByVal value As Integer)
                 Griglia.Rows(r).Cells(c).Value = value
             End Set
         End Property
@@ -560,8 +591,9 @@ Namespace OmniaIS
         ''' The text of a value as the cell shows it.
         ''' </summary>
         Private Function Testo(ByVal c As Integer, ByVal valore As Object) As String
-            If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim col As GriColonna = m_colonne(c)
+            If TypeOf valore Is Integer AndAlso col.TipoDato = TabTipoDato.Elenco Then Return If(CInt(valore) < col.TipoDatoElenco.Length, col.TipoDatoElenco(CInt(valore)), "")
+            If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim s As String = col.TipoDatoOpzioniNumero.Formatta(col.TipoDatoGrandezza.DaBase(CDbl(valore), col.TipoDatoIndiceUnita))
             If Not m_stessaunita AndAlso col.NomeUnita <> "" Then s &= " " & col.NomeUnita
             Return s
@@ -628,10 +660,12 @@ Namespace OmniaIS
             Dim numero As Boolean = Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, v)
             If col.TipoDato = TabTipoDato.Numero AndAlso Not numero Then Return False
             v = If(numero, col.TipoDatoGrandezza.ABase(v, col.TipoDatoIndiceUnita), 0.0)
-            Dim e As New ISGriTextChangingEventArgs(c, r, t, v)
+            Dim k As Integer = Array.FindIndex(col.TipoDatoElenco, Function(x) String.Equals(x, t.Trim(), StringComparison.CurrentCultureIgnoreCase))
+            If col.TipoDato = TabTipoDato.Elenco AndAlso k < 0 Then Return False
+            Dim e As New ISGriTextChangingEventArgs(c, r, t, v, If(col.TipoDato = TabTipoDato.Elenco, k, -1))
             RaiseEvent ISGriTextChanging(Me, e)
             If Not e.ConsentiModifica Then Return False
-            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), t)
+            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), If(col.TipoDato = TabTipoDato.Elenco, CObj(k), t))
             Return True
         End Function
 

@@ -84,6 +84,10 @@ Namespace OmniaIS
             ''' The title, with a line under the bar.
             ''' </summary>
             Linea
+            ''' <summary>
+            ''' IS PaliSol: the same, the title in the bar.
+            ''' </summary>
+            NomeEValoreInBarra = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
