@@ -23,4 +23,12 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
+    Friend Function DatiPaliSol(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISPaliSol.PaliSol), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        ISPaliSol.PaliSol.g_dp = New EstDatiProgramma("", livello, "IS PaliSol", "pg", "pso", "", "19",
+                                                      New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.ProGeo, OmniaIS03.Chiave.IndiceModulo.ProGeoDirigente}, "0001",
+                                                      genera, New String() {"IS_PaliSol", "IS_PaliSol_Relazione"}, Nothing, Nothing)
+        Return ISPaliSol.PaliSol.g_dp
+    End Function
+
 End Module

@@ -21,9 +21,9 @@ Namespace OmniaIS
         Public Enum TabTipoDato
             Stringa
             Numero
+            Elenco
             Reale = Numero
             Testo = Stringa
-            Elenco
         End Enum
 
         ''' <summary>

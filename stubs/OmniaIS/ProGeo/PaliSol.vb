@@ -164,30 +164,28 @@ Namespace OmniaIS.ProGeo
             r.Ka = r0 * gl * (4 / (1 - nu) + 2 * Math.PI * rho / zeta * th) / (1 + 4 / (Math.PI * lambda * (1 - nu)) * th)
 
             ' The beam: element length h, nodes from the head down, each with its lateral
-            ' displacement, rotation and twist.
+            ' displacement, rotation and twist; the springs of an element are spread on its nodes
+            ' as the beam's own shape functions spread them, with the soil at its middle.
             Dim ne As Integer = m_opzioni.NumeroElementi
             Dim h As Double = l / ne
             Dim ei As Double = ep * Math.PI * dd ^ 4 / 64
             Dim gj As Double = ep / (2 * (1 + d.PalCoeffPoisson(i))) * Math.PI * dd ^ 4 / 32
             Dim a(3 * ne + 2, 3 * ne + 2) As Double
-            Dim ke As Double() = {12 / h ^ 3, 6 / h ^ 2, 4 / h, 2 / h}
+            Dim kb As Double(,) = {{12, 6 * h, -12, 6 * h}, {6 * h, 4 * h * h, -6 * h, 2 * h * h}, {-12, -6 * h, 12, -6 * h}, {6 * h, 2 * h * h, -6 * h, 4 * h * h}}
+            Dim kw As Double(,) = {{156, 22 * h, 54, -13 * h}, {22 * h, 4 * h * h, 13 * h, -3 * h * h}, {54, 13 * h, 156, -22 * h}, {-13 * h, -3 * h * h, -22 * h, 4 * h * h}}
             For e As Integer = 0 To ne - 1
+                Dim g As Double = g0 + dg * (e + 0.5) * h
+                Dim es As Double = 2 * g * (1 + nu)
+                Dim k As Double = 0.65 * (es * dd ^ 4 / ei) ^ (1 / 12) * es / (1 - nu * nu)
                 Dim q As Integer() = {3 * e, 3 * e + 1, 3 * e + 3, 3 * e + 4}
-                Dim m As Double(,) = {{ke(0), ke(1), -ke(0), ke(1)}, {ke(1), ke(2), -ke(1), ke(3)}, {-ke(0), -ke(1), ke(0), -ke(1)}, {ke(1), ke(3), -ke(1), ke(2)}}
                 For p As Integer = 0 To 3
                     For s As Integer = 0 To 3
-                        a(q(p), q(s)) += ei * m(p, s)
+                        a(q(p), q(s)) += ei / h ^ 3 * kb(p, s) + k * h / 420 * kw(p, s)
                     Next
                 Next
-                a(3 * e + 2, 3 * e + 2) += gj / h : a(3 * e + 5, 3 * e + 5) += gj / h
-                a(3 * e + 2, 3 * e + 5) -= gj / h : a(3 * e + 5, 3 * e + 2) -= gj / h
-            Next
-            For n As Integer = 0 To ne
-                Dim g As Double = g0 + dg * n * h
-                Dim es As Double = 2 * g * (1 + nu)
-                Dim w As Double = If(n = 0 OrElse n = ne, h / 2, h)
-                a(3 * n, 3 * n) += 0.65 * (es * dd ^ 4 / ei) ^ (1 / 12) * es / (1 - nu * nu) * w
-                a(3 * n + 2, 3 * n + 2) += 4 * Math.PI * g * r0 * r0 * w
+                Dim kt As Double = 4 * Math.PI * g * r0 * r0 * h / 6
+                a(3 * e + 2, 3 * e + 2) += gj / h + 2 * kt : a(3 * e + 5, 3 * e + 5) += gj / h + 2 * kt
+                a(3 * e + 2, 3 * e + 5) += -gj / h + kt : a(3 * e + 5, 3 * e + 2) += -gj / h + kt
             Next
             Dim fh As Double() = Risolvi(a, Unitario(3 * ne + 3, 0))
             Dim fm As Double() = Risolvi(a, Unitario(3 * ne + 3, 1))
@@ -235,9 +233,9 @@ Namespace OmniaIS.ProGeo
                 For j As Integer = 0 To 5
                     t(j, j) = 1
                 Next
-                t(0, 4) = -rz : t(0, 5) = ry
-                t(1, 3) = rz : t(1, 5) = -rx
-                t(2, 3) = -ry : t(2, 4) = rx
+                t(0, 4) = rz : t(0, 5) = -ry
+                t(1, 3) = -rz : t(1, 5) = rx
+                t(2, 3) = ry : t(2, 4) = -rx
                 Dim kt As Double(,) = Prodotto(Trasposta(t), Prodotto(rp.K, t))
                 For p As Integer = 0 To 5
                     For s As Integer = 0 To 5
