@@ -22,6 +22,10 @@ Public Class PaliSolCalcoloTest
     ''' towards x) moves head i down by ry·xi and no head sideways, so only the axial stiffness ka
     ''' works:
     ''' Ni = Nz/4 + My·xi/Σx², Σx² = 4·1.5² = 9. Nz = 1000, My = 180: 250 ± 30 kN.
+    ''' ka after Randolph and Wroth, G 10000 kPa + 1000 kN/m³·z, ν 0.3, L 12 m, r0 0.3 m, E 3e7 kPa:
+    ''' GL = 22000, ρ = 16000/22000 = 0.7273, rm = 2.5·ρ·(1-ν)·L = 15.27, ζ = ln(rm/r0) = 3.930,
+    ''' λ = E/GL = 1363.6, μL = (2/ζλ)^½·L/r0 = 0.7727, tanh(μL)/μL·L/r0 = 33.57;
+    ''' ka = r0·GL·(4/(1-ν) + 2πρ/ζ·33.57)/(1 + 4/(πλ(1-ν))·33.57) = 6600·44.75/1.0448 = 282700 kN/m.
     ''' </summary>
     <Fact>
     Public Sub CarichiDivisiComeSullaTraveRigida()
@@ -36,6 +40,7 @@ Public Class PaliSolCalcoloTest
         Scrivi(f.c_sol, 1, 5, "180")
         Dim html As String = Relazione()
         ' Tables: piles, loads, stiffness of the piles, of the cap, then one for each condition.
+        Assert.InRange(Riga(html, 2, "1")(0), 282700 * 0.998, 282700 * 1.002)
         For i As Integer = 1 To 4
             Assert.Equal(250.0, Riga(html, 4, CStr(i))(0), 6)
         Next
