@@ -186,7 +186,7 @@ Friend Class CmdAssegnaDiametroPali
         If m_m.Dati.PalX0(i) >= p0.x AndAlso m_m.Dati.PalX0(i) <= p1.x AndAlso _
            m_m.Dati.PalY0(i) >= p0.y AndAlso m_m.Dati.PalY0(i) <= p1.y Then
           'Se è dentro assegno il diametro
-          m_m.Dati.PalDiametro(i) = m_dp
+          m_m.Dati.PalDiametro(i) = m_dp / 100 ' typed in cm, kept in m
         End If
       Next
     Catch ex As Exception
@@ -252,7 +252,7 @@ Friend Class CmdAssegnaLunghezzaPali
         If m_m.Dati.PalX0(i) >= p0.x AndAlso m_m.Dati.PalX0(i) <= p1.x AndAlso _
            m_m.Dati.PalY0(i) >= p0.y AndAlso m_m.Dati.PalY0(i) <= p1.y Then
           'Se è dentro assegno la lunghezza
-          m_m.Dati.PalLunghezza(i) = m_lun
+          m_m.Dati.PalLunghezza(i) = m_lun / 100 ' typed in cm, kept in m
         End If
       Next
     Catch ex As Exception
