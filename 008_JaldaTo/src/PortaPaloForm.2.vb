@@ -75,7 +75,7 @@ Partial Public Class PortaPaloForm
         m_evoff = False
     End Sub
 
-    Private Sub Disegna(ByVal rv As Boolean)
+    Private Sub Disegna(Optional ByVal rv As Boolean = False)
         Dim ind As New ProGeo.ModPortaPalIndicazioniDisegno
 
         ind.UMConvenzioni = g_dp.UnitaMisura
@@ -169,7 +169,7 @@ Partial Public Class PortaPaloForm
     ''' Only the visible tab is refreshed: the drawing tab is redrawn, and any other tab rebuilds
     ''' the whole report. rv reaches only the drawing.
     ''' </summary>
-    Friend Sub DisAggiorna(ByVal rv As Boolean)
+    Friend Sub DisAggiorna(Optional ByVal rv As Boolean = False)
         c_tool_cd_cmb.Invalidate()
         If c_tabcad.SelectedTab Is c_tabcad_cad Then
             Call Disegna(rv)

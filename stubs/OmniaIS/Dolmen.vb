@@ -10,6 +10,19 @@
 ' skipped. The kinds of record, with their fields, are:
 '
 '   (each program that reads or writes a kind lists it here)
+'   nodo         n  descrizione  z     a constrained node n of the structure, its description
+'                                      (the name of its file) and its level z (m) (IS PortaPalo)
+'   nodo_sol     n  combinazione  N    the axial force N (kN, compression positive) on node n in
+'                                      a combination of loads (IS PortaPalo)
+'   nodo_spt     n  prova  z  N        a reading of an SPT test under node n: level z (m) and blow
+'                                      count N (IS PortaPalo)
+'   nodo_strato  n  nome  tipo  classe  z0  z1  gd  gt  c  fi  su  qu
+'                                      a layer under node n: Terreno or Roccia, its category
+'                                      (Ghiaia ... Torba) or class (R0 ... R6), top and bottom
+'                                      levels (m), dry and saturated unit weights (kN/m³), c', φ'
+'                                      (degrees), su, qu (kPa) (IS PortaPalo)
+'
+' A reader takes the fields it knows and leaves any that follow them.
 
 Imports System.Globalization
 Imports System.IO

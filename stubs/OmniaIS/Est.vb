@@ -75,6 +75,36 @@ Namespace OmniaIS03
             Return True
         End Function
 
+        ''' <summary>
+        ''' Reads the first line of a data file, "#tipo versione" such as "#jaldato_3d 1", into
+        ''' tipo and versione. False when the line is not such a header.
+        ''' </summary>
+        Public Shared Function VersioneFileDati(ByVal riga As String, ByRef tipo As String, ByRef versione As String) As Boolean
+            If riga Is Nothing OrElse Not riga.StartsWith("#") Then Return False
+            Dim parti As String() = riga.Substring(1).Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+            If parti.Length < 2 Then Return False
+            tipo = parti(0)
+            versione = parti(1)
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' Reads a record "chiave=valore" of a data file, the key matched ignoring case: valore
+        ''' gets the text after "=" up to the first blank, numeri the whole numbers that follow it,
+        ''' as many as it holds. False when the line is not a record of that key.
+        ''' </summary>
+        Public Shared Function RecordFileDati(ByVal riga As String, ByVal chiave As String, ByRef valore As String, ByVal numeri() As Integer) As Boolean
+            If riga Is Nothing Then Return False
+            Dim i As Integer = riga.IndexOf("="c)
+            If i < 0 OrElse String.Compare(riga.Substring(0, i).Trim(), chiave, True) <> 0 Then Return False
+            Dim parti As String() = riga.Substring(i + 1).Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+            valore = If(parti.Length > 0, parti(0), String.Empty)
+            For k As Integer = 1 To Math.Min(parti.Length - 1, numeri.Length)
+                Integer.TryParse(parti(k), numeri(k - 1))
+            Next
+            Return True
+        End Function
+
     End Class
 
 End Namespace

@@ -136,6 +136,14 @@ Namespace OmniaIS
         End Function
 
         ''' <summary>
+        ''' A file of the program in the working folder, named after descrizione.
+        ''' </summary>
+        Public Function NomeNuovoFile(ByVal descrizione As String) As String
+            Dim nome As String = String.Concat(descrizione.Select(Function(c) If(Path.GetInvalidFileNameChars().Contains(c), "_"c, c)))
+            Return Path.Combine(DirLavoro, nome & "." & m_estensione)
+        End Function
+
+        ''' <summary>
         ''' The caption of the main window: title, file and DEMO when it holds.
         ''' </summary>
         Public Function IntestazioneProgramma() As String

@@ -87,6 +87,13 @@ Namespace OmniaIS
         End Sub
 
         ''' <summary>
+        ''' The model's report.
+        ''' </summary>
+        Public Shared Function ModelCreaRelazione(ByVal model As ModModello, ByVal ind As Model.IndicazioniRelazione) As RelRelazione
+            Return model.CreaRelazione(ind)
+        End Function
+
+        ''' <summary>
         ''' Hands the model's report to a browser control as an HTML page.
         ''' </summary>
         Public Shared Sub ModelCreaRelazioneWebCtr(ByVal model As ModModello, ByVal ind As Model.IndicazioniRelazione, ByVal web As WebBrowser)

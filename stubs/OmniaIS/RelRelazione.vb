@@ -51,6 +51,10 @@ Namespace OmniaIS
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
+            ''' <summary>
+            ''' IS PortaPalo's name of the same alignment.
+            ''' </summary>
+            Centro = Automatico
         End Enum
     End Class
 

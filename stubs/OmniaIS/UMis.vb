@@ -25,6 +25,10 @@ Namespace OmniaIS
 
         Public Enum TipoDimensione
             Generico
+            ' IS PortaPalo: the value itself, a generic one or a pure number.
+            Adimensionale
+            Valore
+            Generica
         End Enum
 
         ''' <summary>
@@ -41,6 +45,11 @@ Namespace OmniaIS
                 NumFisso
                 Automatico
                 Decimali
+                ' IS PortaPalo: Virgola is Automatico, MinEsatto is Decimali; Intero writes the
+                ' whole number nearest to the value.
+                Virgola = Automatico
+                MinEsatto = Decimali
+                Intero
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -70,6 +79,8 @@ Namespace OmniaIS
                         s = v.ToString("F" & Math.Max(0, Decimali), CultureInfo.CurrentCulture)
                     Case MetodoArrotondamento.Decimali
                         s = Math.Round(v, Math.Max(0, Decimali)).ToString("0." & New String("#"c, Math.Max(1, Decimali)), CultureInfo.CurrentCulture)
+                    Case MetodoArrotondamento.Intero
+                        s = Math.Round(v).ToString("0", CultureInfo.CurrentCulture)
                     Case Else
                         ' Decimals that keep the significant digits asked for, but none below
                         ' 10^OrdineBase.
@@ -99,6 +110,9 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
+        ' IS PortaPalo: stresses in kN/m² (kPa), angles in degrees.
+        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("daN/cm²", 100), New Unita("MPa", 1000)}
+        Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
 
     End Class
 
@@ -138,6 +152,8 @@ Namespace OmniaIS
         Public Shared ReadOnly Property Forza As New UMisGrandezza("Forza", UMis.TabForza, 1)
         Public Shared ReadOnly Property PesoDiVolume As New UMisGrandezza("Peso di volume", UMis.TabPesoDiVolume, 1)
         Public Shared ReadOnly Property InversoPressione As New UMisGrandezza("Inverso di pressione", UMis.TabInversoPressione, 1)
+        Public Shared ReadOnly Property Pressione As New UMisGrandezza("Pressione", UMis.TabPressione, 1)
+        Public Shared ReadOnly Property AngoloPiano As New UMisGrandezza("Angolo piano", UMis.TabAngolo, 1)
 
         Public ReadOnly Property Nome As String
             Get
@@ -176,6 +192,7 @@ Namespace OmniaIS
             Lunghezza
             PesoDiVolume
             Forza
+            Pressione
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer

@@ -13,9 +13,17 @@ Namespace OmniaIS
     Public Class CtrGriStringhe
         Inherits UserControl
 
+        ''' <summary>
+        ''' Numerico is IS PortaPalo's name of Numero. A Personalizzato cell is drawn by the
+        ''' handlers of ISGriUserPaint and not typed; an Elenco cell holds the index of one of the
+        ''' texts of its column's TipoDatoElenco.
+        ''' </summary>
         Public Enum TabTipoDato
             Stringa
             Numero
+            Numerico = Numero
+            Personalizzato
+            Elenco
         End Enum
 
         ''' <summary>
@@ -109,6 +117,63 @@ Namespace OmniaIS
             End Property
 
             ''' <summary>
+            ''' True keeps the user from typing in the column.
+            ''' </summary>
+            Public Property SolaLettura As Boolean
+                Get
+                    Return m_sola
+                End Get
+                Set(ByVal value As Boolean)
+                    m_sola = value
+                    m_griglia.AggiornaColonna(Me)
+                End Set
+            End Property
+
+            Private m_sola As Boolean
+
+            ''' <summary>
+            ''' True raises ISGriMouseClick when a cell of the column is clicked.
+            ''' </summary>
+            Public Property SingoloClickAttivo As Boolean
+
+            ''' <summary>
+            ''' True raises ISGriMouseDoubleClick when a cell of the column is double-clicked.
+            ''' </summary>
+            Public Property DoppioClickAttivo As Boolean
+
+            ''' <summary>
+            ''' The width the column takes again when the user double-clicks its right edge.
+            ''' </summary>
+            Public Property LarghezzaPredefinita As Integer
+
+            ''' <summary>
+            ''' The background of the column's cells.
+            ''' </summary>
+            Public Property ColSfondo As Color
+                Get
+                    Return Colonna.DefaultCellStyle.BackColor
+                End Get
+                Set(ByVal value As Color)
+                    Colonna.DefaultCellStyle.BackColor = value
+                End Set
+            End Property
+
+            ''' <summary>
+            ''' The texts an Elenco cell chooses among.
+            ''' </summary>
+            Public Property TipoDatoElenco As String()
+                Get
+                    Return m_elenco
+                End Get
+                Set(ByVal value As String())
+                    m_elenco = value
+                    m_griglia.Griglia.InvalidateColumn(Colonna.Index)
+                End Set
+            End Property
+
+            Private m_elenco As String() = {}
+
+            ''' <summary>
             ''' The name of the unit of a number column, "" for a text column.
             ''' </summary>
             Friend ReadOnly Property NomeUnita As String
@@ -161,31 +226,16 @@ Namespace OmniaIS
         ''' starts True; a handler sets it False to refuse the value.
         ''' </summary>
         Public Class ISGriTextChangingEventArgs
-            Inherits EventArgs
+            Inherits ISGriIndexEventArgs
 
-            Private ReadOnly m_icol As Integer
-            Private ReadOnly m_irig As Integer
             Private ReadOnly m_stringa As String
             Private ReadOnly m_numero As Double
 
             Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal stringa As String, ByVal numero As Double)
-                m_icol = icol
-                m_irig = irig
+                MyBase.New(icol, irig)
                 m_stringa = stringa
                 m_numero = numero
             End Sub
-
-            Public ReadOnly Property ICol As Integer
-                Get
-                    Return m_icol
-                End Get
-            End Property
-
-            Public ReadOnly Property IRig As Integer
-                Get
-                    Return m_irig
-                End Get
-            End Property
 
             ''' <summary>
             ''' The text as the user wrote it.
@@ -207,6 +257,11 @@ Namespace OmniaIS
             End Property
 
             Public Property ConsentiModifica As Boolean = True
+
+            ''' <summary>
+            ''' For an Elenco cell, the index of the text chosen; -1 for other cells.
+            ''' </summary>
+            Public Property ValoreElencoStringheNuovo As Integer = -1
 
         End Class
 
@@ -240,6 +295,66 @@ Namespace OmniaIS
 
         Public Class ISGriSelectionEventArgs
             Inherits EventArgs
+        End Class
+
+        ''' <summary>
+        ''' The cell clicked in a column with SingoloClickAttivo.
+        ''' </summary>
+        Public Class ISGriMouseClickEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer)
+                MyBase.New(icol, irig)
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' The cell double-clicked in a column with DoppioClickAttivo.
+        ''' </summary>
+        Public Class ISGriMouseDoubleClickEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer)
+                MyBase.New(icol, irig)
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' A Personalizzato cell to draw: its background is painted, the handler writes the text
+        ''' and then the mark of the current cell.
+        ''' </summary>
+        Public Class ISGriUserPaintEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Private ReadOnly m_g As Graphics
+            Private ReadOnly m_r As Rectangle
+            Private ReadOnly m_font As Font
+            Private ReadOnly m_corrente As Boolean
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal g As Graphics, ByVal r As Rectangle, ByVal font As Font, ByVal corrente As Boolean)
+                MyBase.New(icol, irig)
+                m_g = g
+                m_r = r
+                m_font = font
+                m_corrente = corrente
+            End Sub
+
+            Public Sub DisegnaTesto(ByVal testo As String, ByVal pennello As Brush)
+                Dim r As New RectangleF(m_r.X + 2, m_r.Y, m_r.Width - 4, m_r.Height)
+                Using sf As New StringFormat(StringFormatFlags.NoWrap) With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter}
+                    m_g.DrawString(testo, m_font, pennello, r, sf)
+                End Using
+            End Sub
+
+            ''' <summary>
+            ''' Marks the current cell with a dotted frame.
+            ''' </summary>
+            Public Sub DisegnaStato()
+                If Not m_corrente Then Return
+                Dim r As Rectangle = m_r
+                r.Inflate(-2, -2)
+                ControlPaint.DrawFocusRectangle(m_g, r)
+            End Sub
         End Class
 
         Public Class ISGriSelectedIndexChangedEventArgs
@@ -294,6 +409,12 @@ Namespace OmniaIS
         ''' Raised when the user moves the current cell to another row.
         ''' </summary>
         Public Event ISGriSelectedIndexChanged(ByVal sender As Object, ByVal e As ISGriSelectedIndexChangedEventArgs)
+        Public Event ISGriMouseClick(ByVal sender As Object, ByVal e As ISGriMouseClickEventArgs)
+        Public Event ISGriMouseDoubleClick(ByVal sender As Object, ByVal e As ISGriMouseDoubleClickEventArgs)
+        ''' <summary>
+        ''' Raised to draw each cell of a Personalizzato column.
+        ''' </summary>
+        Public Event ISGriUserPaint(ByVal sender As Object, ByVal e As ISGriUserPaintEventArgs)
 
         Friend ReadOnly Griglia As New DataGridView
         Private ReadOnly m_colonne As New List(Of GriColonna)
@@ -318,6 +439,13 @@ Namespace OmniaIS
         ''' Mono still hands the shortcut's character to the grid, which would start an edit with it.
         ''' </summary>
         Private m_scorciatoia As Boolean
+        ''' <summary>
+        ''' True from the user's press of the mouse on a cell to the release: the current cell
+        ''' that it sets is the user's choice, also when no cell was current before.
+        ''' </summary>
+        Private m_clic As Boolean
+        Private m_tutto As Boolean = True
+        Private m_mostra As Boolean
 
         Public Sub New()
             With Griglia
@@ -340,7 +468,14 @@ Namespace OmniaIS
             AddHandler Griglia.ColumnWidthChanged, Sub() Dimensiona()
             AddHandler Griglia.KeyUp, Sub(sender As Object, e As KeyEventArgs) If e.KeyCode <> Keys.ControlKey Then m_scorciatoia = False
             ' The top left corner selects every cell.
-            AddHandler Griglia.MouseDown, Sub(sender As Object, e As MouseEventArgs) If Griglia.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.TopLeftHeader Then Griglia.SelectAll()
+            AddHandler Griglia.MouseDown, Sub(sender As Object, e As MouseEventArgs) If m_tutto AndAlso Griglia.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.TopLeftHeader Then Griglia.SelectAll()
+            AddHandler Griglia.CellMouseDown, Sub() m_clic = True
+            AddHandler Griglia.CellMouseUp, Sub() m_clic = False
+            AddHandler Griglia.CellClick, AddressOf Griglia_CellClick
+            AddHandler Griglia.CellDoubleClick, AddressOf Griglia_CellDoubleClick
+            AddHandler Griglia.ColumnDividerDoubleClick, AddressOf Griglia_ColumnDividerDoubleClick
+            AddHandler Griglia.Enter, Sub() Griglia.Invalidate()
+            AddHandler Griglia.Leave, Sub() Griglia.Invalidate()
             Controls.Add(Griglia)
             AdattaTitoli()
         End Sub
@@ -500,12 +635,117 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The index that an Elenco cell holds, -1 when it holds none.
+        ''' </summary>
+        Public Property GriValoreIndice(ByVal r As Integer, ByVal c As Integer) As Integer
+            Get
+                Dim v As Object = Griglia.Rows(r).Cells(c).Value
+                Return If(TypeOf v Is Integer, CInt(v), -1)
+            End Get
+            Set(ByVal value As Integer)
+                Griglia.Rows(r).Cells(c).Value = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Any value the program keeps with a cell, such as what a Personalizzato cell shows.
+        ''' </summary>
+        Public Property GriValoreDatoUtente(ByVal r As Integer, ByVal c As Integer) As Object
+            Get
+                Return Griglia.Rows(r).Cells(c).Tag
+            End Get
+            Set(ByVal value As Object)
+                Griglia.Rows(r).Cells(c).Tag = value
+                Griglia.InvalidateCell(c, r)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The number of rows that hold selected cells, with the first and the last of them
+        ''' (-1 when none).
+        ''' </summary>
+        Public Function GriSelRighe(ByRef prima As Integer, ByRef ultima As Integer) As Integer
+            Dim righe As List(Of Integer) = Griglia.SelectedCells.Cast(Of DataGridViewCell)().Select(Function(x) x.RowIndex).Distinct().ToList()
+            prima = If(righe.Count > 0, righe.Min(), -1)
+            ultima = If(righe.Count > 0, righe.Max(), -1)
+            Return righe.Count
+        End Function
+
+        ''' <summary>
+        ''' Makes the first cell of row r the current one.
+        ''' </summary>
+        Public Sub GriAttivaRiga(ByVal r As Integer)
+            m_dacodice = True
+            Griglia.ClearSelection()
+            Griglia.CurrentCell = Griglia(0, r)
+            m_riga = GriSelRig
+            m_dacodice = False
+        End Sub
+
+        ''' <summary>
+        ''' Leaves no current cell and no selection.
+        ''' </summary>
+        Public Sub GriAttivaNulla()
+            m_dacodice = True
+            Griglia.CurrentCell = Nothing
+            Griglia.ClearSelection()
+            m_riga = GriSelRig
+            m_dacodice = False
+        End Sub
+
+        ''' <summary>
+        ''' True shows the selection also while the grid does not have the focus.
+        ''' </summary>
+        Public Property GriMostraSempreSelezione As Boolean
+            Get
+                Return m_mostra
+            End Get
+            Set(ByVal value As Boolean)
+                m_mostra = value
+                Griglia.Invalidate()
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' True lets a click on the top left corner select every cell.
+        ''' </summary>
+        Public Property GriSelezioneTuttoAttiva As Boolean
+            Get
+                Return m_tutto
+            End Get
+            Set(ByVal value As Boolean)
+                m_tutto = value
+            End Set
+        End Property
+
+        Private Sub Griglia_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso m_colonne(e.ColumnIndex).SingoloClickAttivo Then
+                RaiseEvent ISGriMouseClick(Me, New ISGriMouseClickEventArgs(e.ColumnIndex, e.RowIndex))
+            End If
+        End Sub
+
+        Private Sub Griglia_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso m_colonne(e.ColumnIndex).DoppioClickAttivo Then
+                RaiseEvent ISGriMouseDoubleClick(Me, New ISGriMouseDoubleClickEventArgs(e.ColumnIndex, e.RowIndex))
+            End If
+        End Sub
+
+        Private Sub Griglia_ColumnDividerDoubleClick(ByVal sender As Object, ByVal e As DataGridViewColumnDividerDoubleClickEventArgs)
+            Dim c As GriColonna = m_colonne(e.ColumnIndex)
+            If c.LarghezzaPredefinita > 0 Then
+                c.Larghezza = c.LarghezzaPredefinita
+                e.Handled = True
+            End If
+        End Sub
+
+        ''' <summary>
         ''' Writes a column's title, with its unit when the column has one unit for all its cells.
         ''' </summary>
         Friend Sub AggiornaColonna(ByVal c As GriColonna)
             Dim u As String = c.NomeUnita
             c.Colonna.HeaderText = If(m_stessaunita AndAlso u <> "", c.Titolo & " [" & u & "]", c.Titolo)
             c.Colonna.DefaultCellStyle.Alignment = If(c.TipoDato = TabTipoDato.Numero, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
+            c.Colonna.ReadOnly = c.SolaLettura OrElse c.TipoDato = TabTipoDato.Personalizzato
             Griglia.InvalidateColumn(c.Colonna.Index)
             AdattaTitoli()
         End Sub
@@ -560,8 +800,12 @@ Namespace OmniaIS
         ''' The text of a value as the cell shows it.
         ''' </summary>
         Private Function Testo(ByVal c As Integer, ByVal valore As Object) As String
-            If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim col As GriColonna = m_colonne(c)
+            If col.TipoDato = TabTipoDato.Elenco AndAlso TypeOf valore Is Integer Then
+                Dim i As Integer = CInt(valore)
+                Return If(i >= 0 AndAlso i < col.TipoDatoElenco.Length, col.TipoDatoElenco(i), "")
+            End If
+            If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim s As String = col.TipoDatoOpzioniNumero.Formatta(col.TipoDatoGrandezza.DaBase(CDbl(valore), col.TipoDatoIndiceUnita))
             If Not m_stessaunita AndAlso col.NomeUnita <> "" Then s &= " " & col.NomeUnita
             Return s
@@ -575,6 +819,13 @@ Namespace OmniaIS
         ''' Row titles are written on the right of their cell, clear of the mark of the current row.
         ''' </summary>
         Private Sub Griglia_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+            If e.ColumnIndex >= 0 AndAlso e.RowIndex >= 0 AndAlso m_colonne(e.ColumnIndex).TipoDato = TabTipoDato.Personalizzato Then
+                e.PaintBackground(e.ClipBounds, m_mostra OrElse Griglia.ContainsFocus)
+                Dim corrente As Boolean = Griglia.CurrentCell IsNot Nothing AndAlso Griglia.CurrentCell.RowIndex = e.RowIndex AndAlso Griglia.CurrentCell.ColumnIndex = e.ColumnIndex
+                RaiseEvent ISGriUserPaint(Me, New ISGriUserPaintEventArgs(e.ColumnIndex, e.RowIndex, e.Graphics, e.CellBounds, e.CellStyle.Font, corrente))
+                e.Handled = True
+                Return
+            End If
             If e.ColumnIndex <> -1 OrElse e.RowIndex < 0 Then Return
             e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
             Dim r As Rectangle = e.CellBounds
@@ -588,6 +839,11 @@ Namespace OmniaIS
             If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Return
             e.Value = Testo(e.ColumnIndex, e.Value)
             e.FormattingApplied = True
+            ' Without GriMostraSempreSelezione the selection shows only while the grid has the focus.
+            If Not m_mostra AndAlso Not Griglia.ContainsFocus Then
+                e.CellStyle.SelectionBackColor = e.CellStyle.BackColor
+                e.CellStyle.SelectionForeColor = e.CellStyle.ForeColor
+            End If
         End Sub
 
         ''' <summary>
@@ -628,10 +884,14 @@ Namespace OmniaIS
             Dim numero As Boolean = Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, v)
             If col.TipoDato = TabTipoDato.Numero AndAlso Not numero Then Return False
             v = If(numero, col.TipoDatoGrandezza.ABase(v, col.TipoDatoIndiceUnita), 0.0)
+            ' A list cell takes one of its texts, in any case of letters.
+            Dim indice As Integer = Array.FindIndex(col.TipoDatoElenco, Function(x) String.Compare(x, s, True) = 0)
+            If col.TipoDato = TabTipoDato.Elenco AndAlso indice < 0 Then Return False
             Dim e As New ISGriTextChangingEventArgs(c, r, t, v)
+            If col.TipoDato = TabTipoDato.Elenco Then e.ValoreElencoStringheNuovo = indice
             RaiseEvent ISGriTextChanging(Me, e)
             If Not e.ConsentiModifica Then Return False
-            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), t)
+            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), If(col.TipoDato = TabTipoDato.Elenco, CObj(indice), t))
             Return True
         End Function
 
@@ -642,7 +902,7 @@ Namespace OmniaIS
             m_riga = r
             ' The grid also drops and sets its current cell by itself while it is created and
             ' bound; only a move from a row to another one is the user's.
-            If Not m_dacodice AndAlso prima >= 0 AndAlso r >= 0 Then RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
+            If Not m_dacodice AndAlso (prima >= 0 OrElse m_clic) AndAlso r >= 0 Then RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
         End Sub
 
         ''' <summary>

@@ -102,6 +102,21 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The tip shown when the mouse rests on the box.
+        ''' </summary>
+        Public Property NumToolTip As String
+            Get
+                Return If(m_tip Is Nothing, "", m_tip.GetToolTip(Casella))
+            End Get
+            Set(ByVal value As String)
+                If m_tip Is Nothing Then m_tip = New ToolTip
+                m_tip.SetToolTip(Casella, value)
+            End Set
+        End Property
+
+        Private m_tip As ToolTip
+
+        ''' <summary>
         ''' The value in base units. Setting it shows it and raises no event.
         ''' </summary>
         Public Property NumValore As Double

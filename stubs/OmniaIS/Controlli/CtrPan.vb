@@ -84,6 +84,10 @@ Namespace OmniaIS
             ''' The title, with a line under the bar.
             ''' </summary>
             Linea
+            ''' <summary>
+            ''' IS PortaPalo's name of the same drawing.
+            ''' </summary>
+            S = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
