@@ -61,7 +61,7 @@ Partial Public Class PortaPaloForm
   ''' <summary>
   ''' Turning a factor group on or off also reloads the controls, not only the drawing.
   ''' </summary>
-  Private Sub c_cas_ter_usa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_usa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_usa.CheckedChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -73,7 +73,7 @@ Partial Public Class PortaPaloForm
   End Sub
 
 
-  Private Sub c_cas_ter_gfi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_gfi_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_gfi.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -83,7 +83,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_ter_gcoe_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_gcoe_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_gcoe.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -93,7 +93,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_ter_gsu_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_gsu_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_gsu.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -103,7 +103,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_ter_gqu_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_gqu_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_gqu.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -113,7 +113,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_ter_ggam_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_ter_ggam_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_ter_ggam.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -123,7 +123,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_pro_usa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pro_usa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_pro_usa.CheckedChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -138,7 +138,7 @@ Partial Public Class PortaPaloForm
   ''' Values are stored while the cell text is still changing. The drawing is refreshed only in
   ''' ISGriTextChanged.
   ''' </summary>
-  Private Sub c_cas_pro_coe_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs)
+  Private Sub c_cas_pro_coe_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_cas_pro_coe.ISGriTextChanging
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Dim v As Double
@@ -166,11 +166,11 @@ Partial Public Class PortaPaloForm
     End Select
   End Sub
 
-  Private Sub c_cas_pro_coe_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs)
+  Private Sub c_cas_pro_coe_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles c_cas_pro_coe.ISGriTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_pro_coe_ISGriRegionPasted(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs)
+  Private Sub c_cas_pro_coe_ISGriRegionPasted(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles c_cas_pro_coe.ISGriRegionPasted
     DisAggiorna()
   End Sub
 
@@ -178,7 +178,7 @@ Partial Public Class PortaPaloForm
   ''' Bulk paste of load-test rows for the selected case. Demo mode refuses it before anything in
   ''' the model is touched.
   ''' </summary>
-  Private Sub c_cas_pro_coe_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs)
+  Private Sub c_cas_pro_coe_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_cas_pro_coe.ISGriPaste
     If m_evoff Then Exit Sub
 
     If c_cas.GriSelRig < 0 Then Exit Sub
@@ -211,7 +211,7 @@ Partial Public Class PortaPaloForm
     m_evoff = False
   End Sub
 
-  Private Sub c_cas_pro_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pro_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pro_agg.Click
     If c_cas.GriSelRig < 0 Then Exit Sub
     ' Unlike the value handlers, add, delete and clear report model errors in a message box. The
     ' controls are refreshed whether or not the call succeeded.
@@ -227,7 +227,7 @@ Partial Public Class PortaPaloForm
     m_evoff = False
   End Sub
 
-  Private Sub c_cas_pro_eli_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pro_eli_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_pro_eli.Click
     Dim rigi, fric As Integer
     If c_cas.GriSelRig < 0 Then Exit Sub
     ' GriSelRighe returns how many rows are selected and puts the first of them in rigi. Only that
@@ -248,7 +248,7 @@ Partial Public Class PortaPaloForm
     End If
   End Sub
 
-  Private Sub c_cas_pro_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pro_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pro_svu.Click
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
       m_db.Modello.Dati.CasFsProSvuota(c_cas.GriSelRig)
@@ -262,7 +262,7 @@ Partial Public Class PortaPaloForm
     m_evoff = False
   End Sub
 
-  Private Sub c_cas_pal_usa_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_usa_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pal_usa.CheckedChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -277,7 +277,7 @@ Partial Public Class PortaPaloForm
   ''' Changing the pile type writes nothing to the model. It only reloads the fields so that they
   ''' show the factors stored for the newly chosen type.
   ''' </summary>
-  Private Sub c_cas_pal_pal_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_pal_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_pal_pal.SelectedIndexChanged
     If m_evoff Then Exit Sub
     m_evoff = True
     CtrlAggiorna()
@@ -285,7 +285,7 @@ Partial Public Class PortaPaloForm
     m_evoff = False
   End Sub
 
-  Private Sub c_cas_pal_gb_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_gb_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pal_gb.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -303,7 +303,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_pal_gs_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_gs_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pal_gs.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -318,7 +318,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_pal_gst_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_gst_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pal_gst.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -333,7 +333,7 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_cas_pal_gt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_cas_pal_gt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pal_gt.ValueChanged
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
     Try
@@ -348,34 +348,305 @@ Partial Public Class PortaPaloForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_menu_file_nuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  ''' <summary>
+  ''' Choosing a case row fills the panels of its loads, checks and factors.
+  ''' </summary>
+  Private Sub c_cas_ISGriSelectedIndexChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectedIndexChangedEventArgs) Handles c_cas.ISGriSelectedIndexChanged
+    If m_evoff Then Exit Sub
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_cas.ISGriTextChanging
+    If m_evoff Then Exit Sub
+    ' The row is the case itself; its only column is the name.
+    If e.ICol = 0 Then
+      Try
+        m_db.Modello.Dati.CasNome(e.IRig) = e.ValoreStringaNuovo
+      Catch ex As Exception
+        e.ConsentiModifica = False
+      End Try
+    End If
+  End Sub
+
+  Private Sub c_cas_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles c_cas.ISGriTextChanged
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_agg.Click
+    Try
+      m_db.Modello.Dati.CasAggiungi()
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Try
+    ' The new case is the one shown.
+    m_evoff = True
+    c_cas.GriNumRig = m_db.Modello.Dati.CasNumero
+    If c_cas.GriNumRig > 0 Then c_cas.GriAttivaRiga(c_cas.GriNumRig - 1)
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_eli.Click
+    ' With no case selected the last one is deleted.
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 OrElse ic >= m_db.Modello.Dati.CasNumero Then ic = m_db.Modello.Dati.CasNumero - 1
+    If ic < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasElimina(ic)
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_svu.Click
+    Try
+      m_db.Modello.Dati.CasSvuota()
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_pro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_pro.Click
+    CtrlWizardCasi()
+  End Sub
+
+  ''' <summary>
+  ''' Each check is one bit of the case's checks. The toolbar lists only the cases with a check,
+  ''' so every control is refilled.
+  ''' </summary>
+  Private Sub c_cas_sol_cappor_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_sol_cappor.CheckedChanged
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      If c_cas_sol_cappor.Checked Then
+        m_db.Modello.Dati.CasTipoVerifica(ic) = m_db.Modello.Dati.CasTipoVerifica(ic) Or ProGeo.ModPortaPal.ModTipoVerifica.CapPortMAX
+      Else
+        m_db.Modello.Dati.CasTipoVerifica(ic) = m_db.Modello.Dati.CasTipoVerifica(ic) And Not ProGeo.ModPortaPal.ModTipoVerifica.CapPortMAX
+      End If
+    Catch ex As Exception
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_sol_cedamm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_sol_cedamm.CheckedChanged
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      If c_cas_sol_cedamm.Checked Then
+        m_db.Modello.Dati.CasTipoVerifica(ic) = m_db.Modello.Dati.CasTipoVerifica(ic) Or ProGeo.ModPortaPal.ModTipoVerifica.CedAmmMax
+      Else
+        m_db.Modello.Dati.CasTipoVerifica(ic) = m_db.Modello.Dati.CasTipoVerifica(ic) And Not ProGeo.ModPortaPal.ModTipoVerifica.CedAmmMax
+      End If
+    Catch ex As Exception
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_sol_cedamm_val_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_cas_sol_cedamm_val.ISNumTextChanging
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      ' The edit is accepted only if the model takes the value.
+      m_db.Modello.Dati.CasSolCedimentoMax(ic) = e.ValoreNuovo
+      e.ConsentiModifica = True
+    Catch ex As Exception
+    End Try
+  End Sub
+
+  Private Sub c_cas_sol_cedamm_val_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_sol_cedamm_val.ISNumTextChanged
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_sol_pp_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_sol_pp.CheckedChanged
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasAggiungiPesoProprio(ic) = c_cas_sol_pp.Checked
+    Catch ex As Exception
+    End Try
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_sol_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_cas_sol.ISGriTextChanging
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    ' Columns: name and axial force of the load.
+    Try
+      Select Case e.ICol
+        Case 0 : m_db.Modello.Dati.CasSolNome(ic, e.IRig) = e.ValoreStringaNuovo
+        Case 1 : m_db.Modello.Dati.CasSolNor(ic, e.IRig) = e.ValoreNumeroNuovo
+      End Select
+    Catch ex As Exception
+      e.ConsentiModifica = False
+    End Try
+  End Sub
+
+  Private Sub c_cas_sol_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles c_cas_sol.ISGriTextChanged
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_sol_ISGriRegionPasted(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles c_cas_sol.ISGriRegionPasted
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_sol_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_cas_sol.ISGriPaste
+    If m_evoff Then Exit Sub
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    If g_dp.DemoAttiva Then
+      MessageBox.Show("Operazione non consentita in modalità DEMO", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+      Exit Sub
+    End If
+    m_db.Modello.Dati.ControllaOgniDatoInserito = False
+    Try
+      m_db.Modello.Dati.CasSolNumero(ic) = e.NumRig
+      For r As Integer = 0 To e.NumRig - 1
+        m_db.Modello.Dati.CasSolNome(ic, r) = e.Matrice(r, 0)
+        m_db.Modello.Dati.CasSolNor(ic, r) = Double.Parse(e.Matrice(r, 1))
+      Next
+    Finally
+      m_db.Modello.Dati.ControllaOgniDatoInserito = True
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(True)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_sol_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_sol_agg.Click
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasSolAggiungi(ic)
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_sol_eli_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_sol_eli.Click
+    Dim rigi, rigf As Integer
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    ' The first selected load is deleted, or the last one when none is selected.
+    If c_cas_sol.GriSelRighe(rigi, rigf) = 0 Then rigi = m_db.Modello.Dati.CasSolNumero(ic) - 1
+    If rigi >= 0 AndAlso rigi < m_db.Modello.Dati.CasSolNumero(ic) Then
+      Try
+        m_db.Modello.Dati.CasSolElimina(ic, rigi)
+      Catch ex As Exception
+        MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+      End Try
+      m_evoff = True
+      CtrlAggiorna()
+      DisAggiorna(False)
+      m_evoff = False
+    End If
+  End Sub
+
+  Private Sub c_cas_sol_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cas_sol_svu.Click
+    Dim ic As Integer = c_cas.GriSelRig
+    If ic < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasSolSvuota(ic)
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  ''' <summary>
+  ''' Turning the action factors on or off enables their fields.
+  ''' </summary>
+  Private Sub c_cas_azi_usa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_azi_usa.CheckedChanged
+    If m_evoff Then Exit Sub
+    If c_cas.GriSelRig < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasUsaFsAzi(c_cas.GriSelRig) = c_cas_azi_usa.Checked
+    Catch ex As Exception
+    End Try
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cas_azi_gg1fav_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_azi_gg1fav.ValueChanged
+    If m_evoff Then Exit Sub
+    If c_cas.GriSelRig < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasFsAziGammaG1Fav(c_cas.GriSelRig) = c_cas_azi_gg1fav.Value
+    Catch ex As Exception
+    End Try
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_cas_azi_gg1sfa_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cas_azi_gg1sfa.ValueChanged
+    If m_evoff Then Exit Sub
+    If c_cas.GriSelRig < 0 Then Exit Sub
+    Try
+      m_db.Modello.Dati.CasFsAziGammaG1Sfa(c_cas.GriSelRig) = c_cas_azi_gg1sfa.Value
+    Catch ex As Exception
+    End Try
+    DisAggiorna(False)
+  End Sub
+
+  Private Sub c_menu_file_nuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_nuovo.Click
     CtrlNuovoFile()
   End Sub
 
-  Private Sub c_menu_file_apri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_apri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_apri.Click
     CtrlApriFile()
   End Sub
 
-  Private Sub c_menu_file_salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_salva.Click
     CtrlSalvaFile()
   End Sub
 
-  Private Sub c_menu_file_salva_cn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_salva_cn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_salva_cn.Click
     CtrlSalvaFileConNome()
   End Sub
 
-  Private Sub c_menu_file_crearel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_crearel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_crearel.Click
     CtrlSalvaRelazione()
   End Sub
   Private Sub c_menu_file_saltut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_saltut.Click
     CtrlSalvaTutto()
   End Sub
 
-  Private Sub c_menu_file_stampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_stampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_stampa.Click
     CtrlStampa()
   End Sub
 
-  Private Sub c_menu_file_antestam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_antestam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_antestam.Click
     CtrlAnteprimaStampa()
   End Sub
 
@@ -386,36 +657,36 @@ Partial Public Class PortaPaloForm
     CtrlAggiornaDolmen()
   End Sub
 
-  Private Sub c_menu_file_esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_file_esci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_file_esci.Click
     Me.Close()
   End Sub
 
-  Private Sub c_menu_mod_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_menu_mod.DropDownOpening
     ' Paste is enabled only when the clipboard holds something AppuntiRecuperabili accepts.
     c_menu_mod_incollamod.Enabled = AppuntiRecuperabili()
   End Sub
 
-  Private Sub c_menu_mod_copiamod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_copiamod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_mod_copiamod.Click
     CtrlAppuntiCopia()
   End Sub
 
-  Private Sub c_menu_mod_incollamod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_incollamod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_mod_incollamod.Click
     CtrlAppuntiIncolla()
   End Sub
 
-  Private Sub c_menu_mod_cas_wiz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_cas_wiz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_mod_cas_wiz.Click
     CtrlWizardCasi()
   End Sub
 
-  Private Sub c_menu_mod_pal_lun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_pal_lun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_mod_pal_lun.Click
     CtrlWizardLunPal()
   End Sub
 
-  Private Sub c_menu_mod_pal_dia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_mod_pal_dia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_mod_pal_dia.Click
     CtrlWizardDiaPal()
   End Sub
 
-  Private Sub c_menu_imp_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_imp_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_menu_imp.DropDownOpening
     ' The undo entries are enabled only while at least one command is queued.
     If c_cmd_coda.Numero > 0 Then
       c_menu_imp_cmdannult.Enabled = True
@@ -426,7 +697,7 @@ Partial Public Class PortaPaloForm
     End If
   End Sub
 
-  Private Sub c_menu_imp_opzioni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_imp_opzioni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_imp_opzioni.Click
     CtrlOpzioni()
   End Sub
 
@@ -434,15 +705,15 @@ Partial Public Class PortaPaloForm
     CtrlOpzioniRelazione()
   End Sub
 
-  Private Sub c_menu_imp_cmdannult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_imp_cmdannult_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_imp_cmdannult.Click
     If c_cmd_coda.Numero > 0 Then c_cmd_coda.ChiudiOAnnulla(True)
   End Sub
 
-  Private Sub c_menu_imp_cmdanntut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_imp_cmdanntut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_imp_cmdanntut.Click
     If c_cmd_coda.Numero > 0 Then c_cmd_coda.AnnullaTutto(True)
   End Sub
 
-  Private Sub c_menu_info_manu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_info_manu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_info_manu.Click
     g_dp.ApriManualePDF("pg_pop_manuale.pdf")
   End Sub
 
@@ -451,7 +722,7 @@ Partial Public Class PortaPaloForm
     g_dp.ApriInformazioni(aggm, Me)
   End Sub
 
-  Private Sub c_menu_info_ifas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub c_menu_info_ifas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_menu_info_ifas.Click
     g_dp.ApriInvioEMailPerAssistenza(Me, c_salvafile, AddressOf SalvaFile)
   End Sub
 
@@ -485,12 +756,12 @@ Partial Public Class PortaPaloForm
   End Sub
 
 
-  Private Sub c_tool_inp_txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+  Private Sub c_tool_inp_txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles c_tool_inp_txt.KeyDown
     If m_evoff Then Exit Sub
     c_cmd_coda.DatiKeyDown(sender, e, c_tool_inp_txt.Text)
   End Sub
 
-  Private Sub c_tool_inp_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub c_tool_inp_txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles c_tool_inp_txt.KeyPress
     If m_evoff Then Exit Sub
     ' Character 27 is Escape; it closes or cancels the current command if one is queued.
     If Asc(e.KeyChar) = 27 Then
@@ -582,10 +853,10 @@ Partial Public Class PortaPaloForm
       r1 = New RectangleF(r.X + 1.2F * r.Height, r.Y, r.Width - 1.2F * r.Height, r.Height)
       Dim fs As Double = m_db.Modello.Risultati.VerCapPorFsMin(ic.Caso)
       Dim ced As Double = m_db.Modello.Risultati.VerCedimentoMax(ic.Caso)
-      ' The case number is shown 1-based. Settlement is shown as ten times the stored value, in
-      ' mm. Example: case index 2, minimum factor 1.874 and settlement 1.25 give "Caso 3", "1.87"
-      ' and "12.5 [mm]" separated by tabs.
-      Dim st As String = String.Format("Caso {0}{3}{1:N2}{3}{2:N1} [mm]", ic.Caso + 1, fs, ced * 10, vbTab)
+      ' The case number is shown 1-based. Settlement is stored in m and shown in mm. Example: case
+      ' index 2, minimum factor 1.874 and settlement 0.0125 give "Caso 3", "1.87" and
+      ' "12.5 [mm]" separated by tabs.
+      Dim st As String = String.Format("Caso {0}{3}{1:N2}{3}{2:N1} [mm]", ic.Caso + 1, fs, ced * 1000, vbTab)
 
       Dim sf As New StringFormat(StringFormatFlags.NoWrap)
       sf.Alignment = StringAlignment.Near
@@ -607,10 +878,77 @@ Partial Public Class PortaPaloForm
   ''' Menu items are rebuilt with events suppressed, so that setting their state does not fire their
   ''' handlers.
   ''' </summary>
-  Private Sub c_cmcad_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+  Private Sub c_cmcad_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles c_cmcad.Opening
     If m_evoff Then Exit Sub
     m_evoff = True
     CtrlAggiornaMenuCad()
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cmcad_ott_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_ott.Click
+    If m_evoff Then Exit Sub
+    c_cmd_coda.Avvia(New AppComandiStandard.CadOttimizza(c_cad))
+  End Sub
+
+  Private Sub c_cmcad_rid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_rid.Click
+    If m_evoff Then Exit Sub
+    m_evoff = True
+    Disegna(False)
+    m_evoff = False
+  End Sub
+
+  Private Sub c_cmcad_zoomin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomin.Click
+    If m_evoff Then Exit Sub
+    c_cmd_coda.Avvia(New AppComandiStandard.CadZoomIn(c_cad))
+  End Sub
+
+  Private Sub c_cmcad_zoomout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomout.Click
+    If m_evoff Then Exit Sub
+    c_cmd_coda.Avvia(New AppComandiStandard.CadZoomOut(c_cad))
+  End Sub
+
+  Private Sub c_cmcad_tra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_tra.Click
+    If m_evoff Then Exit Sub
+    c_cmd_coda.Avvia(New AppComandiStandard.CadPan(c_cad))
+  End Sub
+
+  ''' <summary>
+  ''' The grid switch, steps and origin of the menu all set the snap again.
+  ''' </summary>
+  Private Sub c_cmcad_gri_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_gri.CheckedChanged, c_cmcad_grix.TextChanged, c_cmcad_griy.TextChanged, c_cmcad_grix0.TextChanged, c_cmcad_griy0.TextChanged
+    If m_evoff Then Exit Sub
+    m_evoff = True
+    CtrlAttivaTrappolaDaMenu()
+    m_evoff = False
+  End Sub
+
+  ''' <summary>
+  ''' After a command the controls and the drawing show what it left.
+  ''' </summary>
+  Private Sub c_cmd_coda_IsCmdEseguito(ByVal sender As Object, ByVal e As AppCodaComandi.AppComandoEventArgs) Handles c_cmd_coda.IsCmdEseguito
+    If m_evoff Then Exit Sub
+    m_evoff = True
+    CtrlAggiorna()
+    DisAggiorna(False)
+    m_evoff = False
+  End Sub
+
+  ''' <summary>
+  ''' The prompt of the command shows in the toolbar while commands run.
+  ''' </summary>
+  Private Sub c_cmd_coda_IsCmdRichiesta(ByVal sender As Object, ByVal e As AppCodaComandi.AppRichiestaEventArgs) Handles c_cmd_coda.IsCmdRichiesta
+    If m_evoff Then Exit Sub
+    m_evoff = True
+    If e.Titolo = String.Empty AndAlso e.Testo = String.Empty Then
+      c_tool_inp_lab.Text = "Nessun comando attivo."
+      c_tool_inp_txt.Text = String.Empty
+    Else
+      c_tool_inp_lab.Text = e.Testo
+      c_tool_inp_txt.SelectAll()
+    End If
+    c_tool_inp_lab.Visible = c_cmd_coda.Numero > 0
+    c_tool_inp_txt.Visible = c_cmd_coda.Numero > 0
+    If c_cmd_coda.Numero > 0 Then c_tool_inp_txt.Focus()
     m_evoff = False
   End Sub
 
