@@ -23,4 +23,12 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
+    Friend Function DatiPortaPalo(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(JaldaTo.PortaPalo), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        JaldaTo.PortaPalo.g_dp = New EstDatiProgramma("", livello, "IS PortaPalo", "pg", "pop", "", "19",
+                                                      New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.PortaPalo}, "0001",
+                                                      genera, New String() {"JaldaTo", "JaldaTo_Relazione"}, Nothing, Nothing)
+        Return JaldaTo.PortaPalo.g_dp
+    End Function
+
 End Module

@@ -444,6 +444,11 @@ Namespace OmniaIS
         ''' that it sets is the user's choice, also when no cell was current before.
         ''' </summary>
         Private m_clic As Boolean
+        ''' <summary>
+        ''' True after GriAttivaNulla until a row is chosen: the current cell that the grid sets by
+        ''' itself when it is created is not a choice.
+        ''' </summary>
+        Private m_nulla As Boolean
         Private m_tutto As Boolean = True
         Private m_mostra As Boolean
 
@@ -470,7 +475,7 @@ Namespace OmniaIS
             ' The top left corner selects every cell.
             AddHandler Griglia.MouseDown, Sub(sender As Object, e As MouseEventArgs) If m_tutto AndAlso Griglia.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.TopLeftHeader Then Griglia.SelectAll()
             AddHandler Griglia.CellMouseDown, Sub() m_clic = True
-            AddHandler Griglia.CellMouseUp, Sub() m_clic = False
+            AddHandler Griglia.CellMouseUp, AddressOf Griglia_CellMouseUp
             AddHandler Griglia.CellClick, AddressOf Griglia_CellClick
             AddHandler Griglia.CellDoubleClick, AddressOf Griglia_CellDoubleClick
             AddHandler Griglia.ColumnDividerDoubleClick, AddressOf Griglia_ColumnDividerDoubleClick
@@ -630,7 +635,7 @@ Namespace OmniaIS
         ''' </summary>
         Public ReadOnly Property GriSelRig As Integer
             Get
-                Return If(Griglia.CurrentCell Is Nothing, -1, Griglia.CurrentCell.RowIndex)
+                Return If(m_nulla OrElse Griglia.CurrentCell Is Nothing, -1, Griglia.CurrentCell.RowIndex)
             End Get
         End Property
 
@@ -676,6 +681,7 @@ Namespace OmniaIS
         ''' </summary>
         Public Sub GriAttivaRiga(ByVal r As Integer)
             m_dacodice = True
+            m_nulla = False
             Griglia.ClearSelection()
             Griglia.CurrentCell = Griglia(0, r)
             m_riga = GriSelRig
@@ -687,6 +693,7 @@ Namespace OmniaIS
         ''' </summary>
         Public Sub GriAttivaNulla()
             m_dacodice = True
+            m_nulla = True
             Griglia.CurrentCell = Nothing
             Griglia.ClearSelection()
             m_riga = GriSelRig
@@ -717,6 +724,18 @@ Namespace OmniaIS
                 m_tutto = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' A click on the current cell when no row was chosen chooses its row.
+        ''' </summary>
+        Private Sub Griglia_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+            m_clic = False
+            If m_nulla AndAlso e.RowIndex >= 0 AndAlso Griglia.CurrentCell IsNot Nothing AndAlso Griglia.CurrentCell.RowIndex = e.RowIndex Then
+                m_nulla = False
+                m_riga = e.RowIndex
+                RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
+            End If
+        End Sub
 
         Private Sub Griglia_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso m_colonne(e.ColumnIndex).SingoloClickAttivo Then
@@ -896,6 +915,7 @@ Namespace OmniaIS
         End Function
 
         Private Sub Griglia_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If m_clic Then m_nulla = False
             Dim r As Integer = GriSelRig
             If r = m_riga Then Return
             Dim prima As Integer = m_riga

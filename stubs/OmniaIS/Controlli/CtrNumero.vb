@@ -150,6 +150,8 @@ Namespace OmniaIS
                 Return
             End If
             Dim e As New ISNumTextChangingEventArgs(m_grandezza.ABase(v, m_indice))
+            ' A box that no handler watches, as in a dialog, keeps the number typed.
+            If ISNumTextChangingEvent Is Nothing Then e.ConsentiModifica = True
             RaiseEvent ISNumTextChanging(Me, e)
             If e.ConsentiModifica Then m_valore = e.ValoreNuovo
             Mostra()

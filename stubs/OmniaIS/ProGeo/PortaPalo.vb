@@ -329,13 +329,13 @@ Namespace OmniaIS.ProGeo
                             r.Rb.Select(Function(x, k) New String() {(k + 1).ToString(), u.For(x), u.For(r.Rs(k)), u.For(x + r.Rs(k))}))
                 rel.Paragrafo(String.Format("Rb,k = {0} {4}, Rs,k = {1} {4}; Rc,d = {2} {4}, Rt,d = {3} {4}; peso del palo {5} {4}.",
                                             u.For(r.Rbk), u.For(r.Rsk), u.For(r.Rcd), u.For(r.Rtd), u.F, u.For(r.W)))
-                rel.Tabella({"Sollecitazione", "N [" & u.F & "]", "Ed [" & u.F & "]", "FS", "Cedimento [" & u.L & "]"},
-                            r.Carichi.Select(Function(x) New String() {x.Nome, u.For(x.N), u.For(x.Ed), Num(x.Fs), If(x.N >= 0, If(Double.IsInfinity(x.Cedimento), "∞", u.Lun(x.Cedimento)), "-")}))
+                rel.Tabella({"Sollecitazione", "N [" & u.F & "]", "Ed [" & u.F & "]", "FS", "Cedimento [mm]"},
+                            r.Carichi.Select(Function(x) New String() {x.Nome, u.For(x.N), u.For(x.Ed), Num(x.Fs), If(x.N >= 0, Num(x.Cedimento * 1000), "-")}))
                 If (c.Verifiche And ModTipoVerifica.CapPortMAX) <> 0 Then
                     rel.Paragrafo("Verifica di capacità portante " & If(r.CapOk, "superata", "NON superata") & ": FS minimo " & Num(r.FsMin) & ".")
                 End If
                 If (c.Verifiche And ModTipoVerifica.CedAmmMax) <> 0 Then
-                    rel.Paragrafo("Verifica del cedimento " & If(r.CedOk, "superata", "NON superata") & ": cedimento massimo " & If(Double.IsInfinity(r.CedimentoMax), "∞", u.Lun(r.CedimentoMax)) & " " & u.L & ", ammissibile " & u.Lun(c.CedimentoMax) & " " & u.L & ".")
+                    rel.Paragrafo("Verifica del cedimento " & If(r.CedOk, "superata", "NON superata") & ": cedimento massimo " & Num(r.CedimentoMax * 1000) & " mm, ammissibile " & Num(c.CedimentoMax * 1000) & " mm.")
                 End If
             Next
             Return rel
@@ -367,7 +367,6 @@ Namespace OmniaIS.ProGeo
             For Each s In d.Strati
                 Dim colore As Color = If(s.Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia, If(s.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
                 cad.Poligono({New G2dPunto(-lar, s.Z0), New G2dPunto(lar, s.Z0), New G2dPunto(lar, s.Z1), New G2dPunto(-lar, s.Z1)}, colore, Color.Gray)
-                cad.Testo(New G2dPunto(-lar, s.Z0), " " & s.Nome & " - " & s.Descrizione(), Color.Black, ContentAlignment.TopLeft)
             Next
             For Each f In d.Falde.Where(Function(x) x.Attiva)
                 Dim zw As Double = f.QuotaPiezometrica
@@ -380,6 +379,9 @@ Namespace OmniaIS.ProGeo
             Dim x0 As Double = m_dati.PalP0.x
             Dim zp As Double = d.QuotaPunta
             cad.Poligono({New G2dPunto(x0 - r, d.Z0), New G2dPunto(x0 + r, d.Z0), New G2dPunto(x0 + dx + r, zp), New G2dPunto(x0 + dx - r, zp)}, Color.Silver, Color.Black)
+            For Each s In d.Strati
+                cad.Testo(New G2dPunto(-lar, s.Z0), " " & s.Nome & " - " & s.Descrizione(), Color.Black, ContentAlignment.TopLeft)
+            Next
             ' The test profiles: a width of lar for the largest reading of each kind.
             Dim xs As Double = lar * 1.2
             For Each prove In {d.Spt, d.Cpt}

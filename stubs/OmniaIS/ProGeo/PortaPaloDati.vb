@@ -742,7 +742,7 @@ Namespace OmniaIS.ProGeo
                 c = m_casi(m_casi.Count - 1).Copia()
             Else
                 c = New Caso
-                c.Carichi.Add(New Carico With {.Nome = "Carico 1", .N = 500})
+                c.Carichi.Add(New Carico With {.Nome = "Carico 1", .N = 400})
             End If
             c.Nome = "Caso " & (m_casi.Count + 1)
             m_casi.Add(c)
@@ -767,10 +767,10 @@ Namespace OmniaIS.ProGeo
 
         ''' <summary>
         ''' Adds a generated case, with the loads of the first case there was (or one load of
-        ''' 500 kN), after removing the cases when elimina.
+        ''' 400 kN), after removing the cases when elimina.
         ''' </summary>
         Private Function NuovoCaso(ByVal nome As String, ByRef elimina As Boolean) As Caso
-            Dim carichi As List(Of Carico) = If(m_casi.Count > 0, m_casi(0).Copia().Carichi, New List(Of Carico) From {New Carico With {.Nome = "Carico 1", .N = 500}})
+            Dim carichi As List(Of Carico) = If(m_casi.Count > 0, m_casi(0).Copia().Carichi, New List(Of Carico) From {New Carico With {.Nome = "Carico 1", .N = 400}})
             If elimina Then m_casi.Clear()
             elimina = False
             Dim c As New Caso With {.Nome = nome, .Carichi = carichi}
