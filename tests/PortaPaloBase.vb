@@ -80,14 +80,14 @@ Public MustInherit Class PortaPaloBase
     End Sub
 
     ''' <summary>
-    ''' Clicks a button of the panels, after showing its tab as the user does.
+    ''' Clicks a button of the panels, after showing its tabs as the user does.
     ''' </summary>
     Protected Shared Sub Clic(b As Button)
         Dim p As Control = b.Parent
-        Do Until TypeOf p Is TabPage
+        Do Until p Is Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
             p = p.Parent
         Loop
-        CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
         b.PerformClick()
     End Sub
 

@@ -68,8 +68,10 @@ Partial Public Class PortaPaloForm
       m_db.Modello.Dati.CasUsaFsTer(c_cas.GriSelRig) = c_cas_ter_usa.Checked
     Catch ex As Exception
     End Try
+    m_evoff = True
     CtrlAggiorna()
     DisAggiorna()
+    m_evoff = False
   End Sub
 
 
@@ -130,8 +132,10 @@ Partial Public Class PortaPaloForm
       m_db.Modello.Dati.CasUsaFsPro(c_cas.GriSelRig) = c_cas_pro_usa.Checked
     Catch ex As Exception
     End Try
+    m_evoff = True
     CtrlAggiorna()
     DisAggiorna()
+    m_evoff = False
   End Sub
 
   ''' <summary>
@@ -269,8 +273,10 @@ Partial Public Class PortaPaloForm
       m_db.Modello.Dati.CasUsaFsPal(c_cas.GriSelRig) = c_cas_pal_usa.Checked
     Catch ex As Exception
     End Try
+    m_evoff = True
     CtrlAggiorna()
     DisAggiorna()
+    m_evoff = False
   End Sub
 
   ''' <summary>
