@@ -19,6 +19,7 @@ Public Class PortaPaloDatiTest
         Scrivi(f.c_pal_inc, "10")
         Dim d As ModPortaPalDati = Dati()
         Assert.Equal({-1.5, 20, 0.8, 10}, {d.PalP0.y, d.PalLunghezza, d.PalDiametro, d.PalInclinazione})
+        Assert.Equal("0.8", f.c_pal_dia.Casella.Text.Replace(",", "."))
         ' Refused values leave the model and the box as they were.
         Scrivi(f.c_pal_lun, "-3")
         Scrivi(f.c_pal_inc, "95")

@@ -45,11 +45,11 @@ Namespace OmniaIS
                 NumFisso
                 Automatico
                 Decimali
-                ' IS PortaPalo: Virgola is Automatico, MinEsatto is Decimali; Intero writes the
+                ' IS PortaPalo: Virgola is Automatico, MinEsatto is NumFisso; Intero writes the
                 ' whole number nearest to the value.
                 Virgola = Automatico
-                MinEsatto = Decimali
-                Intero
+                MinEsatto = NumFisso
+                Intero = 3
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
