@@ -464,13 +464,6 @@ Namespace OmniaIS.ProGeo
             Return Caso(ic).CedimentoMax
         End Function
 
-        ''' <summary>
-        ''' The design resistance in compression of the case.
-        ''' </summary>
-        Friend Function Rcd(ByVal ic As Integer) As Double
-            Return Caso(ic).Rcd
-        End Function
-
     End Class
 
     ''' <summary>
