@@ -52,6 +52,10 @@ Namespace OmniaIS
         Public Enum RelAllImmagine
             Automatico
             Left
+            ''' <summary>
+            ''' IS PortaPalo's name of the same alignment.
+            ''' </summary>
+            Centro = Automatico
         End Enum
     End Class
 

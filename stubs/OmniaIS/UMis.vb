@@ -30,6 +30,10 @@ Namespace OmniaIS
         Public Enum TipoDimensione
             Generico
             NonSpecificata = 0
+            ' IS PortaPalo: the value itself, a generic one or a pure number.
+            Adimensionale
+            Valore
+            Generica
         End Enum
 
         ''' <summary>
@@ -50,6 +54,11 @@ Namespace OmniaIS
                 Normale = Automatico
                 CifreSignificative = Automatico
                 Cifre = Decimali
+                ' IS PortaPalo: Virgola is Automatico, MinEsatto is NumFisso; Intero writes the
+                ' whole number nearest to the value.
+                Virgola = Automatico
+                MinEsatto = NumFisso
+                Intero = 3
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -79,6 +88,8 @@ Namespace OmniaIS
                         s = v.ToString("F" & Math.Max(0, Decimali), CultureInfo.CurrentCulture)
                     Case MetodoArrotondamento.Decimali
                         s = Math.Round(v, Math.Max(0, Decimali)).ToString("0." & New String("#"c, Math.Max(1, Decimali)), CultureInfo.CurrentCulture)
+                    Case MetodoArrotondamento.Intero
+                        s = Math.Round(v).ToString("0", CultureInfo.CurrentCulture)
                     Case Else
                         ' Decimals that keep the significant digits asked for, but none below
                         ' 10^OrdineBase.
@@ -108,7 +119,8 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
-        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("MPa", 1000), New Unita("daN/cm²", 10)}
+        ' IS PortaPalo: stresses in kN/m² (kPa), angles in degrees.
+        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("daN/cm²", 100), New Unita("MPa", 1000)}
         Friend Shared ReadOnly TabMomento As Unita() = {New Unita("kN·m", 1), New Unita("daN·m", 0.01)}
         Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
 
@@ -201,6 +213,7 @@ Namespace OmniaIS
             ModuloElasticoPressione
             GiacituraMomentoVolumico
             Momento
+            Pressione
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer

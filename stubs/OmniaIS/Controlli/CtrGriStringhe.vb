@@ -15,15 +15,18 @@ Namespace OmniaIS
         Inherits UserControl
 
         ''' <summary>
-        ''' Reale is a Numero, Testo a Stringa; an Elenco cell holds the index of one of the texts
-        ''' of its column's TipoDatoElenco, shows that text and takes it written by the user.
+        ''' Reale and Numerico are Numero, Testo is Stringa. A Personalizzato cell is drawn by the
+        ''' handlers of ISGriUserPaint and not typed; an Elenco cell holds the index of one of the
+        ''' texts of its column's TipoDatoElenco, shows that text and takes it written by the user.
         ''' </summary>
         Public Enum TabTipoDato
             Stringa
             Numero
             Elenco
+            Personalizzato
             Reale = Numero
             Testo = Stringa
+            Numerico = Numero
         End Enum
 
         ''' <summary>
@@ -118,7 +121,49 @@ Namespace OmniaIS
             End Property
 
             ''' <summary>
-            ''' The texts that an Elenco cell may hold.
+            ''' True keeps the user from typing in the column.
+            ''' </summary>
+            Public Property SolaLettura As Boolean
+                Get
+                    Return m_sola
+                End Get
+                Set(ByVal value As Boolean)
+                    m_sola = value
+                    m_griglia.AggiornaColonna(Me)
+                End Set
+            End Property
+
+            Private m_sola As Boolean
+
+            ''' <summary>
+            ''' True raises ISGriMouseClick when a cell of the column is clicked.
+            ''' </summary>
+            Public Property SingoloClickAttivo As Boolean
+
+            ''' <summary>
+            ''' True raises ISGriMouseDoubleClick when a cell of the column is double-clicked.
+            ''' </summary>
+            Public Property DoppioClickAttivo As Boolean
+
+            ''' <summary>
+            ''' The width the column takes again when the user double-clicks its right edge.
+            ''' </summary>
+            Public Property LarghezzaPredefinita As Integer
+
+            ''' <summary>
+            ''' The background of the column's cells.
+            ''' </summary>
+            Public Property ColSfondo As Color
+                Get
+                    Return Colonna.DefaultCellStyle.BackColor
+                End Get
+                Set(ByVal value As Color)
+                    Colonna.DefaultCellStyle.BackColor = value
+                End Set
+            End Property
+
+            ''' <summary>
+            ''' The texts an Elenco cell chooses among.
             ''' </summary>
             Public Property TipoDatoElenco As String()
                 Get
@@ -260,6 +305,66 @@ Namespace OmniaIS
             Inherits EventArgs
         End Class
 
+        ''' <summary>
+        ''' The cell clicked in a column with SingoloClickAttivo.
+        ''' </summary>
+        Public Class ISGriMouseClickEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer)
+                MyBase.New(icol, irig)
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' The cell double-clicked in a column with DoppioClickAttivo.
+        ''' </summary>
+        Public Class ISGriMouseDoubleClickEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer)
+                MyBase.New(icol, irig)
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' A Personalizzato cell to draw: its background is painted, the handler writes the text
+        ''' and then the mark of the current cell.
+        ''' </summary>
+        Public Class ISGriUserPaintEventArgs
+            Inherits ISGriIndexEventArgs
+
+            Private ReadOnly m_g As Graphics
+            Private ReadOnly m_r As Rectangle
+            Private ReadOnly m_font As Font
+            Private ReadOnly m_corrente As Boolean
+
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal g As Graphics, ByVal r As Rectangle, ByVal font As Font, ByVal corrente As Boolean)
+                MyBase.New(icol, irig)
+                m_g = g
+                m_r = r
+                m_font = font
+                m_corrente = corrente
+            End Sub
+
+            Public Sub DisegnaTesto(ByVal testo As String, ByVal pennello As Brush)
+                Dim r As New RectangleF(m_r.X + 2, m_r.Y, m_r.Width - 4, m_r.Height)
+                Using sf As New StringFormat(StringFormatFlags.NoWrap) With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.EllipsisCharacter}
+                    m_g.DrawString(testo, m_font, pennello, r, sf)
+                End Using
+            End Sub
+
+            ''' <summary>
+            ''' Marks the current cell with a dotted frame.
+            ''' </summary>
+            Public Sub DisegnaStato()
+                If Not m_corrente Then Return
+                Dim r As Rectangle = m_r
+                r.Inflate(-2, -2)
+                ControlPaint.DrawFocusRectangle(m_g, r)
+            End Sub
+        End Class
+
         Public Class ISGriSelectedIndexChangedEventArgs
             Inherits EventArgs
         End Class
@@ -312,6 +417,12 @@ Namespace OmniaIS
         ''' Raised when the user moves the current cell to another row.
         ''' </summary>
         Public Event ISGriSelectedIndexChanged(ByVal sender As Object, ByVal e As ISGriSelectedIndexChangedEventArgs)
+        Public Event ISGriMouseClick(ByVal sender As Object, ByVal e As ISGriMouseClickEventArgs)
+        Public Event ISGriMouseDoubleClick(ByVal sender As Object, ByVal e As ISGriMouseDoubleClickEventArgs)
+        ''' <summary>
+        ''' Raised to draw each cell of a Personalizzato column.
+        ''' </summary>
+        Public Event ISGriUserPaint(ByVal sender As Object, ByVal e As ISGriUserPaintEventArgs)
 
         Friend ReadOnly Griglia As New DataGridView
         Private ReadOnly m_colonne As New List(Of GriColonna)
@@ -336,6 +447,18 @@ Namespace OmniaIS
         ''' Mono still hands the shortcut's character to the grid, which would start an edit with it.
         ''' </summary>
         Private m_scorciatoia As Boolean
+        ''' <summary>
+        ''' True from the user's press of the mouse on a cell to the release: the current cell
+        ''' that it sets is the user's choice, also when no cell was current before.
+        ''' </summary>
+        Private m_clic As Boolean
+        ''' <summary>
+        ''' True after GriAttivaNulla until a row is chosen: the current cell that the grid sets by
+        ''' itself when it is created is not a choice.
+        ''' </summary>
+        Private m_nulla As Boolean
+        Private m_tutto As Boolean = True
+        Private m_mostra As Boolean
 
         Public Sub New()
             With Griglia
@@ -358,7 +481,14 @@ Namespace OmniaIS
             AddHandler Griglia.ColumnWidthChanged, Sub() Dimensiona()
             AddHandler Griglia.KeyUp, Sub(sender As Object, e As KeyEventArgs) If e.KeyCode <> Keys.ControlKey Then m_scorciatoia = False
             ' The top left corner selects every cell.
-            AddHandler Griglia.MouseDown, Sub(sender As Object, e As MouseEventArgs) If Griglia.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.TopLeftHeader Then Griglia.SelectAll()
+            AddHandler Griglia.MouseDown, Sub(sender As Object, e As MouseEventArgs) If m_tutto AndAlso Griglia.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.TopLeftHeader Then Griglia.SelectAll()
+            AddHandler Griglia.CellMouseDown, Sub() m_clic = True
+            AddHandler Griglia.CellMouseUp, AddressOf Griglia_CellMouseUp
+            AddHandler Griglia.CellClick, AddressOf Griglia_CellClick
+            AddHandler Griglia.CellDoubleClick, AddressOf Griglia_CellDoubleClick
+            AddHandler Griglia.ColumnDividerDoubleClick, AddressOf Griglia_ColumnDividerDoubleClick
+            AddHandler Griglia.Enter, Sub() Griglia.Invalidate()
+            AddHandler Griglia.Leave, Sub() Griglia.Invalidate()
             Controls.Add(Griglia)
             AdattaTitoli()
         End Sub
@@ -509,12 +639,21 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
-        ''' The index that an Elenco cell holds; 0 for a cell that holds none.
+        ''' The row of the current cell, -1 when there is none.
+        ''' </summary>
+        Public ReadOnly Property GriSelRig As Integer
+            Get
+                Return If(m_nulla OrElse Griglia.CurrentCell Is Nothing, -1, Griglia.CurrentCell.RowIndex)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The index that an Elenco cell holds, -1 when it holds none.
         ''' </summary>
         Public Property GriValoreIndice(ByVal r As Integer, ByVal c As Integer) As Integer
             Get
                 Dim v As Object = Griglia.Rows(r).Cells(c).Value
-                Return If(TypeOf v Is Integer, CInt(v), 0)
+                Return If(TypeOf v Is Integer, CInt(v), -1)
             End Get
             Set(ByVal value As Integer)
                 Griglia.Rows(r).Cells(c).Value = value
@@ -522,13 +661,109 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
-        ''' The row of the current cell, -1 when there is none.
+        ''' Any value the program keeps with a cell, such as what a Personalizzato cell shows.
         ''' </summary>
-        Public ReadOnly Property GriSelRig As Integer
+        Public Property GriValoreDatoUtente(ByVal r As Integer, ByVal c As Integer) As Object
             Get
-                Return If(Griglia.CurrentCell Is Nothing, -1, Griglia.CurrentCell.RowIndex)
+                Return Griglia.Rows(r).Cells(c).Tag
             End Get
+            Set(ByVal value As Object)
+                Griglia.Rows(r).Cells(c).Tag = value
+                Griglia.InvalidateCell(c, r)
+            End Set
         End Property
+
+        ''' <summary>
+        ''' The number of rows that hold selected cells, with the first and the last of them
+        ''' (-1 when none).
+        ''' </summary>
+        Public Function GriSelRighe(ByRef prima As Integer, ByRef ultima As Integer) As Integer
+            Dim righe As List(Of Integer) = Griglia.SelectedCells.Cast(Of DataGridViewCell)().Select(Function(x) x.RowIndex).Distinct().ToList()
+            prima = If(righe.Count > 0, righe.Min(), -1)
+            ultima = If(righe.Count > 0, righe.Max(), -1)
+            Return righe.Count
+        End Function
+
+        ''' <summary>
+        ''' Makes the first cell of row r the current one.
+        ''' </summary>
+        Public Sub GriAttivaRiga(ByVal r As Integer)
+            m_dacodice = True
+            m_nulla = False
+            Griglia.ClearSelection()
+            Griglia.CurrentCell = Griglia(0, r)
+            m_riga = GriSelRig
+            m_dacodice = False
+        End Sub
+
+        ''' <summary>
+        ''' Leaves no current cell and no selection.
+        ''' </summary>
+        Public Sub GriAttivaNulla()
+            m_dacodice = True
+            m_nulla = True
+            Griglia.CurrentCell = Nothing
+            Griglia.ClearSelection()
+            m_riga = GriSelRig
+            m_dacodice = False
+        End Sub
+
+        ''' <summary>
+        ''' True shows the selection also while the grid does not have the focus.
+        ''' </summary>
+        Public Property GriMostraSempreSelezione As Boolean
+            Get
+                Return m_mostra
+            End Get
+            Set(ByVal value As Boolean)
+                m_mostra = value
+                Griglia.Invalidate()
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' True lets a click on the top left corner select every cell.
+        ''' </summary>
+        Public Property GriSelezioneTuttoAttiva As Boolean
+            Get
+                Return m_tutto
+            End Get
+            Set(ByVal value As Boolean)
+                m_tutto = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' A click on the current cell when no row was chosen chooses its row.
+        ''' </summary>
+        Private Sub Griglia_CellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+            m_clic = False
+            If m_nulla AndAlso e.RowIndex >= 0 AndAlso Griglia.CurrentCell IsNot Nothing AndAlso Griglia.CurrentCell.RowIndex = e.RowIndex Then
+                m_nulla = False
+                m_riga = e.RowIndex
+                RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
+            End If
+        End Sub
+
+        Private Sub Griglia_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso m_colonne(e.ColumnIndex).SingoloClickAttivo Then
+                RaiseEvent ISGriMouseClick(Me, New ISGriMouseClickEventArgs(e.ColumnIndex, e.RowIndex))
+            End If
+        End Sub
+
+        Private Sub Griglia_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso m_colonne(e.ColumnIndex).DoppioClickAttivo Then
+                RaiseEvent ISGriMouseDoubleClick(Me, New ISGriMouseDoubleClickEventArgs(e.ColumnIndex, e.RowIndex))
+            End If
+        End Sub
+
+        Private Sub Griglia_ColumnDividerDoubleClick(ByVal sender As Object, ByVal e As DataGridViewColumnDividerDoubleClickEventArgs)
+            Dim c As GriColonna = m_colonne(e.ColumnIndex)
+            If c.LarghezzaPredefinita > 0 Then
+                c.Larghezza = c.LarghezzaPredefinita
+                e.Handled = True
+            End If
+        End Sub
 
         ''' <summary>
         ''' Writes a column's title, with its unit when the column has one unit for all its cells.
@@ -537,6 +772,7 @@ Namespace OmniaIS
             Dim u As String = c.NomeUnita
             c.Colonna.HeaderText = If(m_stessaunita AndAlso u <> "", c.Titolo & " [" & u & "]", c.Titolo)
             c.Colonna.DefaultCellStyle.Alignment = If(c.TipoDato = TabTipoDato.Numero, DataGridViewContentAlignment.MiddleRight, DataGridViewContentAlignment.MiddleLeft)
+            c.Colonna.ReadOnly = c.SolaLettura OrElse c.TipoDato = TabTipoDato.Personalizzato
             Griglia.InvalidateColumn(c.Colonna.Index)
             AdattaTitoli()
         End Sub
@@ -592,7 +828,10 @@ Namespace OmniaIS
         ''' </summary>
         Private Function Testo(ByVal c As Integer, ByVal valore As Object) As String
             Dim col As GriColonna = m_colonne(c)
-            If TypeOf valore Is Integer AndAlso col.TipoDato = TabTipoDato.Elenco Then Return If(CInt(valore) < col.TipoDatoElenco.Length, col.TipoDatoElenco(CInt(valore)), "")
+            If col.TipoDato = TabTipoDato.Elenco AndAlso TypeOf valore Is Integer Then
+                Dim i As Integer = CInt(valore)
+                Return If(i >= 0 AndAlso i < col.TipoDatoElenco.Length, col.TipoDatoElenco(i), "")
+            End If
             If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim s As String = col.TipoDatoOpzioniNumero.Formatta(col.TipoDatoGrandezza.DaBase(CDbl(valore), col.TipoDatoIndiceUnita))
             If Not m_stessaunita AndAlso col.NomeUnita <> "" Then s &= " " & col.NomeUnita
@@ -607,6 +846,13 @@ Namespace OmniaIS
         ''' Row titles are written on the right of their cell, clear of the mark of the current row.
         ''' </summary>
         Private Sub Griglia_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+            If e.ColumnIndex >= 0 AndAlso e.RowIndex >= 0 AndAlso m_colonne(e.ColumnIndex).TipoDato = TabTipoDato.Personalizzato Then
+                e.PaintBackground(e.ClipBounds, m_mostra OrElse Griglia.ContainsFocus)
+                Dim corrente As Boolean = Griglia.CurrentCell IsNot Nothing AndAlso Griglia.CurrentCell.RowIndex = e.RowIndex AndAlso Griglia.CurrentCell.ColumnIndex = e.ColumnIndex
+                RaiseEvent ISGriUserPaint(Me, New ISGriUserPaintEventArgs(e.ColumnIndex, e.RowIndex, e.Graphics, e.CellBounds, e.CellStyle.Font, corrente))
+                e.Handled = True
+                Return
+            End If
             If e.ColumnIndex <> -1 OrElse e.RowIndex < 0 Then Return
             e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
             Dim r As Rectangle = e.CellBounds
@@ -620,6 +866,11 @@ Namespace OmniaIS
             If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Return
             e.Value = Testo(e.ColumnIndex, e.Value)
             e.FormattingApplied = True
+            ' Without GriMostraSempreSelezione the selection shows only while the grid has the focus.
+            If Not m_mostra AndAlso Not Griglia.ContainsFocus Then
+                e.CellStyle.SelectionBackColor = e.CellStyle.BackColor
+                e.CellStyle.SelectionForeColor = e.CellStyle.ForeColor
+            End If
         End Sub
 
         ''' <summary>
@@ -670,13 +921,14 @@ Namespace OmniaIS
         End Function
 
         Private Sub Griglia_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If m_clic Then m_nulla = False
             Dim r As Integer = GriSelRig
             If r = m_riga Then Return
             Dim prima As Integer = m_riga
             m_riga = r
             ' The grid also drops and sets its current cell by itself while it is created and
             ' bound; only a move from a row to another one is the user's.
-            If Not m_dacodice AndAlso prima >= 0 AndAlso r >= 0 Then RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
+            If Not m_dacodice AndAlso (prima >= 0 OrElse m_clic) AndAlso r >= 0 Then RaiseEvent ISGriSelectedIndexChanged(Me, New ISGriSelectedIndexChangedEventArgs)
         End Sub
 
         ''' <summary>

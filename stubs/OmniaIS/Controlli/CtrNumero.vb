@@ -102,6 +102,21 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The tip shown when the mouse rests on the box.
+        ''' </summary>
+        Public Property NumToolTip As String
+            Get
+                Return If(m_tip Is Nothing, "", m_tip.GetToolTip(Casella))
+            End Get
+            Set(ByVal value As String)
+                If m_tip Is Nothing Then m_tip = New ToolTip
+                m_tip.SetToolTip(Casella, value)
+            End Set
+        End Property
+
+        Private m_tip As ToolTip
+
+        ''' <summary>
         ''' The value in base units. Setting it shows it and raises no event.
         ''' </summary>
         Public Property NumValore As Double
@@ -135,6 +150,8 @@ Namespace OmniaIS
                 Return
             End If
             Dim e As New ISNumTextChangingEventArgs(m_grandezza.ABase(v, m_indice))
+            ' A box that no handler watches, as in a dialog, keeps the number typed.
+            If ISNumTextChangingEvent Is Nothing Then e.ConsentiModifica = True
             RaiseEvent ISNumTextChanging(Me, e)
             If e.ConsentiModifica Then m_valore = e.ValoreNuovo
             Mostra()

@@ -88,6 +88,10 @@ Namespace OmniaIS
             ''' IS PaliSol: the same, the title in the bar.
             ''' </summary>
             NomeEValoreInBarra = Linea
+            ''' <summary>
+            ''' IS PortaPalo's name of the same drawing.
+            ''' </summary>
+            S = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
