@@ -51,6 +51,7 @@ Namespace OmniaIS
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
+            Centrato = 0
         End Enum
     End Class
 

@@ -21,10 +21,16 @@ Namespace OmniaIS
             p = 0
             Lunghezza = 1
             Densita = 2
+            Numero_Puro = 0
+            Peso_Volume = 2
+            Angolo = 3
+            Carico_Areale = 4
+            Accelerazione = 5
         End Enum
 
         Public Enum TipoDimensione
             Generico
+            Standard = 0
         End Enum
 
         ''' <summary>
@@ -41,6 +47,9 @@ Namespace OmniaIS
                 NumFisso
                 Automatico
                 Decimali
+                DecimaleFisso = NumFisso
+                CifreSignificative = Automatico
+                ArrotondaCifreDopoVirgola = Automatico
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -99,6 +108,10 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
+        Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
+        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("daN/cm²", 100)}
+        Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665)}
+        Friend Shared ReadOnly TabVelocita As Unita() = {New Unita("m/s", 1), New Unita("cm/s", 0.01)}
 
     End Class
 
@@ -129,6 +142,9 @@ Namespace OmniaIS
             Select Case d
                 Case UMis.Dimensione.Lunghezza : Return UMis.TabLunghezza
                 Case UMis.Dimensione.Densita : Return UMis.TabPesoDiVolume
+                Case UMis.Dimensione.Angolo : Return UMis.TabAngolo
+                Case UMis.Dimensione.Carico_Areale : Return UMis.TabPressione
+                Case UMis.Dimensione.Accelerazione : Return UMis.TabAccelerazione
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function
@@ -138,6 +154,8 @@ Namespace OmniaIS
         Public Shared ReadOnly Property Forza As New UMisGrandezza("Forza", UMis.TabForza, 1)
         Public Shared ReadOnly Property PesoDiVolume As New UMisGrandezza("Peso di volume", UMis.TabPesoDiVolume, 1)
         Public Shared ReadOnly Property InversoPressione As New UMisGrandezza("Inverso di pressione", UMis.TabInversoPressione, 1)
+        Public Shared ReadOnly Property AngoloPiano As New UMisGrandezza("Angolo piano", UMis.TabAngolo, 1)
+        Public Shared ReadOnly Property Velocita As New UMisGrandezza("Velocità", UMis.TabVelocita, 1)
 
         Public ReadOnly Property Nome As String
             Get
@@ -176,6 +194,9 @@ Namespace OmniaIS
             Lunghezza
             PesoDiVolume
             Forza
+            misLunghezza = Lunghezza
+            misPesoDiVolume = PesoDiVolume
+            misCaricoDiSuperficie = 3
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer

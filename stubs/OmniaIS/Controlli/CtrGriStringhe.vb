@@ -500,6 +500,17 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The number of rows with a selected cell, the first of them in i1 and the last in i2;
+        ''' 0, with i1 and i2 at -1, when no row is selected.
+        ''' </summary>
+        Public Function GriSelRighe(ByRef i1 As Integer, ByRef i2 As Integer) As Integer
+            Dim righe = Griglia.SelectedCells.Cast(Of DataGridViewCell)().Select(Function(c) c.RowIndex).Where(Function(r) r < GriNumRig).Distinct().ToList()
+            i1 = If(righe.Count = 0, -1, righe.Min())
+            i2 = If(righe.Count = 0, -1, righe.Max())
+            Return righe.Count
+        End Function
+
+        ''' <summary>
         ''' Writes a column's title, with its unit when the column has one unit for all its cells.
         ''' </summary>
         Friend Sub AggiornaColonna(ByVal c As GriColonna)
