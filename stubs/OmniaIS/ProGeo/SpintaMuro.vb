@@ -425,7 +425,8 @@ Namespace OmniaIS.ProGeo
                 Dim k As Double = r.Fattore(f.Tipo)
                 r.N += k * f.V
                 r.T += k * f.H
-                If f.V > 0 Then r.Ms += k * f.V * f.X Else r.Mr -= k * f.V * f.X
+                ' The vertical inertia changes the stabilizing weights, (1 - kv)·W.
+                If f.V > 0 OrElse f.Tipo = TipoForza.Sisma Then r.Ms += k * f.V * f.X Else r.Mr -= k * f.V * f.X
                 If f.H > 0 Then r.Mr += k * f.H * f.Y Else r.Ms -= k * f.H * f.Y
             Next
             r.Ms += r.EpEff * r.EpY
