@@ -1,0 +1,135 @@
+Imports System.IO
+Imports ISSpintaMuro
+Imports OmniaIS
+Imports OmniaIS.Est
+Imports OmniaIS.ProGeo
+
+''' <summary>
+''' IS SpintaMuro: start, command line and the File menu.
+''' </summary>
+Public Class SpintaMuroFileTest
+    Inherits SpintaMuroBase
+
+    ''' <summary>
+    ''' With no key the program runs in DEMO: φ of the soils can't be changed and it closes with
+    ''' no question.
+    ''' </summary>
+    <Fact>
+    Public Sub AvvioInDemo()
+        Dim titolo As String = Nothing
+        Dim fi, fif As Double
+        AvviaProgramma(Of SpintaMuroForm)(AddressOf SpintaMuro.Main,
+                                          Sub(w)
+                                              titolo = w.Text
+                                              Rispondi(Premi("OK"), Premi("OK"))
+                                              Scrivi(w.c_stra, 0, 4, "35")
+                                              Scrivi(w.c_tef_fi, "35")
+                                              fi = w.c_stra.GriValoreNumero(0, 4)
+                                              fif = w.c_tef_fi.NumValore
+                                          End Sub)
+        Assert.Equal("IS SpintaMuro - Nuovo file - DEMO", titolo)
+        Assert.Equal(30.0, fi)
+        Assert.Equal(30.0, fif)
+        Assert.True(SpintaMuro.g_dp.DemoAttiva)
+        Assert.Empty(Application.OpenForms.OfType(Of SpintaMuroForm)())
+    End Sub
+
+    <Fact>
+    Public Sub FileDaRigaDiComando()
+        Dim dp As EstDatiProgramma = DatiSpintaMuro()
+        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".spm"
+        Dim db As New DBSpintaMuro
+        db.Modello.Dati.MurAltezza = 6
+        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
+        dp.DatiCmd = "fileinp=" & nome
+        Dim titolo As String = Nothing
+        Dim altezza As Double
+        Try
+            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp))),
+                                              Sub(w)
+                                                  titolo = w.Text
+                                                  altezza = w.c_mur_alt.NumValore
+                                              End Sub, Premi("No"))
+        Finally
+            File.Delete(Path.Combine(dp.DirProgra, nome))
+        End Try
+        Assert.Equal("IS SpintaMuro - " & nome, titolo)
+        Assert.Equal(6.0, altezza)
+
+        dp.DatiCmd = "fileinp=manca.spm"
+        Rispondi(Premi("OK"))
+        Assert.True(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp)))
+        dp.DatiCmd = ""
+        Assert.False(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp)))
+    End Sub
+
+    ''' <summary>
+    ''' Save asks for a name the first time; each standard, saved, comes back on its own button
+    ''' after New and Open, with the combo boxes of the seismic data.
+    ''' </summary>
+    <Fact>
+    Public Sub SalvaNuovoApriESalvaConNome()
+        Apri()
+        Dim fn As String = NuovoFile("spm")
+        Scrivi(f.c_mur_alt, "5")
+        f.c_ni_zn.SelectedIndex = 3
+        f.c_ec8_ts.SelectedIndex = 1
+        Rispondi(ScegliFile(fn))
+        f.c_tool_salva.PerformClick()
+        Assert.True(File.Exists(fn))
+        For Each b In {f.c_mcalc3, f.c_mcalc2, f.c_mcalc1, f.c_mcalc0}
+            b.Checked = True
+            f.c_menu_file_salva.PerformClick()
+            Rispondi(Premi("No"))
+            f.c_menu_file_nuovo.PerformClick()
+            Assert.Equal(4.0, f.c_mur_alt.NumValore)
+            Assert.Equal("IS SpintaMuro - Nuovo file", f.Text)
+            Rispondi(Premi("No"), ScegliFile(fn))
+            f.c_menu_file_apri.PerformClick()
+            Assert.True(b.Checked, b.Name)
+            Assert.Equal(5.0, f.c_mur_alt.NumValore)
+            Assert.Equal(3, f.c_ni_zn.SelectedIndex)
+            Assert.Equal(1, f.c_ec8_ts.SelectedIndex)
+        Next
+        Assert.Equal(NorOpcm3431.ZonaSismica.Zona4, Dati().NormaItZona)
+        Dim fn2 As String = NuovoFile("spm")
+        Rispondi(ScegliFile(fn2))
+        f.c_menu_file_salva_cn.PerformClick()
+        Assert.Equal("IS SpintaMuro - " & Path.GetFileName(fn2), f.Text)
+        Assert.True(File.Exists(fn2))
+    End Sub
+
+    <Fact>
+    Public Sub CreaRelazioneScriveIlFile()
+        Apri()
+        Dim html As String = Relazione()
+        Assert.Contains("<h1>Calcolo delle spinte su un muro di sostegno</h1>", html)
+        Assert.Contains("DM LL.PP. 11 marzo 1988", html)
+        Assert.Contains("<td>Strato 1</td>", html)
+        Assert.Contains("<td>Ribaltamento</td>", html)
+        Assert.Contains("data:image/png;base64,", html)
+    End Sub
+
+    <Fact>
+    Public Sub StampaEAnteprimaArrivanoAlBrowserDiMono()
+        Apri()
+        Assert.Throws(Of NotImplementedException)(Sub() f.c_menu_file_stampa.PerformClick())
+        Assert.Same(f.c_tabcad_rel, f.c_tabcad.SelectedTab)
+        Assert.False(f.c_tab_ctr.Enabled)
+        Assert.Throws(Of NotImplementedException)(Sub() f.c_menu_file_antestam.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub EsciChiedeDiSalvareEAnnullaLasciaAperto()
+        Apri()
+        Rispondi(Premi("Cancel"))
+        f.c_menu_file_esci.PerformClick()
+        Assert.False(f.IsDisposed)
+        Dim fn As String = NuovoFile("spm")
+        Rispondi(Premi("Yes"), ScegliFile(fn))
+        f.c_menu_file_esci.PerformClick()
+        Assert.True(f.IsDisposed)
+        Assert.True(File.Exists(fn))
+    End Sub
+
+End Class
