@@ -1,5 +1,6 @@
 Imports System.Globalization
 Imports System.IO
+Imports System.Net
 Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports ISSpintaMuro
@@ -59,13 +60,13 @@ Public MustInherit Class SpintaMuroBase
     End Function
 
     ''' <summary>
-    ''' The report that "Crea relazione" writes.
+    ''' The text of the report that "Crea relazione" writes, with its tags.
     ''' </summary>
     Protected Function Relazione() As String
         Dim fn As String = NuovoFile("htm")
         Rispondi(ScegliFile(fn))
         f.c_menu_file_crearel.PerformClick()
-        Return File.ReadAllText(fn)
+        Return WebUtility.HtmlDecode(File.ReadAllText(fn))
     End Function
 
     ''' <summary>
