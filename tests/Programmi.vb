@@ -23,16 +23,11 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
-    ''' <summary>
-    ''' IS SpintaMuro names its categories after Application.ProductName, which in a test run is the
-    ''' name of the tests' assembly: the categories take that name, with the program's defaults.
-    ''' </summary>
     Friend Function DatiSpintaMuro(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
-        Dim nome As String = Application.ProductName
-        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISSpintaMuro.SpintaMuro), "GeneraParametriGlobaliDefault", c.Replace(nome, "ISSpintaMuro")), PrmParametri)
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISSpintaMuro.SpintaMuro), "GeneraParametriGlobaliDefault", c), PrmParametri)
         ISSpintaMuro.SpintaMuro.g_dp = New EstDatiProgramma("", livello, "IS SpintaMuro", "pg", "spm", "", "19",
                                                              New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.ProGeo}, "0001",
-                                                             genera, New String() {nome, nome & "_Relazione"}, Nothing, Nothing)
+                                                             genera, New String() {"ISSpintaMuro", "ISSpintaMuro_Relazione"}, Nothing, Nothing)
         Return ISSpintaMuro.SpintaMuro.g_dp
     End Function
 
