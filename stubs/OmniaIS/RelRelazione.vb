@@ -47,7 +47,7 @@ Namespace OmniaIS
     ''' </summary>
     Public Class RelStileImg
         ''' <summary>
-        ''' Automatico centres an image on the page.
+        ''' Automatico and Centrato, one value, centre an image on the page.
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico

@@ -11,8 +11,9 @@ Namespace OmniaIS
     Public Class UMis
 
         ''' <summary>
-        ''' The physical dimension of a value. Adimensionale, Niente, Numero and p are one
-        ''' dimension, a pure number; Densita is the unit weight (kN/m³).
+        ''' The physical dimension of a value. Adimensionale, Niente, Numero, Numero_Puro and p
+        ''' are one dimension, a pure number; Densita and Peso_Volume are the unit weight (kN/m³);
+        ''' Carico_Areale is a pressure (kPa).
         ''' </summary>
         Public Enum Dimensione
             Adimensionale = 0
@@ -41,7 +42,8 @@ Namespace OmniaIS
             ''' <summary>
             ''' NumFisso writes Decimali decimals, trailing zeros kept; Decimali writes at most
             ''' Decimali decimals, trailing zeros dropped; Automatico writes CifreSignificative
-            ''' significant digits but no digit below 10^OrdineBase.
+            ''' significant digits but no digit below 10^OrdineBase. DecimaleFisso is NumFisso;
+            ''' CifreSignificative and ArrotondaCifreDopoVirgola are Automatico.
             ''' </summary>
             Public Enum MetodoArrotondamento
                 NumFisso
