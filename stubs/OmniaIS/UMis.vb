@@ -42,15 +42,16 @@ Namespace OmniaIS
             ''' <summary>
             ''' NumFisso writes Decimali decimals, trailing zeros kept; Decimali writes at most
             ''' Decimali decimals, trailing zeros dropped; Automatico writes CifreSignificative
-            ''' significant digits but no digit below 10^OrdineBase. DecimaleFisso is NumFisso;
-            ''' CifreSignificative and ArrotondaCifreDopoVirgola are Automatico.
+            ''' significant digits but no digit below 10^OrdineBase; CifreSignificative writes
+            ''' CifreSignificative significant digits. DecimaleFisso is NumFisso and
+            ''' ArrotondaCifreDopoVirgola is Automatico.
             ''' </summary>
             Public Enum MetodoArrotondamento
                 NumFisso
                 Automatico
                 Decimali
+                CifreSignificative
                 DecimaleFisso = NumFisso
-                CifreSignificative = Automatico
                 ArrotondaCifreDopoVirgola = Automatico
             End Enum
 
@@ -81,6 +82,10 @@ Namespace OmniaIS
                         s = v.ToString("F" & Math.Max(0, Decimali), CultureInfo.CurrentCulture)
                     Case MetodoArrotondamento.Decimali
                         s = Math.Round(v, Math.Max(0, Decimali)).ToString("0." & New String("#"c, Math.Max(1, Decimali)), CultureInfo.CurrentCulture)
+                    Case MetodoArrotondamento.CifreSignificative
+                        Dim ordine As Integer = If(v = 0, 0, CInt(Math.Floor(Math.Log10(Math.Abs(v)))))
+                        Dim dec As Integer = Math.Max(0, CifreSignificative - 1 - ordine)
+                        s = Math.Round(v, Math.Min(dec, 15)).ToString("0." & New String("#"c, Math.Max(1, dec)), CultureInfo.CurrentCulture)
                     Case Else
                         ' Decimals that keep the significant digits asked for, but none below
                         ' 10^OrdineBase.

@@ -360,7 +360,8 @@ Namespace OmniaIS.ProGeo
                     Dim ps As Double = If(d.MurRuotaPiede, (1 - kv) * If(sotto, c.KeSommerso, c.KeSecco) * sv,
                                           c.K * sv + kh * If(sotto, d.StrGt(d.IndiceStrato(zz)) - gw, d.StrGd(d.IndiceStrato(zz))) * (zs + htot))
                     Dim pr As New Pressione With {.Quota = z, .SigmaV = sv, .U = PressioneAcqua(zz), .P = c.K * sv, .PSisma = ps, .PCarico = PressioneCarico(zz)}
-                    If r.Pressioni.Count > 0 AndAlso r.Pressioni.Last().Quota = z AndAlso r.Pressioni.Last().P = pr.P AndAlso r.Pressioni.Last().PSisma = pr.PSisma Then Continue For
+                    ' Where nothing changes across the boundary, one row is enough.
+                    If r.Pressioni.Count > 0 AndAlso r.Pressioni.Last().Quota = z AndAlso Math.Abs(r.Pressioni.Last().P - pr.P) < 0.001 AndAlso Math.Abs(r.Pressioni.Last().PSisma - pr.PSisma) < 0.001 Then Continue For
                     r.Pressioni.Add(pr)
                 Next
             Next
@@ -563,7 +564,7 @@ Namespace OmniaIS.ProGeo
         End Function
 
         Private Shared Function N2(ByVal v As Double) As String
-            Return v.ToString("0.00")
+            Return If(Double.IsInfinity(v), "∞", v.ToString("0.00"))
         End Function
 
         Private Shared Function Fs(ByVal v As Double) As String
