@@ -39,4 +39,12 @@ Friend Module Programmi
         Return JaldaTo.PortaPalo.g_dp
     End Function
 
+    Friend Function DatiSpintaMuro(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISSpintaMuro.SpintaMuro), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        ISSpintaMuro.SpintaMuro.g_dp = New EstDatiProgramma("", livello, "IS SpintaMuro", "pg", "spm", "", "19",
+                                                             New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.ProGeo}, "0001",
+                                                             genera, New String() {"ISSpintaMuro", "ISSpintaMuro_Relazione"}, Nothing, Nothing)
+        Return ISSpintaMuro.SpintaMuro.g_dp
+    End Function
+
 End Module

@@ -47,7 +47,8 @@ Namespace OmniaIS
     ''' </summary>
     Public Class RelStileImg
         ''' <summary>
-        ''' Automatico centres an image on the page, Left puts it on the left margin.
+        ''' Automatico, Centro and Centrato, one value, centre an image on the page; Left puts it on
+        ''' the left margin.
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
@@ -56,6 +57,7 @@ Namespace OmniaIS
             ''' IS PortaPalo's name of the same alignment.
             ''' </summary>
             Centro = Automatico
+            Centrato = Automatico
         End Enum
     End Class
 

@@ -11,8 +11,9 @@ Namespace OmniaIS
     Public Class UMis
 
         ''' <summary>
-        ''' The physical dimension of a value. Adimensionale, Niente, Numero and p are one
-        ''' dimension, a pure number; Densita is the unit weight (kN/m³).
+        ''' The physical dimension of a value. Adimensionale, Niente, Numero, Numero_Puro and p
+        ''' are one dimension, a pure number; Densita and Peso_Volume are the unit weight (kN/m³);
+        ''' Carico_Areale is a pressure (kPa).
         ''' </summary>
         Public Enum Dimensione
             Adimensionale = 0
@@ -21,9 +22,14 @@ Namespace OmniaIS
             p = 0
             Lunghezza = 1
             Densita = 2
+            Angolo = 3
+            Carico_Areale = 4
+            Accelerazione = 5
+            Numero_Puro = 0
+            Peso_Volume = 2
             ' IS PaliSol: a length in plan, a pressure and a change of a pressure with depth.
             LunghezzaXY = 1
-            Forza_Area = 3
+            Forza_Area = Carico_Areale
             VarArea_Z = 2
         End Enum
 
@@ -34,6 +40,7 @@ Namespace OmniaIS
             Adimensionale
             Valore
             Generica
+            Standard = 0
         End Enum
 
         ''' <summary>
@@ -44,21 +51,26 @@ Namespace OmniaIS
             ''' <summary>
             ''' NumFisso writes Decimali decimals, trailing zeros kept; Decimali writes at most
             ''' Decimali decimals, trailing zeros dropped; Automatico writes CifreSignificative
-            ''' significant digits but no digit below 10^OrdineBase.
+            ''' significant digits but no digit below 10^OrdineBase; CifreSignificative writes
+            ''' CifreSignificative significant digits. DecimaleFisso is NumFisso and
+            ''' ArrotondaCifreDopoVirgola is Automatico.
             ''' </summary>
             Public Enum MetodoArrotondamento
                 NumFisso
                 Automatico
                 Decimali
-                ' IS PaliSol: Normale and CifreSignificative write as Automatico, Cifre as Decimali.
+                Intero
+                CifreSignificative
+                ' IS PaliSol: Normale writes as Automatico, Cifre as Decimali.
                 Normale = Automatico
-                CifreSignificative = Automatico
                 Cifre = Decimali
                 ' IS PortaPalo: Virgola is Automatico, MinEsatto is NumFisso; Intero writes the
                 ' whole number nearest to the value.
                 Virgola = Automatico
                 MinEsatto = NumFisso
-                Intero = 3
+                ' IS SpintaMuro
+                DecimaleFisso = NumFisso
+                ArrotondaCifreDopoVirgola = Automatico
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -90,6 +102,10 @@ Namespace OmniaIS
                         s = Math.Round(v, Math.Max(0, Decimali)).ToString("0." & New String("#"c, Math.Max(1, Decimali)), CultureInfo.CurrentCulture)
                     Case MetodoArrotondamento.Intero
                         s = Math.Round(v).ToString("0", CultureInfo.CurrentCulture)
+                    Case MetodoArrotondamento.CifreSignificative
+                        Dim ordine As Integer = If(v = 0, 0, CInt(Math.Floor(Math.Log10(Math.Abs(v)))))
+                        Dim dec As Integer = Math.Max(0, CifreSignificative - 1 - ordine)
+                        s = Math.Round(v, Math.Min(dec, 15)).ToString("0." & New String("#"c, Math.Max(1, dec)), CultureInfo.CurrentCulture)
                     Case Else
                         ' Decimals that keep the significant digits asked for, but none below
                         ' 10^OrdineBase.
@@ -123,6 +139,8 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("daN/cm²", 100), New Unita("MPa", 1000)}
         Friend Shared ReadOnly TabMomento As Unita() = {New Unita("kN·m", 1), New Unita("daN·m", 0.01)}
         Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
+        Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665)}
+        Friend Shared ReadOnly TabVelocita As Unita() = {New Unita("m/s", 1), New Unita("cm/s", 0.01)}
 
     End Class
 
@@ -153,7 +171,9 @@ Namespace OmniaIS
             Select Case d
                 Case UMis.Dimensione.Lunghezza : Return UMis.TabLunghezza
                 Case UMis.Dimensione.Densita : Return UMis.TabPesoDiVolume
-                Case UMis.Dimensione.Forza_Area : Return UMis.TabPressione
+                Case UMis.Dimensione.Angolo : Return UMis.TabAngolo
+                Case UMis.Dimensione.Carico_Areale : Return UMis.TabPressione
+                Case UMis.Dimensione.Accelerazione : Return UMis.TabAccelerazione
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function
@@ -169,6 +189,7 @@ Namespace OmniaIS
         ''' A plane angle, kept in degrees.
         ''' </summary>
         Public Shared ReadOnly Property AngoloPiano As New UMisGrandezza("Angolo piano", UMis.TabAngolo, 1)
+        Public Shared ReadOnly Property Velocita As New UMisGrandezza("Velocità", UMis.TabVelocita, 1)
 
         Public ReadOnly Property Nome As String
             Get
@@ -214,6 +235,10 @@ Namespace OmniaIS
             GiacituraMomentoVolumico
             Momento
             Pressione
+            ' IS SpintaMuro
+            misLunghezza = Lunghezza
+            misPesoDiVolume = PesoDiVolume
+            misCaricoDiSuperficie = Pressione
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer
