@@ -201,7 +201,7 @@ Partial Public Class SuperFondForm
 #Region " Riempimento ed errori "
 
     'Aggiornamento
-    Friend Sub DisAggiorna(ByVal rv As Boolean)
+    Friend Sub DisAggiorna(Optional ByVal rv As Boolean = False)
 
         'Crea disegno o relazione
         If c_tabcad.SelectedTab Is c_tabcad_cad Then

@@ -118,7 +118,7 @@ Partial Public Class SuperFondForm
   End Sub
 
 
-  Private Sub c_fal_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fal_z0.ISNumTextChanging
+  Private Sub c_fal_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FalZ0Number.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FalZ0 = e.ValoreNuovo
@@ -128,11 +128,11 @@ Partial Public Class SuperFondForm
     End Try
 
   End Sub
-  Private Sub c_fal_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_z0.ISNumTextChanged
+  Private Sub c_fal_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FalZ0Number.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fal_gw_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fal_gw.ISNumTextChanging
+  Private Sub c_fal_gw_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FalGwNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FalGw = e.ValoreNuovo
@@ -141,7 +141,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fal_gw_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_gw.ISNumTextChanged
+  Private Sub c_fal_gw_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FalGwNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_fal_att_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FalAttCheckBox.CheckedChanged
@@ -156,7 +156,7 @@ Partial Public Class SuperFondForm
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_x0.ISNumTextChanging
+  Private Sub c_fon_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonX0Number.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonX0 = e.ValoreNuovo
@@ -165,11 +165,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_x0.ISNumTextChanged
+  Private Sub c_fon_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonX0Number.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_z0.ISNumTextChanging
+  Private Sub c_fon_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonZ0Number.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonZ0 = e.ValoreNuovo
@@ -178,11 +178,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_z0.ISNumTextChanged
+  Private Sub c_fon_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonZ0Number.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_i_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_i.ISNumTextChanging
+  Private Sub c_fon_i_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonINumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonInclinazione = e.ValoreNuovo
@@ -191,11 +191,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_i_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_i.ISNumTextChanged
+  Private Sub c_fon_i_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonINumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_bx_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_bx.ISNumTextChanging
+  Private Sub c_fon_bx_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonBxNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonBase = e.ValoreNuovo
@@ -204,11 +204,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_bx_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_bx.ISNumTextChanged
+  Private Sub c_fon_bx_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonBxNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_ly_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_ly.ISNumTextChanging
+  Private Sub c_fon_ly_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonLyNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonLunghezza = e.ValoreNuovo
@@ -217,11 +217,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_ly_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_ly.ISNumTextChanged
+  Private Sub c_fon_ly_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonLyNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_hz_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_hz.ISNumTextChanging
+  Private Sub c_fon_hz_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonHzNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonAltezza = e.ValoreNuovo
@@ -231,11 +231,11 @@ Partial Public Class SuperFondForm
     End Try
 
   End Sub
-  Private Sub c_fon_hz_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_hz.ISNumTextChanged
+  Private Sub c_fon_hz_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonHzNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_sa_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_sa.ISNumTextChanging
+  Private Sub c_fon_sa_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonSaNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonSottofondoAltezza = e.ValoreNuovo
@@ -244,11 +244,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_sa_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_sa.ISNumTextChanged
+  Private Sub c_fon_sa_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonSaNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_sf_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_sf.ISNumTextChanging
+  Private Sub c_fon_sf_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonSfNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonSottofondoFuoriuscita = e.ValoreNuovo
@@ -257,11 +257,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_sf_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_sf.ISNumTextChanged
+  Private Sub c_fon_sf_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonSfNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_g_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_g.ISNumTextChanging
+  Private Sub c_fon_g_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonGNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonGamma = e.ValoreNuovo
@@ -270,7 +270,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_g_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_g.ISNumTextChanged
+  Private Sub c_fon_g_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonGNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
 
@@ -362,7 +362,7 @@ Partial Public Class SuperFondForm
     DisAggiorna(True)
     m_evoff = False
   End Sub
-  Private Sub c_sol_agg_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_agg.Click
+  Private Sub c_sol_agg_Click(sender As System.Object, e As System.EventArgs) Handles SolAggButton.Click
     Try
       _database.Modello.Dati.SolAggiungi()
     Catch ex As Exception
@@ -376,7 +376,7 @@ Partial Public Class SuperFondForm
     DisAggiorna()
     m_evoff = False
   End Sub
-  Private Sub c_sol_eli_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_eli.Click
+  Private Sub c_sol_eli_Click(sender As System.Object, e As System.EventArgs) Handles SolEliButton.Click
     Dim irig As Integer = SolGrid.GriSelRig
     ' A selection outside 0 to SolNumero-1, such as -1 when no row is selected, falls back to the
     ' last row. For example, with 4 rows and selection -1, row 3 is deleted. With no rows, irig
@@ -395,7 +395,7 @@ Partial Public Class SuperFondForm
       m_evoff = False
     End If
   End Sub
-  Private Sub c_sol_svu_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_svu.Click
+  Private Sub c_sol_svu_Click(sender As System.Object, e As System.EventArgs) Handles SolutionSaveButton.Click
     ' With no rows there is nothing to clear, and the refresh is skipped.
     If _database.Modello.Dati.SolNumero > 0 Then
       Try
@@ -410,7 +410,7 @@ Partial Public Class SuperFondForm
       m_evoff = False
     End If
   End Sub
-  Private Sub c_sol_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_sol_x0.ISNumTextChanging
+  Private Sub c_sol_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles SolX0Number.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.SolX0 = e.ValoreNuovo
@@ -419,7 +419,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_sol_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_sol_x0.ISNumTextChanged
+  Private Sub c_sol_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles SolX0Number.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_sol_aab_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles SolAabCheckBox.CheckedChanged
@@ -495,7 +495,7 @@ Partial Public Class SuperFondForm
   Private Sub c_dm88_qlim_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_qlim.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_dm88_cht_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_dm88_cht.ISNumTextChanging
+  Private Sub c_dm88_cht_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Dm88ChtNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaDM88FsSlit = e.ValoreNuovo
@@ -504,10 +504,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_dm88_cht_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_cht.ISNumTextChanged
+  Private Sub c_dm88_cht_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Dm88ChtNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_dm88_kh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_dm88_kh.ISNumTextChanging
+  Private Sub c_dm88_kh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Dm88KhNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaDM88SismaKh = e.ValoreNuovo
@@ -516,7 +516,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_dm88_kh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_kh.ISNumTextChanged
+  Private Sub c_dm88_kh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Dm88KhNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_dm88_sugg_Click(sender As System.Object, e As System.EventArgs) Handles c_dm88_sugg.Click
@@ -543,7 +543,7 @@ Partial Public Class SuperFondForm
     m_evoff = False
   End Sub
 
-  Private Sub c_ec7_gaG_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gaG.ISNumTextChanging
+  Private Sub c_ec7_gaG_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GaGNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaAzG = e.ValoreNuovo
@@ -552,10 +552,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gaG_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gaG.ISNumTextChanged
+  Private Sub c_ec7_gaG_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GaGNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gfi_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gfi.ISNumTextChanging
+  Private Sub c_ec7_gfi_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GfiNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaFi = e.ValoreNuovo
@@ -564,10 +564,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gfi_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gfi.ISNumTextChanged
+  Private Sub c_ec7_gfi_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GfiNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gcoe_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gcoe.ISNumTextChanging
+  Private Sub c_ec7_gcoe_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GcoeNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaCoe = e.ValoreNuovo
@@ -576,10 +576,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gcoe_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gcoe.ISNumTextChanged
+  Private Sub c_ec7_gcoe_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GcoeNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gsu_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gsu.ISNumTextChanging
+  Private Sub c_ec7_gsu_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GsuNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaSu = e.ValoreNuovo
@@ -588,10 +588,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gsu_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gsu.ISNumTextChanged
+  Private Sub c_ec7_gsu_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GsuNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_grv_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_grv.ISNumTextChanging
+  Private Sub c_ec7_grv_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GrvNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRv = e.ValoreNuovo
@@ -600,10 +600,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_grv_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_grv.ISNumTextChanged
+  Private Sub c_ec7_grv_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GrvNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_grh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_grh.ISNumTextChanging
+  Private Sub c_ec7_grh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GrhNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRh = e.ValoreNuovo
@@ -612,10 +612,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_grh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_grh.ISNumTextChanged
+  Private Sub c_ec7_grh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GrhNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gre_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gre.ISNumTextChanging
+  Private Sub c_ec7_gre_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GreNumber.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRe = e.ValoreNuovo
@@ -624,7 +624,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gre_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gre.ISNumTextChanged
+  Private Sub c_ec7_gre_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GreNumber.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_ntc08_desc_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles c_ntc08_desc.KeyDown

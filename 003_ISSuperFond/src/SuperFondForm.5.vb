@@ -16,7 +16,7 @@ Partial Public Class SuperFondForm
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gaG1f_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gaG1f.ISNumTextChanging
+    Private Sub c_ntc08_gaG1f_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GaG1fNumericField.ISNumTextChanging
         ' While m_evoff is True, the new value is neither stored nor has ConsentiModifica set.
         If m_evoff Then Exit Sub
         Try
@@ -31,11 +31,11 @@ Partial Public Class SuperFondForm
     ''' This handler has no m_evoff guard, so DisAggiorna also runs while a refresh is writing into
     ''' this control.
     ''' </summary>
-    Private Sub c_ntc08_gaG1f_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gaG1f.ISNumTextChanged
+    Private Sub c_ntc08_gaG1f_ISNumTextChanged(sender As Object, e As EventArgs) Handles GaG1fNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gaG1s_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gaG1s.ISNumTextChanging
+    Private Sub c_ntc08_gaG1s_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GaG1sNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsAzG1s = e.ValoreNuovo
@@ -43,11 +43,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gaG1s_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_ntc08_gaG1s.ISNumTextChanged
+    Private Sub c_ntc08_gaG1s_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GaG1sNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gfi_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gfi.ISNumTextChanging
+    Private Sub c_ntc08_gfi_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GfiNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatFi = e.ValoreNuovo
@@ -55,11 +55,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gfi_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gfi.ISNumTextChanged
+    Private Sub c_ntc08_gfi_ISNumTextChanged(sender As Object, e As EventArgs) Handles GfiNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gcoe_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gcoe.ISNumTextChanging
+    Private Sub c_ntc08_gcoe_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GcoeNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatCoe = e.ValoreNuovo
@@ -67,11 +67,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gcoe_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gcoe.ISNumTextChanged
+    Private Sub c_ntc08_gcoe_ISNumTextChanged(sender As Object, e As EventArgs) Handles GcoeNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gsu_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gsu.ISNumTextChanging
+    Private Sub c_ntc08_gsu_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GsuNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatSu = e.ValoreNuovo
@@ -79,11 +79,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gsu_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gsu.ISNumTextChanged
+    Private Sub c_ntc08_gsu_ISNumTextChanged(sender As Object, e As EventArgs) Handles GsuNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_ggt_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_ggt.ISNumTextChanging
+    Private Sub c_ntc08_ggt_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GgtNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatGt = e.ValoreNuovo
@@ -91,11 +91,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_ggt_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_ggt.ISNumTextChanged
+    Private Sub c_ntc08_ggt_ISNumTextChanged(sender As Object, e As EventArgs) Handles GgtNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gRcp_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gRcp.ISNumTextChanging
+    Private Sub c_ntc08_gRcp_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GRcpNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsResCPo = e.ValoreNuovo
@@ -103,11 +103,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gRcp_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_ntc08_gRcp.ISNumTextChanged
+    Private Sub c_ntc08_gRcp_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRcpNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gRsc_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gRsc.ISNumTextChanging
+    Private Sub c_ntc08_gRsc_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GRscNumericField.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsResSco = e.ValoreNuovo
@@ -115,12 +115,12 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gRsc_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gRsc.ISNumTextChanged
+    Private Sub c_ntc08_gRsc_ISNumTextChanged(sender As Object, e As EventArgs) Handles GRscNumericField.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
     ' Parametro sismico Kh
-    Private Sub c_ntc08_kh_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_kh.ISNumTextChanging
+    Private Sub c_ntc08_kh_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles Ntc08KhNumber.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08SismaKh = e.ValoreNuovo
@@ -128,7 +128,7 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_kh_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_kh.ISNumTextChanged
+    Private Sub c_ntc08_kh_ISNumTextChanged(sender As Object, e As EventArgs) Handles Ntc08KhNumber.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
