@@ -289,6 +289,14 @@ Namespace OmniaIS
             Process.Start(fn)
         End Sub
 
+        ''' <summary>
+        ''' Opens the manual named after the program's prefix and extension, such as
+        ''' pg_sfd_manuale.pdf.
+        ''' </summary>
+        Public Sub ApriManualePDF()
+            ApriManualePDF(m_prefisso & "_" & m_estensione & "_manuale.pdf")
+        End Sub
+
         Public Sub ApriInformazioni(ByVal descrizione As String, ByVal owner As IWin32Window)
             Dim s As String = m_titolo & " - release " & m_release & ", versione " & m_versione & vbCrLf & vbCrLf & descrizione & vbCrLf & vbCrLf &
                 If(m_demo, "Versione DEMO: chiave di protezione non trovata.", "Versione completa.")

@@ -51,6 +51,10 @@ Namespace OmniaIS
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
+            ''' <summary>
+            ''' Puts an image at the left of the page.
+            ''' </summary>
+            Top_Left
         End Enum
     End Class
 
@@ -119,7 +123,7 @@ Namespace OmniaIS
                     png = Convert.ToBase64String(ms.ToArray())
                 End Using
             End Using
-            m_corpo.AppendFormat("<div class=""img""><img src=""data:image/png;base64,{0}"" alt=""{1}""/><div class=""did"">{1}</div></div>", png, WebUtility.HtmlEncode(didascalia)).AppendLine()
+            m_corpo.AppendFormat("<div class=""img" & If(m_ind.StiImgAllineamento = RelStileImg.RelAllImmagine.Top_Left, " sx", "") & """><img src=""data:image/png;base64,{0}"" alt=""{1}""/><div class=""did"">{1}</div></div>", png, WebUtility.HtmlEncode(didascalia)).AppendLine()
         End Sub
 
         ''' <summary>
@@ -134,7 +138,7 @@ Namespace OmniaIS
             s.AppendLine("<style>")
             s.AppendFormat("body, p, h1, h2, h3 {{ font-family: '{0}'; }} p {{ font-size: {1}pt; }}", m_ind.StiParNomeFont, m_ind.StiParAltezzaTesto).AppendLine()
             s.AppendFormat("table {{ border-collapse: collapse; font-family: '{0}'; font-size: {1}pt; }} th, td {{ border: 1px solid #888; padding: 2px 6px; text-align: right; }}", m_ind.StiTabNomeFont, m_ind.StiTabAltezzaTesto).AppendLine()
-            s.AppendFormat(inv, "div.img {{ text-align: center; }} img {{ max-width: {0}cm; max-height: {1}cm; }}", m_ind.MaxLarghezzaImmagini, m_ind.MaxAltezzaImmagini).AppendLine()
+            s.AppendFormat(inv, "div.img {{ text-align: center; }} div.sx {{ text-align: left; }} img {{ max-width: {0}cm; max-height: {1}cm; }}", m_ind.MaxLarghezzaImmagini, m_ind.MaxAltezzaImmagini).AppendLine()
             s.AppendFormat("div.did {{ font-family: '{0}'; font-size: {1}pt; }}", m_ind.StiImgNomeFont, m_ind.StiImgAltezzaTesto).AppendLine()
             s.AppendLine("</style></head><body>")
             s.Append(m_corpo)

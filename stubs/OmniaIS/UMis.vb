@@ -21,10 +21,16 @@ Namespace OmniaIS
             p = 0
             Lunghezza = 1
             Densita = 2
+            ' IS SuperFond: PesoSpecifico is Densita; value 13 is the acceleration (m/s²).
+            PesoSpecifico = 2
+            Pressione = 3
+            Angolo = 4
+            Accelerazione = 13
         End Enum
 
         Public Enum TipoDimensione
             Generico
+            Lineare = 0
         End Enum
 
         ''' <summary>
@@ -41,6 +47,11 @@ Namespace OmniaIS
                 NumFisso
                 Automatico
                 Decimali
+                ' IS SuperFond's names: Intorno rounds to Decimali decimals, the others keep
+                ' CifreSignificative significant digits.
+                Intorno = Decimali
+                CifreSignificative = Automatico
+                Significative = Automatico
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -99,6 +110,10 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
+        Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kN/m²", 1), New Unita("daN/cm²", 100)}
+        Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
+        Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665), New Unita("cm/s²", 0.01)}
+        Friend Shared ReadOnly TabCoppia As Unita() = {New Unita("kNm", 1), New Unita("daNm", 0.01)}
 
     End Class
 
@@ -129,6 +144,9 @@ Namespace OmniaIS
             Select Case d
                 Case UMis.Dimensione.Lunghezza : Return UMis.TabLunghezza
                 Case UMis.Dimensione.Densita : Return UMis.TabPesoDiVolume
+                Case UMis.Dimensione.Pressione : Return UMis.TabPressione
+                Case UMis.Dimensione.Angolo : Return UMis.TabAngolo
+                Case UMis.Dimensione.Accelerazione : Return UMis.TabAccelerazione
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function
@@ -138,6 +156,8 @@ Namespace OmniaIS
         Public Shared ReadOnly Property Forza As New UMisGrandezza("Forza", UMis.TabForza, 1)
         Public Shared ReadOnly Property PesoDiVolume As New UMisGrandezza("Peso di volume", UMis.TabPesoDiVolume, 1)
         Public Shared ReadOnly Property InversoPressione As New UMisGrandezza("Inverso di pressione", UMis.TabInversoPressione, 1)
+        Public Shared ReadOnly Property Pressione As New UMisGrandezza("Pressione", UMis.TabPressione, 1)
+        Public Shared ReadOnly Property Coppia As New UMisGrandezza("Coppia", UMis.TabCoppia, 1)
 
         Public ReadOnly Property Nome As String
             Get
@@ -176,6 +196,10 @@ Namespace OmniaIS
             Lunghezza
             PesoDiVolume
             Forza
+            ' IS SuperFond: Peso is PesoDiVolume; Tensione for stresses, Coppia for moments.
+            Peso = PesoDiVolume
+            Tensione = 3
+            Coppia = 4
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer

@@ -73,6 +73,8 @@ Namespace OmniaIS
         Private m_origine As New G2dPunto(0, 0)
         Private m_trappola As Boolean
         Private ReadOnly m_tipi As New HashSet(Of CadTipoTrappola) From {CadTipoTrappola.Griglia}
+        Private m_nodidistanza As Integer = CInt(PassoMinimoGrigliaPx)
+        Private m_trappoladistanza As Integer
 
         Private m_elastico As G2dPunto
         Private m_elasticofin As G2dPunto
@@ -191,6 +193,32 @@ Namespace OmniaIS
         Public Function CadTrappolaTipoAttivo(ByVal tipo As CadTipoTrappola) As Boolean
             Return m_tipi.Contains(tipo)
         End Function
+
+        ''' <summary>
+        ''' The grid's nodes are drawn only while they are at least this many pixels apart.
+        ''' </summary>
+        Public Property CadNodiDistanza As Integer
+            Get
+                Return m_nodidistanza
+            End Get
+            Set(ByVal value As Integer)
+                m_nodidistanza = value
+                Ridisegna()
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The snap takes a grid node only when the mouse is within this many pixels of it on
+        ''' both axes; 0 takes the nearest node wherever the mouse is.
+        ''' </summary>
+        Public Property CadTrappolaDistanza As Integer
+            Get
+                Return m_trappoladistanza
+            End Get
+            Set(ByVal value As Integer)
+                m_trappoladistanza = value
+            End Set
+        End Property
 
         Private ReadOnly Property GrigliaAttiva As Boolean
             Get
@@ -435,7 +463,11 @@ Namespace OmniaIS
 
         Private Function PuntoMouse(ByVal pt As Point) As G2dPunto
             Dim p As G2dPunto = DaSchermo(pt.X, pt.Y)
-            If GrigliaAttiva Then p = Aggancia(p)
+            If GrigliaAttiva Then
+                Dim n As G2dPunto = Aggancia(p)
+                Dim q As PointF = ASchermo(n)
+                If m_trappoladistanza = 0 OrElse (Math.Abs(q.X - pt.X) <= m_trappoladistanza AndAlso Math.Abs(q.Y - pt.Y) <= m_trappoladistanza) Then p = n
+            End If
             Return p
         End Function
 
@@ -500,7 +532,7 @@ Namespace OmniaIS
         ''' </summary>
         Private Sub DisegnaGriglia(ByVal g As Graphics, ByVal v As CadVista)
             If Not GrigliaAttiva Then Return
-            If m_passox * v.Scala < PassoMinimoGrigliaPx OrElse m_passoy * v.Scala < PassoMinimoGrigliaPx Then Return
+            If m_passox * v.Scala < m_nodidistanza OrElse m_passoy * v.Scala < m_nodidistanza Then Return
             Dim a As G2dPunto = v.DaSchermo(0, ClientSize.Height)
             Dim b As G2dPunto = v.DaSchermo(ClientSize.Width, 0)
             Using pen As New Pen(Color.FromArgb(40, ForeColor))

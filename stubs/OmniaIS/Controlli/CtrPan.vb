@@ -84,6 +84,10 @@ Namespace OmniaIS
             ''' The title, with a line under the bar.
             ''' </summary>
             Linea
+            ''' <summary>
+            ''' IS SuperFond's name of the same drawing, for a panel that folds.
+            ''' </summary>
+            Comprimibile = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
@@ -169,6 +173,20 @@ Namespace OmniaIS
             Next
             Height = If(m_chiusa, AltezzaTitolo, m_altezza)
             Invalidate()
+        End Sub
+
+        ''' <summary>
+        ''' Opens the panel when it is folded.
+        ''' </summary>
+        Public Sub PanApri()
+            If m_chiusa Then Commuta()
+        End Sub
+
+        ''' <summary>
+        ''' Folds the panel when it is open.
+        ''' </summary>
+        Public Sub PanChiudi()
+            If Not m_chiusa Then Commuta()
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
