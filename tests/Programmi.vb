@@ -23,4 +23,12 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
+    Friend Function DatiSuperFond(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISSuperFond.SuperFond), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        ISSuperFond.SuperFond.g_dp = New EstDatiProgramma("", livello, "IS SuperFond", "pg", "sfd", "", "19",
+                                                          New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.ProGeo}, "0001",
+                                                          genera, New String() {"IS_SuperFond", "IS_SuperFond_Relazione"}, Nothing, Nothing)
+        Return ISSuperFond.SuperFond.g_dp
+    End Function
+
 End Module

@@ -415,11 +415,11 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Private Sub RelazionePortanza(ByVal rel As RelRelazione, ByVal u As Unita, ByVal titolo As String, ByVal p As Portanza, ByVal ed As Double, ByVal d As DatiSuperFond)
             If p Is Nothing Then Return
-            rel.Paragrafo(titolo & ": c = " & u.Pre(p.C) & " " & u.P & ", φ = " & F(p.Fi * 180 / Math.PI) & "°, q = " & u.Pre(p.Q) & " " & u.P & ", γ = " & u.Pes(p.Gamma) & " " & u.G & ".")
+            rel.Paragrafo("Parametri in " & titolo.ToLower() & ": c = " & u.Pre(p.C) & " " & u.P & ", φ = " & F(p.Fi * 180 / Math.PI) & "°, q = " & u.Pre(p.Q) & " " & u.P & ", γ = " & u.Pes(p.Gamma) & " " & u.G & ".")
             Dim termini As String() = {"c", "q", "γ"}
             Dim fattori As Double()() = {p.N, p.S, p.D, p.I, p.B, p.G, p.Z}
             rel.Tabella({"Termine", "N", "s", "d", "i", "b", "g", "z"},
-                        Enumerable.Range(0, 3).Select(Function(j) {termini(j)}.Concat(fattori.Select(Function(x) x(j).ToString("0.0000"))).ToArray()))
+                        Enumerable.Range(0, If(p.Fi > 0, 3, 1)).Select(Function(j) {termini(j)}.Concat(fattori.Select(Function(x) x(j).ToString("0.0000"))).ToArray()))
             Dim testo As String = titolo & ": qlim = " & u.Pre(p.QLim) & " " & u.P & ", Qlim = " & u.[For](p.RLim) & " " & u.F
             Select Case d.Metodo
                 Case ModMetodo.SENZA
