@@ -63,6 +63,20 @@ Public MustInherit Class SuperFondBase
     End Sub
 
     ''' <summary>
+    ''' Raises a control's own input event, as the user's mouse or keyboard does.
+    ''' </summary>
+    Protected Shared Sub Evento(c As Object, nome As String, e As EventArgs)
+        c.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>
+    ''' The text of a message box, which Mono's box keeps in a field of its own.
+    ''' </summary>
+    Protected Shared Function TestoMessaggio(m As Form) As String
+        Return CStr(m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m))
+    End Function
+
+    ''' <summary>
     ''' A number written with the current culture's decimal separator.
     ''' </summary>
     Protected Shared Function T(v As Double) As String

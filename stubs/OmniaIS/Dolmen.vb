@@ -10,6 +10,12 @@
 ' skipped. The kinds of record, with their fields, are:
 '
 '   (each program that reads or writes a kind lists it here)
+'   travata      index, name: a beam (IS SuperFond reads it)
+'   travata_sol  beam's index, load case (slu or slu_geo), name, N, T, M (kN, kNm): the actions on
+'                the beam's foundation under that case (IS SuperFond reads them)
+'   travata_str  beam's index, name, top and bottom level (m), dry and saturated unit weight
+'                (kN/m³), c' (kPa), φ' (°), su (kPa): a layer of the soil under the beam (IS
+'                SuperFond reads them)
 
 Imports System.Globalization
 Imports System.IO
