@@ -258,9 +258,9 @@ Public Class DlgCoefNTC08
         Dim t1 As NorNTC14gen08.CategoriaTopografica = Me.NTC08CategoriaTopografica
         Dim t2 As NorNTC14gen08.CategoriaSottosuolo = Me.NTC08CategoriaSottosuolo
         Dim Foccc As Double = Me.NTC08SismaFo
-        ' The Kh routine gets ag in g. The control value is converted from cm/s², so about 245
-        ' cm/s² becomes about 0.25 g.
-        Dim Agccc As Double = Units.ConvertiAccelerazione(Me.NTC08SismaAg, Units.UnitaAccelerazione.cms2, Units.UnitaAccelerazione.g)
+        ' The Kh routine gets ag in g. The control value is converted from m/s², so about 2.45
+        ' m/s² becomes about 0.25 g.
+        Dim Agccc As Double = Units.ConvertiAccelerazione(Me.NTC08SismaAg, Units.UnitaAccelerazione.ms2, Units.UnitaAccelerazione.g)
 
         ' lo abilito solo se l'analisi sismica è attiva
         c_ntc08_sisfo.Enabled = Me.NTC08SismaAttivo
@@ -325,6 +325,7 @@ Public Class DlgCoefNTC08
             e.ConsentiModifica = False
         Else
             ' permetto la modifica
+            e.ConsentiModifica = True
         End If
     End Sub
     '===========================================================================
@@ -340,6 +341,7 @@ Public Class DlgCoefNTC08
             e.ConsentiModifica = False
         Else
             ' permetto la modifica
+            e.ConsentiModifica = True
         End If
     End Sub
     '===========================================================================
