@@ -233,7 +233,8 @@ Namespace OmniaIS.ProGeo
             Dim rap As Double = Math.Min(v.Bp, v.Lp) / Math.Max(v.Bp, v.Lp)
             Dim eta As Double = Math.Abs(d.FonInclinazione)
             Dim beta As Double = Math.Abs(d.TerInclinazione)
-            If d.TerFi > 0 OrElse d.TerCoe > 0 Then
+            ' The drained checks need a load left after the uplift.
+            If (d.TerFi > 0 OrElse d.TerCoe > 0) AndAlso v.V > 0 Then
                 Dim fi As Double = Math.Atan(Math.Tan(Rad(d.TerFi)) / c.Fi)
                 v.Drenato = Drenata(fi, d.TerCoe / c.Coe, d.TensioneEfficace(zp) / c.Gt, d.PesoEfficaceSottoPiano(v.Bp) / c.Gt, v.V, v.H, ap, Math.Min(v.Bp, v.Lp), rap, k, eta, beta, c.Kh, dp / bb)
                 v.Drenato.Rd = v.Drenato.RLim / c.Rv
@@ -392,6 +393,7 @@ Namespace OmniaIS.ProGeo
                     rel.Paragrafo("Verifica impossibile: " & If(v.VNd <= 0, "carico verticale nullo o di trazione.", "risultante fuori dalla base (B' <= 0)."))
                     Continue For
                 End If
+                If v.V <= 0 AndAlso (d.TerFi > 0 OrElse d.TerCoe > 0) Then rel.Paragrafo("Condizioni drenate: la sottospinta supera il carico verticale.")
                 RelazionePortanza(rel, u, "Condizioni drenate", v.Drenato, v.V, d)
                 RelazionePortanza(rel, u, "Condizioni non drenate", v.NonDrenato, v.VNd, d)
                 If v.Drenato IsNot Nothing Then RelazioneScorrimento(rel, u, "drenate", v.ScoDrenato, v.Ep, v.H, c, d)
@@ -415,7 +417,8 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Private Sub RelazionePortanza(ByVal rel As RelRelazione, ByVal u As Unita, ByVal titolo As String, ByVal p As Portanza, ByVal ed As Double, ByVal d As DatiSuperFond)
             If p Is Nothing Then Return
-            rel.Paragrafo("Parametri in " & titolo.ToLower() & ": c = " & u.Pre(p.C) & " " & u.P & ", φ = " & F(p.Fi * 180 / Math.PI) & "°, q = " & u.Pre(p.Q) & " " & u.P & ", γ = " & u.Pes(p.Gamma) & " " & u.G & ".")
+            rel.Paragrafo("Parametri in " & titolo.ToLower() & ": c = " & u.Pre(p.C) & " " & u.P & ", φ = " & F(p.Fi * 180 / Math.PI) & "°, q = " & u.Pre(p.Q) & " " & u.P &
+                          If(p.Fi > 0, ", γ = " & u.Pes(p.Gamma) & " " & u.G, "") & ".")
             Dim termini As String() = {"c", "q", "γ"}
             Dim fattori As Double()() = {p.N, p.S, p.D, p.I, p.B, p.G, p.Z}
             rel.Tabella({"Termine", "N", "s", "d", "i", "b", "g", "z"},
@@ -488,8 +491,9 @@ Namespace OmniaIS.ProGeo
                 If h > 0 Then cad.Poligono({New G2dPunto(x0 + bb / 2, zp), New G2dPunto(x0 + bb / 2 + h, zp), New G2dPunto(x0 + bb / 2, zp + h)}, Color.FromArgb(120, Color.Green), Color.Green)
             End If
             If d.SolNumero > 0 Then
-                Dim xs As Double = d.SolX0
-                Dim zs As Double = If(d.SolApplicaAllaBase, zp, zp + top)
+                Dim ps As G2dPunto = ruota(d.SolX0 - x0, If(d.SolApplicaAllaBase, 0, top))
+                Dim xs As Double = ps.x
+                Dim zs As Double = ps.y
                 Dim l As Double = Math.Max(bb / 2, 1)
                 cad.Linea(New G2dPunto(xs, zs + l), New G2dPunto(xs, zs), Color.Red)
                 cad.Poligono({New G2dPunto(xs - l / 10, zs + l / 5), New G2dPunto(xs + l / 10, zs + l / 5), New G2dPunto(xs, zs)}, Color.Red, Color.Red)
