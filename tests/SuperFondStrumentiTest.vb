@@ -74,7 +74,9 @@ Public Class SuperFondStrumentiTest
         Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
         Mouse(-2, -1)
         Assert.Equal("Secondo angolo della finestra:", f.c_tool_inp_lab.Text)
-        Mouse(2, -2)
+        ' The second corner is typed at the prompt.
+        f.c_tool_inp_txt.Text = "2;-2"
+        Evento(f.c_tool_inp_txt, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal("Nessun comando attivo.", f.c_tool_inp_lab.Text)
         Assert.False(f.c_tool_inp_lab.Available)
         ' The picks fall on whole pixels, so the corners come within a few pixels of the edges.
