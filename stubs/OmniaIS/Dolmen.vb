@@ -22,6 +22,12 @@
 '                                      (Ghiaia ... Torba) or class (R0 ... R6), top and bottom
 '                                      levels (m), dry and saturated unit weights (kN/m³), c', φ'
 '                                      (degrees), su, qu (kPa) (IS PortaPalo)
+'   travata      index, name: a beam (IS SuperFond reads it)
+'   travata_sol  beam's index, load case (slu or slu_geo), name, N, T, M (kN, kNm): the actions on
+'                the beam's foundation under that case (IS SuperFond reads them)
+'   travata_str  beam's index, name, top and bottom level (m), dry and saturated unit weight
+'                (kN/m³), c' (kPa), φ' (°), su (kPa): a layer of the soil under the beam (IS
+'                SuperFond reads them)
 '
 ' A reader takes the fields it knows and leaves any that follow them.
 

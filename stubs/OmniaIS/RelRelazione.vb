@@ -47,8 +47,8 @@ Namespace OmniaIS
     ''' </summary>
     Public Class RelStileImg
         ''' <summary>
-        ''' Automatico, Centro and Centrato, one value, centre an image on the page; Left puts it on
-        ''' the left margin.
+        ''' Automatico, Centro and Centrato, one value, centre an image on the page; Left and Top_Left
+        ''' put it on the left margin.
         ''' </summary>
         Public Enum RelAllImmagine
             Automatico
@@ -58,6 +58,7 @@ Namespace OmniaIS
             ''' </summary>
             Centro = Automatico
             Centrato = Automatico
+            Top_Left = Left
         End Enum
     End Class
 

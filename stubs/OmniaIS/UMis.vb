@@ -24,13 +24,16 @@ Namespace OmniaIS
             Densita = 2
             Angolo = 3
             Carico_Areale = 4
-            Accelerazione = 5
+            Accelerazione = 13
             Numero_Puro = 0
             Peso_Volume = 2
             ' IS PaliSol: a length in plan, a pressure and a change of a pressure with depth.
             LunghezzaXY = 1
             Forza_Area = Carico_Areale
             VarArea_Z = 2
+            ' IS SuperFond: PesoSpecifico is Densita; value 13 is the acceleration (m/s²).
+            PesoSpecifico = 2
+            Pressione = Carico_Areale
         End Enum
 
         Public Enum TipoDimensione
@@ -41,6 +44,7 @@ Namespace OmniaIS
             Valore
             Generica
             Standard = 0
+            Lineare = 0
         End Enum
 
         ''' <summary>
@@ -71,6 +75,10 @@ Namespace OmniaIS
                 ' IS SpintaMuro
                 DecimaleFisso = NumFisso
                 ArrotondaCifreDopoVirgola = Automatico
+                ' IS SuperFond: Intorno rounds to Decimali decimals, Significative keeps
+                ' CifreSignificative significant digits.
+                Intorno = Decimali
+                Significative = Automatico
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -139,7 +147,7 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabPressione As Unita() = {New Unita("kPa", 1), New Unita("daN/cm²", 100), New Unita("MPa", 1000)}
         Friend Shared ReadOnly TabMomento As Unita() = {New Unita("kN·m", 1), New Unita("daN·m", 0.01)}
         Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
-        Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665)}
+        Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665), New Unita("cm/s²", 0.01)}
         Friend Shared ReadOnly TabVelocita As Unita() = {New Unita("m/s", 1), New Unita("cm/s", 0.01)}
 
     End Class
@@ -239,6 +247,10 @@ Namespace OmniaIS
             misLunghezza = Lunghezza
             misPesoDiVolume = PesoDiVolume
             misCaricoDiSuperficie = Pressione
+            ' IS SuperFond: Peso is PesoDiVolume; Tensione for stresses, Coppia for moments.
+            Peso = PesoDiVolume
+            Tensione = Pressione
+            Coppia = Momento
         End Enum
 
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer

@@ -92,6 +92,10 @@ Namespace OmniaIS
             ''' IS PortaPalo's name of the same drawing.
             ''' </summary>
             S = Linea
+            ''' <summary>
+            ''' IS SuperFond's name of the same drawing, for a panel that folds.
+            ''' </summary>
+            Comprimibile = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
@@ -177,6 +181,20 @@ Namespace OmniaIS
             Next
             Height = If(m_chiusa, AltezzaTitolo, m_altezza)
             Invalidate()
+        End Sub
+
+        ''' <summary>
+        ''' Opens the panel when it is folded.
+        ''' </summary>
+        Public Sub PanApri()
+            If m_chiusa Then Commuta()
+        End Sub
+
+        ''' <summary>
+        ''' Folds the panel when it is open.
+        ''' </summary>
+        Public Sub PanChiudi()
+            If Not m_chiusa Then Commuta()
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
