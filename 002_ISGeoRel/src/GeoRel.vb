@@ -14,6 +14,24 @@ Module GeoRel
         NCS_DA_DXF As Integer = 2, _
         NCS_DA_MOUSE As Integer = 2
 
+    ' The categories of GeneraParametriGlobaliDefault (0 the model options, 1 the report), then
+    ' the index of each report parameter within its type, as GeneraParametriGlobaliDefaultRelazione
+    ' numbers them.
+    Public Const _
+        GEOREL_PARGLO_ENTE_RICHIEDENTE As Integer = 0, _
+        GEOREL_PARGLO_PARAMETRI_RELAZIONI As Integer = 1, _
+        GEOREL_PARLOC_INSERISCI_IMMAGINI As Integer = 0, _
+        GEOREL_PARLOC_PIXEL_IMMAGINI_REL As Integer = 0, _
+        GEOREL_PARLOC_PIXEL_IMMAGINI_WEB As Integer = 0, _
+        GEOREL_PARLOC_SI_ALTEZZA As Integer = 1, _
+        GEOREL_PARLOC_SP_ALTEZZA As Integer = 2, _
+        GEOREL_PARLOC_ST_ALTEZZA As Integer = 3, _
+        GEOREL_PARLOC_MAX_LARGHEZZA As Integer = 0, _
+        GEOREL_PARLOC_MAX_ALTEZZA As Integer = 1, _
+        GEOREL_PARLOC_SI_FONT As Integer = 0, _
+        GEOREL_PARLOC_SP_FONT As Integer = 1, _
+        GEOREL_PARLOC_ST_FONT As Integer = 2
+
     Friend g_dp As EstDatiProgramma
 
     <STAThread()> Public Sub Main()

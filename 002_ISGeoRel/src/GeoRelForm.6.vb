@@ -8,7 +8,7 @@ Partial Public Class GeoRelForm
 
 #Region "Eventi di FalAgg"
 #Region "Falde"
-    Private Sub c_fal_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_agg.Click
+    Private Sub c_fal_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackAddButton.Click
         Try
             m_db.Modello.Dati.FalAggiungi()
         Catch ex As Exception
@@ -22,7 +22,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_fal_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_eli.Click
+    Private Sub c_fal_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackDeleteButton.Click
         ' With no valid grid selection the last water table is removed. When there are no water
         ' tables the index ends at -1 and nothing happens.
         Dim indice As Int32 = c_fald.GriSelRig
@@ -42,7 +42,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_fal_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_svu.Click
+    Private Sub c_fal_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackSaveButton.Click
         Try
             m_db.Modello.Dati.FalSvuota()
         Catch ex As Exception
@@ -135,7 +135,7 @@ Partial Public Class GeoRelForm
         ' Checks on each stored value are off while the whole block is written and come back on
         ' afterwards.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
-        m_db.Modello.Dati.StrNumero = e.NumRig
+        m_db.Modello.Dati.FalNumero = e.NumRig
         For i As Int32 = 0 To e.NumRig - 1
             ' Double.Parse uses the current culture, so the decimal separator of the pasted text
             ' must match the system settings.
@@ -193,7 +193,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_sptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_agg.Click
+    Private Sub c_sptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListAddButton.Click
         Try
             m_db.Modello.Dati.SptAggiungi()
         Catch ex As Exception
@@ -213,7 +213,7 @@ Partial Public Class GeoRelForm
     ''' Same fallback as for water tables: with no valid selection the last test is deleted, and
     ''' with an empty list nothing is deleted.
     ''' </summary>
-    Private Sub c_sptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_eli.Click
+    Private Sub c_sptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListDeleteButton.Click
         Dim indice As Int32 = TemplateListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then
             indice = m_db.Modello.Dati.SptNumero - 1
@@ -231,7 +231,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_sptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_svu.Click
+    Private Sub c_sptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListSaveButton.Click
         Try
             m_db.Modello.Dati.SptSvuota()
         Catch ex As Exception
@@ -243,7 +243,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_sptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_imp.Click
+    Private Sub c_sptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListImportButton.Click
         Try
             ' A one-element array, because SptCopiaDatiCtl takes an array of tests.
             Dim cdp(0) As CtlProvaSpt
@@ -263,7 +263,7 @@ Partial Public Class GeoRelForm
         TemplateListComboBox.SelectedIndex = TemplateListComboBox.Items.Count - 1
     End Sub
 
-    Private Sub c_sptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_esp.Click
+    Private Sub c_sptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListExportButton.Click
         If TemplateListComboBox.SelectedIndex < 0 Then Exit Sub
         Try
             Dim spt() As CtlProvaSpt
@@ -365,7 +365,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_spt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_agg.Click
+    Private Sub c_spt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateAddButton.Click
         Dim indice As Int32 = TemplateListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         Try
@@ -379,7 +379,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_spt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_eli.Click
+    Private Sub c_spt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateDeleteButton.Click
         Dim ind As Int32 = TemplateListComboBox.SelectedIndex
         If ind < 0 OrElse ind >= m_db.Modello.Dati.SptNumero Then Exit Sub
         ' With no valid row selection the last reading of the selected test is removed. A test
@@ -401,7 +401,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_spt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_svu.Click
+    Private Sub c_spt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateSaveButton.Click
         Dim indice As Int32 = TemplateListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         ' A test with no readings is not cleared and the screen is not refreshed.
@@ -441,7 +441,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_cptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_agg.Click
+    Private Sub c_cptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListAddButton.Click
         Try
             m_db.Modello.Dati.CptAggiungi()
         Catch ex As Exception
@@ -454,7 +454,7 @@ Partial Public Class GeoRelForm
         ConfigListComboBox.SelectedIndex = ConfigListComboBox.Items.Count - 1
     End Sub
 
-    Private Sub c_cptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_eli.Click
+    Private Sub c_cptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListDeleteButton.Click
         Dim indice As Int32 = ConfigListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then
             indice = m_db.Modello.Dati.CptNumero - 1
@@ -472,7 +472,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_cptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_svu.Click
+    Private Sub c_cptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListSaveButton.Click
         Try
             m_db.Modello.Dati.CptSvuota()
         Catch ex As Exception
@@ -484,7 +484,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_cptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_imp.Click
+    Private Sub c_cptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListImportButton.Click
         Try
             ' A one-element array, because CptCopiaDatiCtl takes an array of tests.
             Dim cdp(0) As CtlProvaCpt
@@ -501,7 +501,7 @@ Partial Public Class GeoRelForm
         ConfigListComboBox.SelectedIndex = ConfigListComboBox.Items.Count - 1
     End Sub
 
-    Private Sub c_cptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_esp.Click
+    Private Sub c_cptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListExportButton.Click
         If ConfigListComboBox.SelectedIndex < 0 Then Exit Sub
         Try
             Dim cpt() As CtlProvaCpt
@@ -591,7 +591,7 @@ Partial Public Class GeoRelForm
     ''' <summary>
     ''' Readings are added only to the selected test. Nothing is done when no test is selected.
     ''' </summary>
-    Private Sub c_cpt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_agg.Click
+    Private Sub c_cpt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigAddButton.Click
         Dim indice As Int32 = ConfigListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then Exit Sub
         Try

@@ -6,7 +6,7 @@ Partial Class GeoRelForm
 
 #Region " c_cpt_grp"
 
-    Private Sub c_cpt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_eli.Click
+    Private Sub c_cpt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigDeleteButton.Click
         Dim nritem As Integer
         Dim nrgrezel As Integer
         Dim nrgri As Integer
@@ -39,7 +39,7 @@ Partial Class GeoRelForm
 
     End Sub
 
-    Private Sub c_cpt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_svu.Click
+    Private Sub c_cpt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigSaveButton.Click
         Dim nrgri As Integer
 
         nrgri = ConfigListComboBox.SelectedIndex
