@@ -58,6 +58,10 @@ Namespace OmniaIS
             ''' </summary>
             Centro = Automatico
             Centrato = Automatico
+            ''' <summary>
+            ''' IS GeoRel's name of Left.
+            ''' </summary>
+            RelAllFixTopLeft = Left
         End Enum
     End Class
 

@@ -71,6 +71,9 @@ Namespace OmniaIS
                 ' IS SpintaMuro
                 DecimaleFisso = NumFisso
                 ArrotondaCifreDopoVirgola = Automatico
+                ' IS GeoRel: Significativo is Automatico, NoArrotondamento CifreSignificative.
+                Significativo = Automatico
+                NoArrotondamento = CifreSignificative
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -131,7 +134,7 @@ Namespace OmniaIS
         End Structure
 
         Friend Shared ReadOnly TabNessuna As Unita() = {New Unita("", 1)}
-        Friend Shared ReadOnly TabLunghezza As Unita() = {New Unita("m", 1), New Unita("cm", 0.01)}
+        Friend Shared ReadOnly TabLunghezza As Unita() = {New Unita("m", 1), New Unita("cm", 0.01), New Unita("mm", 0.001)}
         Friend Shared ReadOnly TabForza As Unita() = {New Unita("kN", 1), New Unita("daN", 0.01)}
         Friend Shared ReadOnly TabPesoDiVolume As Unita() = {New Unita("kN/m³", 1), New Unita("daN/m³", 0.01)}
         Friend Shared ReadOnly TabInversoPressione As Unita() = {New Unita("m²/kN", 1), New Unita("cm²/daN", 0.01)}
@@ -235,6 +238,10 @@ Namespace OmniaIS
             GiacituraMomentoVolumico
             Momento
             Pressione
+            ' IS GeoRel: the diameters of grains, in mm
+            MetriMillimetri
+            PrdrVlm = PesoDiVolume
+            PressioneKPa = Pressione
             ' IS SpintaMuro
             misLunghezza = Lunghezza
             misPesoDiVolume = PesoDiVolume
@@ -244,10 +251,11 @@ Namespace OmniaIS
         Private ReadOnly m_indici([Enum].GetValues(GetType(Tipologia)).Length - 1) As Integer
 
         ''' <summary>
-        ''' Every kind in its first unit but the diameters of piles, in cm.
+        ''' Every kind in its first unit but the diameters of piles, in cm, and of grains, in mm.
         ''' </summary>
         Public Sub New()
             m_indici(Tipologia.LunghezzaPaliDiametro) = 1
+            m_indici(Tipologia.MetriMillimetri) = 2
         End Sub
 
         Public Function IndiceTipologia(ByVal t As Tipologia) As Integer

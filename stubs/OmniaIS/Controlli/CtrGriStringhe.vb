@@ -18,12 +18,17 @@ Namespace OmniaIS
         ''' Reale and Numerico are Numero, Testo is Stringa. A Personalizzato cell is drawn by the
         ''' handlers of ISGriUserPaint and not typed; an Elenco cell holds the index of one of the
         ''' texts of its column's TipoDatoElenco, shows that text and takes it written by the user.
+        ''' SceltaSigla is Personalizzato, SceltaBooleana is Elenco; a SceltaListaStrAmp cell holds a
+        ''' Boolean, shows "Si" or "No" and takes either written by the user.
         ''' </summary>
         Public Enum TabTipoDato
             Stringa
             Numero
             Elenco
             Personalizzato
+            SceltaListaStrAmp
+            SceltaSigla = Personalizzato
+            SceltaBooleana = Elenco
             Reale = Numero
             Testo = Stringa
             Numerico = Numero
@@ -233,13 +238,24 @@ Namespace OmniaIS
             Private ReadOnly m_stringa As String
             Private ReadOnly m_numero As Double
             Private ReadOnly m_elenco As Integer
+            Private ReadOnly m_booleano As Boolean
 
-            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal stringa As String, ByVal numero As Double, Optional ByVal elenco As Integer = -1)
+            Friend Sub New(ByVal icol As Integer, ByVal irig As Integer, ByVal stringa As String, ByVal numero As Double, Optional ByVal elenco As Integer = -1, Optional ByVal booleano As Boolean = False)
                 MyBase.New(icol, irig)
                 m_stringa = stringa
                 m_numero = numero
                 m_elenco = elenco
+                m_booleano = booleano
             End Sub
+
+            ''' <summary>
+            ''' In a SceltaListaStrAmp column, True for "Si"; False elsewhere.
+            ''' </summary>
+            Public ReadOnly Property ValoreBooleanoNuovo As Boolean
+                Get
+                    Return m_booleano
+                End Get
+            End Property
 
             ''' <summary>
             ''' The text as the user wrote it.
@@ -459,6 +475,7 @@ Namespace OmniaIS
         Private m_nulla As Boolean
         Private m_tutto As Boolean = True
         Private m_mostra As Boolean
+        Private Shared ReadOnly s_sino As String() = {"No", "Si"}
 
         Public Sub New()
             With Griglia
@@ -661,6 +678,19 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The value of a SceltaListaStrAmp cell; False for a cell that holds none.
+        ''' </summary>
+        Public Property GriValoreBooleano(ByVal r As Integer, ByVal c As Integer) As Boolean
+            Get
+                Dim v As Object = Griglia.Rows(r).Cells(c).Value
+                Return TypeOf v Is Boolean AndAlso CBool(v)
+            End Get
+            Set(ByVal value As Boolean)
+                Griglia.Rows(r).Cells(c).Value = value
+            End Set
+        End Property
+
+        ''' <summary>
         ''' Any value the program keeps with a cell, such as what a Personalizzato cell shows.
         ''' </summary>
         Public Property GriValoreDatoUtente(ByVal r As Integer, ByVal c As Integer) As Object
@@ -832,6 +862,7 @@ Namespace OmniaIS
                 Dim i As Integer = CInt(valore)
                 Return If(i >= 0 AndAlso i < col.TipoDatoElenco.Length, col.TipoDatoElenco(i), "")
             End If
+            If TypeOf valore Is Boolean Then Return s_sino(If(CBool(valore), 1, 0))
             If Not TypeOf valore Is Double Then Return Convert.ToString(valore, CultureInfo.CurrentCulture)
             Dim s As String = col.TipoDatoOpzioniNumero.Formatta(col.TipoDatoGrandezza.DaBase(CDbl(valore), col.TipoDatoIndiceUnita))
             If Not m_stessaunita AndAlso col.NomeUnita <> "" Then s &= " " & col.NomeUnita
@@ -911,12 +942,13 @@ Namespace OmniaIS
             Dim numero As Boolean = Double.TryParse(s, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, v)
             If col.TipoDato = TabTipoDato.Numero AndAlso Not numero Then Return False
             v = If(numero, col.TipoDatoGrandezza.ABase(v, col.TipoDatoIndiceUnita), 0.0)
-            Dim k As Integer = Array.FindIndex(col.TipoDatoElenco, Function(x) String.Equals(x, t.Trim(), StringComparison.CurrentCultureIgnoreCase))
-            If col.TipoDato = TabTipoDato.Elenco AndAlso k < 0 Then Return False
-            Dim e As New ISGriTextChangingEventArgs(c, r, t, v, If(col.TipoDato = TabTipoDato.Elenco, k, -1))
+            Dim sino As Boolean = col.TipoDato = TabTipoDato.SceltaListaStrAmp
+            Dim k As Integer = Array.FindIndex(If(sino, s_sino, col.TipoDatoElenco), Function(x) String.Equals(x, t.Trim(), StringComparison.CurrentCultureIgnoreCase))
+            If (col.TipoDato = TabTipoDato.Elenco OrElse sino) AndAlso k < 0 Then Return False
+            Dim e As New ISGriTextChangingEventArgs(c, r, t, v, If(col.TipoDato = TabTipoDato.Elenco, k, -1), sino AndAlso k = 1)
             RaiseEvent ISGriTextChanging(Me, e)
             If Not e.ConsentiModifica Then Return False
-            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), If(col.TipoDato = TabTipoDato.Elenco, CObj(k), t))
+            Griglia.Rows(r).Cells(c).Value = If(col.TipoDato = TabTipoDato.Numero, CObj(v), If(col.TipoDato = TabTipoDato.Elenco, CObj(k), If(sino, CObj(k = 1), t)))
             Return True
         End Function
 

@@ -92,6 +92,10 @@ Namespace OmniaIS
             ''' IS PortaPalo's name of the same drawing.
             ''' </summary>
             S = Linea
+            ''' <summary>
+            ''' IS GeoRel's name of the same drawing.
+            ''' </summary>
+            Riempimento = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
