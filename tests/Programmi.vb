@@ -23,6 +23,14 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
+    Friend Function DatiGeoRel(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISGeoRel.GeoRel), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        ISGeoRel.GeoRel.g_dp = New EstDatiProgramma("", livello, "IS GeoRel", "pg", "grl", "", "19",
+                                                    New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.IS_ProGeo}, "0001",
+                                                    genera, New String() {"IS_GeoRel", "IS_GeoRel_Relazione"}, Nothing, Nothing)
+        Return ISGeoRel.GeoRel.g_dp
+    End Function
+
     Friend Function DatiPaliSol(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
         Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISPaliSol.PaliSol), "GeneraParametriGlobaliDefault", c), PrmParametri)
         ISPaliSol.PaliSol.g_dp = New EstDatiProgramma("", livello, "IS PaliSol", "pg", "pso", "", "19",
