@@ -1,0 +1,203 @@
+Imports System.IO
+Imports ISGeoRel
+Imports OmniaIS
+Imports OmniaIS.ProGeo
+
+''' <summary>
+''' IS GeoRel: the Modifica, Strumenti and ? menus, the CAD view and its commands, the report tab.
+''' </summary>
+Public Class GeoRelStrumentiTest
+    Inherits GeoRelBase
+
+    ''' <summary>
+    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
+    ''' </summary>
+    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
+        Dim p As PointF = f.CadControl.ASchermo(New G2dPunto(x, y))
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
+        Evento(f.CadControl, "OnMouseMove", e)
+        If clic Then Evento(f.CadControl, "OnMouseClick", e)
+    End Sub
+
+    <Fact>
+    Public Sub CopiaEIncollaIlModello()
+        Apri()
+        Scrivi(f.c_stra, 0, 0, "Uno")
+        Clipboard.Clear()
+        f.c_menu_mod.ShowDropDown()
+        Assert.False(f.c_menu_mod_incollamod.Enabled)
+        f.c_menu_mod.HideDropDown()
+        f.c_menu_mod_copiamod.PerformClick()
+        Assert.NotNull(Clipboard.GetDataObject().GetData(GetType(Bitmap)))
+        Scrivi(f.c_stra, 0, 0, "Due")
+        f.c_menu_mod.ShowDropDown()
+        Assert.True(f.c_menu_mod_incollamod.Enabled)
+        f.c_menu_mod.HideDropDown()
+        f.c_tool_incolla.PerformClick()
+        Assert.Equal("Uno", Dati().StrNome(0))
+        Assert.Equal("Uno", f.c_stra.GriValoreStringa(0, 0))
+    End Sub
+
+    ''' <summary>
+    ''' With pa = 90 kPa, at -5 m (σ'v0 = 90 kPa) CN = 1: N = 20 with 6 m of rods gives
+    ''' N60 = (N1)60 = 19. The report options leave the images out.
+    ''' </summary>
+    <Fact>
+    Public Sub OpzioniEOpzioniRelazione()
+        Apri()
+        Clic(f.TemplateListAddButton)
+        Incolla(f.TemplateGrid, "-5" & vbTab & "20")
+        Rispondi(Sub(d)
+                     Dim dlg = CType(d, DlgParametri)
+                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "90"
+                     dlg.c_ok.PerformClick()
+                 End Sub)
+        f.c_menu_imp_opzioni.PerformClick()
+        Assert.Equal(90.0, GeoRel.g_dp.ParGlo(0).ParDouble(0))
+        Dim html As String = Relazione()
+        Assert.Contains("pa = 90 kPa", html)
+        Assert.Contains("<td>19.00</td><td>1.00</td><td>19.00</td>", html)
+        Assert.Contains("data:image/png", html)
+        Rispondi(Sub(d)
+                     Dim dlg = CType(d, DlgParametri)
+                     Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
+                     dlg.c_ok.PerformClick()
+                 End Sub)
+        f.c_menu_imp_opzrel.PerformClick()
+        Assert.False(GeoRel.g_dp.ParGlo(1).ParBoolean(0))
+        Assert.DoesNotContain("data:image/png", Relazione())
+    End Sub
+
+    <Fact>
+    Public Sub ManualeInformazioniEFilePerAssistenza()
+        Apri()
+        Dim titoli As New List(Of String)
+        Dim ok As Action(Of Form) = Sub(m)
+                                        titoli.Add(m.Text)
+                                        Premi("OK")(m)
+                                    End Sub
+        Rispondi(ok)
+        f.c_menu_info_manu.PerformClick()
+        Rispondi(ok)
+        f.c_tool_info.PerformClick()
+        Rispondi(ok)
+        f.c_menu_info_cont.PerformClick()
+        Dim fn As String = Path.Combine(Path.GetTempPath(), "pg_assistenza.grl")
+        File.Delete(fn)
+        Scrivi(f.c_stra, 0, 0, "Limo")
+        Rispondi(ok)
+        f.c_menu_info_ifas.PerformClick()
+        Assert.Equal({"IS GeoRel", "IS GeoRel", "Informazioni su IS GeoRel", "IS GeoRel"}, titoli)
+        Dim db As New DBCarTer
+        db.ApriFile(fn, GeoRel.g_dp)
+        Assert.Equal("Limo", db.Modello.Dati.StrNome(0))
+    End Sub
+
+    <Fact>
+    Public Sub ZoomPanPromptEInterruzioni()
+        Apri()
+        f.c_cmcad_ott.PerformClick()
+        Dim origine As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
+        f.c_cmcad_zoomin.PerformClick()
+        Assert.True(f.c_tool_inp_lab.Available)
+        Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
+        Mouse(0, -1)
+        ' The second corner typed in the prompt.
+        f.c_tool_inp_txt.Text = "2;-5"
+        Evento(f.c_tool_inp_txt.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.False(f.c_tool_inp_lab.Available)
+        ' The middle of the window is now the middle of the view.
+        Dim c As PointF = f.CadControl.ASchermo(New G2dPunto(1, -3))
+        Assert.InRange(c.X - f.CadControl.ClientSize.Width / 2, -3, 3)
+        Assert.InRange(c.Y - f.CadControl.ClientSize.Height / 2, -3, 3)
+        f.c_cmcad_tra.PerformClick()
+        f.c_menu_imp.ShowDropDown()
+        Assert.True(f.c_menu_imp_cmdannult.Enabled)
+        f.c_menu_imp.HideDropDown()
+        f.c_menu_imp_cmdannult.PerformClick()
+        Assert.Equal(0, f.c_cmd_coda.Numero)
+        f.c_cmcad_tra.PerformClick()
+        f.c_menu_imp_cmdanntut.PerformClick()
+        Assert.Equal(0, f.c_cmd_coda.Numero)
+        f.c_cmcad_zoomout.PerformClick()
+        Evento(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.Equal(0, f.c_cmd_coda.Numero)
+        f.c_cmcad_tra.PerformClick()
+        Evento(f.c_tool_inp_txt.TextBox, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+        Assert.Equal(0, f.c_cmd_coda.Numero)
+        f.c_cmcad_tra.PerformClick()
+        Mouse(0, 0)
+        Mouse(1, 0)
+        Assert.True(f.CadControl.ASchermo(New G2dPunto(0, 0)).X > f.CadControl.ASchermo(New G2dPunto(-1, 0)).X)
+        f.c_cmcad_ott.PerformClick()
+        Assert.Equal(origine, f.CadControl.ASchermo(New G2dPunto(0, 0)))
+        ' A change of window state fits the view again.
+        f.c_cmcad_zoomin.PerformClick()
+        Mouse(0, -1)
+        Mouse(1, -3)
+        Dim zoom As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
+        ' Xvfb has no window manager to maximise the window: the state it had is set, as when
+        ' the window was maximised, and the window is resized back to Normal.
+        GetType(GeoRelForm).GetField("m_wsold", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
+        Evento(f, "OnResize", EventArgs.Empty)
+        Dim dopo As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
+        f.CadControl.CadVistaOttimizza()
+        Assert.NotEqual(zoom, dopo)
+        Assert.Equal(f.CadControl.ASchermo(New G2dPunto(0, 0)), dopo)
+    End Sub
+
+    ''' <summary>
+    ''' The drawing shows the layer, the water, the test profiles and the values of the layer;
+    ''' Ridisegna draws it again from the model.
+    ''' </summary>
+    <Fact>
+    Public Sub DisegnoDelModello()
+        Apri()
+        Dim campo As Reflection.FieldInfo = GetType(CadTesto).GetField("m_testo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim testi = Function() f.CadControl.CadLivelli.Livello("Disegno").Entita.OfType(Of CadTesto)().Select(Function(t) CStr(campo.GetValue(t))).ToList()
+        Clic(f.TemplateListAddButton)
+        f.c_sptl_nome.Text = "S1"
+        Incolla(f.TemplateGrid, "-5" & vbTab & "20")
+        Assert.Contains("S1", testi())
+        Assert.Contains(testi(), Function(t) t.StartsWith("Dr = ") AndAlso t.Contains("φ' = "))
+        Dim n As Integer = f.CadControl.CadLivelli.Livello("Disegno").Entita.Count
+        Clic(f.FallbackAddButton)
+        Assert.True(f.CadControl.CadLivelli.Livello("Disegno").Entita.Count > n)
+        Dati().StrNome(0) = "Rinominato"
+        f.c_cmcad_rid.PerformClick()
+        Assert.Contains(" Rinominato - Sabbia", testi())
+    End Sub
+
+    <Fact>
+    Public Sub GrigliaDalMenuEdEsc()
+        Apri()
+        Evento(f.c_cmcad, "OnOpening", New System.ComponentModel.CancelEventArgs())
+        Assert.False(f.c_cmcad_gri.Checked)
+        f.c_cmcad_grix.Text = "2"
+        f.c_cmcad_griy.Text = "1"
+        f.c_cmcad_gri.Checked = True
+        Assert.True(f.CadControl.CadTrappolaAttiva)
+        Assert.Equal(2.0, f.CadControl.CadTrappolaGrigliaPassoX)
+        f.c_cmcad_griy0.Text = "0.5"
+        Assert.Equal(0.5, f.CadControl.CadTrappolaGrigliaOrigine.y)
+        Mouse(1.2, -3.3, False)
+        Assert.Equal(String.Format("{0:N2};{1:N2}", 2.0, -3.5), f.c_status_mouse.Text)
+        Evento(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.False(f.c_cmcad_gri.Checked)
+        Assert.False(f.CadControl.CadTrappolaAttiva)
+    End Sub
+
+    <Fact>
+    Public Sub SchedaRelazioneDisattivaIPannelli()
+        Apri()
+        f.c_tabcad.SelectedTab = f.c_tabcad_rel
+        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Assert.False(f.c_tabctr.Enabled)
+        Assert.False(f.c_menu_mod.Enabled)
+        Assert.True(f.c_web.AllowNavigation)
+        f.c_tabcad.SelectedTab = f.c_tabcad_cad
+        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Assert.True(f.c_tabctr.Enabled)
+    End Sub
+
+End Class
