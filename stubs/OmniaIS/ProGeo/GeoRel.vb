@@ -199,7 +199,7 @@ Namespace OmniaIS.ProGeo
                 rel.Titolo("Prova " & p.Prova.Nome, 3)
                 rel.Paragrafo(String.Format("Rapporto di energia {0}%, diametro del foro {1} mm, campionatore {2}, aste fuori terra {3} m.",
                                             p.Spt.Energia, p.Spt.DiametroForo, If(p.Spt.ConAstuccio, "con astuccio", "senza astuccio"), p.Spt.AsteFuoriTerra))
-                rel.Tabella({"Quota [" & u.L & "]", "N", "s'v0 [" & u.P & "]", "CE", "CR", "CS", "CB", "N60", "CN", "Ncorr"},
+                rel.Tabella({"Quota [" & u.L & "]", "N", "σ'v0 [" & u.P & "]", "CE", "CR", "CS", "CB", "N60", "CN", "Ncorr"},
                             Punti(p, False).Select(Function(x) New String() {u.Lun(x.Quota), x.N.ToString("0"), u.Pre(x.Sve), Num(x.Ce), Num(x.Cr), Num(x.Cs), Num(x.Cb), Num(x.N60), Num(x.Cn), Num(x.Ncorr)}))
             Next
             rel.Titolo("Prove CPT", 2)
@@ -207,7 +207,7 @@ Namespace OmniaIS.ProGeo
             For Each p In d.Cpt
                 rel.Titolo("Prova " & p.Prova.Nome, 3)
                 rel.Paragrafo("Punta " & If(p.Cpt.Elettrica, "elettrica, rapporto delle aree a = " & p.Cpt.RapportoAree, "meccanica") & ".")
-                rel.Tabella({"Quota [" & u.L & "]", "qc [" & u.P & "]", "sv0 [" & u.P & "]", "u0 [" & u.P & "]", "s'v0 [" & u.P & "]", "qt [" & u.P & "]", "qc1"},
+                rel.Tabella({"Quota [" & u.L & "]", "qc [" & u.P & "]", "σv0 [" & u.P & "]", "u0 [" & u.P & "]", "σ'v0 [" & u.P & "]", "qt [" & u.P & "]", "qc1"},
                             Punti(p, True).Select(Function(x) New String() {u.Lun(x.Quota), u.Pre(x.Qc), u.Pre(x.Sv), u.Pre(x.U), u.Pre(x.Sve), u.Pre(x.Qt), Num(x.Qc1)}))
             Next
 

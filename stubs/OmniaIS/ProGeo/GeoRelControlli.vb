@@ -17,22 +17,35 @@ Namespace OmniaIS
         Protected m_dacodice As Boolean
         Private m_y As Integer = 3
 
+        ''' <summary>
+        ''' The size the rows are laid out for; the boxes follow the width that the form gives.
+        ''' </summary>
+        Public Sub New()
+            Size = New Size(280, 160)
+        End Sub
+
         Protected Sub Cambiato()
             If Not m_dacodice Then RaiseEvent ISDatoCambiato(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>
-        ''' Adds a row: the label (none when Nothing) and, on its right, the box.
+        ''' Adds a row: the label and, on its right, the box; with no label, the box alone, a check
+        ''' box or a label as wide as its text, any other box as wide as the row.
         ''' </summary>
         Protected Sub Riga(ByVal testo As String, ByVal c As Control)
             If testo IsNot Nothing Then
                 Controls.Add(New Label With {.Text = testo, .Location = New Point(3, m_y + 3), .Size = New Size(170, 20)})
                 c.Location = New Point(176, m_y)
-                c.Width = 100
+                c.Width = Width - 179
                 c.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
             Else
                 c.Location = New Point(3, m_y)
-                c.AutoSize = True
+                If TypeOf c Is CheckBox OrElse TypeOf c Is Label Then
+                    c.AutoSize = True
+                Else
+                    c.Width = Width - 6
+                    c.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
+                End If
             End If
             Controls.Add(c)
             m_y += 26
@@ -135,7 +148,8 @@ Namespace OmniaIS
         Friend ReadOnly c_metodo As ComboBox = Elenco(GeoIntOpzStatistica.Descrizioni)
 
         Public Sub New()
-            Riga("Valore caratteristico", c_metodo)
+            Riga(Nothing, New Label With {.Text = "Valore caratteristico di ogni prova:"})
+            Riga(Nothing, c_metodo)
         End Sub
 
         Public Property StatOpzioni As GeoIntOpzStatistica
@@ -339,8 +353,8 @@ Namespace OmniaIS
         Friend ReadOnly c_nk As New CtrNumero With {.Dock = DockStyle.Bottom}
 
         Public Sub New()
-            Controls.Add(c_nk)
             Controls.Add(New Label With {.Text = "Fattore di cono Nk", .Dock = DockStyle.Bottom, .Height = 18})
+            Controls.Add(c_nk)
             AddHandler c_nk.ISNumTextChanged, Sub() If IntDati IsNot Nothing Then IntDati.Nk = c_nk.NumValore
         End Sub
 
