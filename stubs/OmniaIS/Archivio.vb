@@ -7,7 +7,7 @@ Namespace OmniaIS
 
     ''' <summary>
     ''' A layer of a stratigraphy kept in the local archive; each program copies the values it has.
-    ''' Levels in cm, unit weights in kN/m³, stresses in kN/m², angles in degrees.
+    ''' Levels and D50 in m, unit weights in kN/m³, stresses in kN/m², angles in degrees.
     ''' </summary>
     <Serializable>
     Public Class CtlStrato

@@ -393,8 +393,8 @@ Namespace OmniaIS
 
     ''' <summary>
     ''' The corrections of the blow counts, each on or off: energy CE = ER/60, rod length CR,
-    ''' sampler CS and borehole CB (Skempton 1986) give N60; the overburden
-    ''' CN = √(pa/σ'v0) ≤ 1.7 (Liao and Whitman 1986) gives (N1)60.
+    ''' sampler CS and borehole CB (Skempton 1986, as Youd et al. 2001 tabulate them) give N60;
+    ''' the overburden CN = √(pa/σ'v0) ≤ 1.7 (Liao and Whitman 1986) gives (N1)60.
     ''' </summary>
     <Serializable>
     Public Class GeoIntOpzSpt
