@@ -59,6 +59,10 @@ Namespace OmniaIS
             Centro = Automatico
             Centrato = Automatico
             Top_Left = Left
+            ''' <summary>
+            ''' IS GeoRel's name of Left.
+            ''' </summary>
+            RelAllFixTopLeft = Left
         End Enum
     End Class
 

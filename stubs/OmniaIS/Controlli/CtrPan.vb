@@ -96,6 +96,10 @@ Namespace OmniaIS
             ''' IS SuperFond's name of the same drawing, for a panel that folds.
             ''' </summary>
             Comprimibile = Linea
+            ''' <summary>
+            ''' IS GeoRel's name of the same drawing.
+            ''' </summary>
+            Riempimento = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
