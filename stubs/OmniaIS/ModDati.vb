@@ -12,7 +12,7 @@ Namespace OmniaIS
 
         Private m_controlla As Boolean = True
 
-        Public Property ControllaOgniDatoInserito As Boolean
+        Public Overridable Property ControllaOgniDatoInserito As Boolean
             Get
                 Return m_controlla
             End Get

@@ -3,6 +3,7 @@
 Imports System.IO
 Imports System.Runtime.Serialization
 Imports System.Xml
+Imports System.Xml.Linq
 
 Namespace OmniaIS
 
@@ -68,6 +69,41 @@ Namespace OmniaIS
     End Class
 
     ''' <summary>
+    ''' The file of a program: its model, saved as XML under a header that names the program.
+    ''' </summary>
+    Public MustInherit Class DBModello(Of T As {ModModello, New})
+
+        Public Property Modello As New T
+
+        Public Overridable Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            FileXml(dp).Save(fn)
+        End Sub
+
+        ''' <summary>
+        ''' Reads a file written by SalvaFile, which becomes the program's current file.
+        ''' </summary>
+        Public Overridable Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            LeggiXml(fn, dp)
+            dp.NomeFile = fn
+        End Sub
+
+        Protected Function FileXml(ByVal dp As EstDatiProgramma) As XElement
+            Return New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
+        End Function
+
+        ''' <summary>
+        ''' Reads the model of the file fn into Modello and gives the file's element.
+        ''' </summary>
+        Protected Function LeggiXml(ByVal fn As String, ByVal dp As EstDatiProgramma) As XElement
+            Dim x As XElement = XElement.Load(fn)
+            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
+            Modello = CType(ModModello.DaXml(GetType(T), x.Elements().First().ToString()), T)
+            Return x
+        End Function
+
+    End Class
+
+    ''' <summary>
     ''' What the programs do with their model: draw it, report it, copy and paste it.
     ''' </summary>
     Public Class AppMod
@@ -120,6 +156,63 @@ Namespace OmniaIS
             Dim xml As String = TryCast(Clipboard.GetData(t.FullName), String)
             If xml Is Nothing Then Return Nothing
             Return ModModello.DaXml(t, xml)
+        End Function
+
+    End Class
+
+    ''' <summary>
+    ''' Values of a report written in the units of a convention, with the names of the units. A
+    ''' program whose lengths or pressures follow another typology of the convention names it.
+    ''' </summary>
+    Friend Class UnitaRelazione
+        Private ReadOnly m_il, m_id, m_ig, m_if, m_ip, m_im As Integer
+        Friend ReadOnly L, D, G, F, P, M As String
+
+        Friend Sub New(ByVal c As UMisConvenzioni, Optional ByVal lunghezza As UMisConvenzioni.Tipologia = UMisConvenzioni.Tipologia.Lunghezza,
+                       Optional ByVal pressione As UMisConvenzioni.Tipologia = UMisConvenzioni.Tipologia.Pressione)
+            m_il = c.IndiceTipologia(lunghezza)
+            m_id = c.IndiceTipologia(UMisConvenzioni.Tipologia.LunghezzaPaliDiametro)
+            m_ig = c.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)
+            m_if = c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
+            m_ip = c.IndiceTipologia(pressione)
+            m_im = c.IndiceTipologia(UMisConvenzioni.Tipologia.Momento)
+            L = UMisGrandezza.Lunghezza.NomeUnita(m_il)
+            D = UMisGrandezza.Lunghezza.NomeUnita(m_id)
+            G = UMisGrandezza.PesoDiVolume.NomeUnita(m_ig)
+            F = UMisGrandezza.Forza.NomeUnita(m_if)
+            P = UMisGrandezza.Pressione.NomeUnita(m_ip)
+            M = UMisGrandezza.Coppia.NomeUnita(m_im)
+        End Sub
+
+        ''' <summary>
+        ''' The value with two decimals, or as formato says; "-" for a value that is not a number.
+        ''' </summary>
+        Private Shared Function Testo(ByVal v As Double, ByVal formato As String) As String
+            Return If(Double.IsNaN(v), "-", v.ToString(formato))
+        End Function
+
+        Friend Function Lun(ByVal v As Double) As String
+            Return Testo(UMisGrandezza.Lunghezza.DaBase(v, m_il), "0.00")
+        End Function
+
+        Friend Function Dia(ByVal v As Double) As String
+            Return Testo(UMisGrandezza.Lunghezza.DaBase(v, m_id), "0.00")
+        End Function
+
+        Friend Function Pes(ByVal v As Double) As String
+            Return Testo(UMisGrandezza.PesoDiVolume.DaBase(v, m_ig), "0.00")
+        End Function
+
+        Friend Function [For](ByVal v As Double) As String
+            Return Testo(UMisGrandezza.Forza.DaBase(v, m_if), "0.00")
+        End Function
+
+        Friend Function Pre(ByVal v As Double, Optional ByVal formato As String = "0.00") As String
+            Return Testo(UMisGrandezza.Pressione.DaBase(v, m_ip), formato)
+        End Function
+
+        Friend Function Mom(ByVal v As Double) As String
+            Return Testo(UMisGrandezza.Coppia.DaBase(v, m_im), "0.00")
         End Function
 
     End Class

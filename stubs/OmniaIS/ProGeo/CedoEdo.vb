@@ -10,24 +10,7 @@ Namespace OmniaIS.ProGeo
     ''' The file of IS CedoEdo: the model, saved as XML under a header that names the program.
     ''' </summary>
     Public Class DBCedoEdo
-
-        Public Property Modello As New ModCedoEdo
-
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
-            x.Save(fn)
-        End Sub
-
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModCedoEdo), x.Elements().First().ToString()), ModCedoEdo)
-            dp.NomeFile = fn
-        End Sub
-
+        Inherits DBModello(Of ModCedoEdo)
     End Class
 
     ''' <summary>
@@ -161,7 +144,7 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As DatiCedoEdo = m_dati
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni)
             Dim rel As New RelRelazione("Calcolo dei cedimenti edometrici", ind)
             rel.Paragrafo("Cedimenti edometrici di una fondazione " & If(d.CarTipo = G2d.Forma.Circolo, "circolare", "rettangolare") & " su stratigrafia eterogenea.")
 
@@ -238,35 +221,6 @@ Namespace OmniaIS.ProGeo
             End If
         End Sub
 
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_il, m_ig, m_if As Integer
-            Friend ReadOnly L, G, F As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_il = c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-                m_ig = c.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)
-                m_if = c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-                L = UMisGrandezza.Lunghezza.NomeUnita(m_il)
-                G = UMisGrandezza.PesoDiVolume.NomeUnita(m_ig)
-                F = UMisGrandezza.Forza.NomeUnita(m_if)
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_il).ToString("0.00")
-            End Function
-
-            Friend Function Pes(ByVal v As Double) As String
-                Return UMisGrandezza.PesoDiVolume.DaBase(v, m_ig).ToString("0.00")
-            End Function
-
-            Friend Function [For](ByVal v As Double) As String
-                Return UMisGrandezza.Forza.DaBase(v, m_if).ToString("0.00")
-            End Function
-        End Class
-
 #End Region
 
     End Class
@@ -278,6 +232,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class DatiCedoEdo
+        Inherits ModDati
 
         <Serializable>
         Private Class Strato
@@ -307,22 +262,17 @@ Namespace OmniaIS.ProGeo
         Private m_faldaz0 As Double = -2
         Private m_faldagw As Double = 9.81
         Private m_metodo As ModCedoEdo.ModMetodo = ModCedoEdo.ModMetodo.Default
-        Private m_controlla As Boolean = True
-
-        Private Sub Verifica(ByVal ok As Boolean, ByVal msg As String)
-            If m_controlla AndAlso Not ok Then Throw New ArgumentException(msg)
-        End Sub
 
         ''' <summary>
         ''' False lets a whole table be written row by row with no check; True again puts the
         ''' layers in order of elevation, from the highest down.
         ''' </summary>
-        Public Property ControllaOgniDatoInserito As Boolean
+        Public Overrides Property ControllaOgniDatoInserito As Boolean
             Get
-                Return m_controlla
+                Return MyBase.ControllaOgniDatoInserito
             End Get
             Set(ByVal v As Boolean)
-                m_controlla = v
+                MyBase.ControllaOgniDatoInserito = v
                 If v Then
                     Dim ordinati = m_strati.OrderByDescending(Function(s) s.Quota).ToList()
                     m_strati.Clear()

@@ -145,36 +145,9 @@ Namespace OmniaIS.ProGeo
 
 #Region "Relazione"
 
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_c As UMisConvenzioni
-            Friend ReadOnly L, P, G As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_c = c
-                L = UMisGrandezza.Lunghezza.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza))
-                P = UMisGrandezza.Pressione.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.PressioneKPa))
-                G = UMisGrandezza.PesoDiVolume.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.PrdrVlm))
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)).ToString("0.00")
-            End Function
-
-            Friend Function Pre(ByVal v As Double) As String
-                Return Num(UMisGrandezza.Pressione.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.PressioneKPa)))
-            End Function
-
-            Friend Function Pes(ByVal v As Double) As String
-                Return UMisGrandezza.PesoDiVolume.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.PrdrVlm)).ToString("0.00")
-            End Function
-        End Class
-
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As ModCarTerDati = m_dati
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni)
             Dim rel As New RelRelazione("Elaborazione di prove penetrometriche", ind)
             rel.Paragrafo("Determinazione dei parametri geotecnici caratteristici degli strati da prove penetrometriche dinamiche (SPT) e statiche (CPT).")
 
@@ -355,24 +328,7 @@ Namespace OmniaIS.ProGeo
     ''' The file of IS GeoRel: the model as XML under a header that names the program.
     ''' </summary>
     Public Class DBCarTer
-
-        Public Property Modello As New ModCarTer
-
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
-            x.Save(fn)
-        End Sub
-
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModCarTer), x.Elements().First().ToString()), ModCarTer)
-            dp.NomeFile = fn
-        End Sub
-
+        Inherits DBModello(Of ModCarTer)
     End Class
 
 End Namespace

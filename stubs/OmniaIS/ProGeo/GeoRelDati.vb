@@ -51,6 +51,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModCarTerDati
+        Inherits ModDati
 
         Private ReadOnly m_strati As New List(Of GeoStratoCarTer)
         Private ReadOnly m_falde As New List(Of GeoFalda)
@@ -61,26 +62,21 @@ Namespace OmniaIS.ProGeo
         Private m_opzsta As New GeoIntOpzStatistica
         Private m_opzspt As New GeoIntOpzSpt
         Private m_opzcpt As New GeoIntOpzCpt
-        Private m_controlla As Boolean = True
 
         Public Sub New()
             StrAggiungi()
-        End Sub
-
-        Private Sub Verifica(ByVal ok As Boolean, ByVal msg As String)
-            If m_controlla AndAlso Not ok Then Throw New ArgumentException(msg)
         End Sub
 
         ''' <summary>
         ''' False lets whole tables be written row by row with no check; True again puts the layers
         ''' in order of level, from the highest down, and the readings of each test too.
         ''' </summary>
-        Public Property ControllaOgniDatoInserito As Boolean
+        Public Overrides Property ControllaOgniDatoInserito As Boolean
             Get
-                Return m_controlla
+                Return MyBase.ControllaOgniDatoInserito
             End Get
             Set(ByVal v As Boolean)
-                m_controlla = v
+                MyBase.ControllaOgniDatoInserito = v
                 If v Then
                     Dim ord = m_strati.OrderByDescending(Function(s) s.Z0).ToList()
                     m_strati.Clear()

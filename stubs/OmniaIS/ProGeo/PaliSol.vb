@@ -12,23 +12,7 @@ Namespace OmniaIS.ProGeo
     ''' its exports.
     ''' </summary>
     Public Class DBPaliSol
-
-        Public Property Modello As New ModPaliSol
-
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
-            x.Save(fn)
-        End Sub
-
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModPaliSol), x.Elements().First().ToString()), ModPaliSol)
-            dp.NomeFile = fn
-        End Sub
+        Inherits DBModello(Of ModPaliSol)
 
         ''' <summary>
         ''' Writes the piles, the soil and the loads for IS Pali as text, one record a line, fields
@@ -355,7 +339,7 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As DatiPaliSol = m_dati
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni, UMisConvenzioni.Tipologia.LunghezzaTerrain, UMisConvenzioni.Tipologia.ModuloElasticoPressione)
             Dim rel As New RelRelazione("Distribuzione delle sollecitazioni sui pali", ind)
             rel.Paragrafo("Calcolo della distribuzione di sollecitazioni su pali collegati da una fondazione rigida. Asse z verso l'alto; Nz positivo verso il basso, N positivo di compressione.")
 
@@ -363,10 +347,10 @@ Namespace OmniaIS.ProGeo
             rel.Tabella({"Palo", "X [" & u.L & "]", "Y [" & u.L & "]", "Z [" & u.L & "]", "D [" & u.D & "]", "L [" & u.L & "]", "Beta [°]", "Teta [°]", "E [" & u.P & "]", "ν", "Rotazione in testa"},
                         Enumerable.Range(0, d.PalNumero).Select(Function(i) New String() {
                             CStr(i + 1), u.Lun(d.PalX0(i)), u.Lun(d.PalY0(i)), u.Lun(d.PalZ0(i)), u.Dia(d.PalDiametro(i)), u.Lun(d.PalLunghezza(i)),
-                            d.PalBeta(i).ToString("0.0"), d.PalTeta(i).ToString("0.0"), u.Pre(d.PalModEl(i)), d.PalCoeffPoisson(i).ToString("0.000"), If(d.PalIncernierato(i), "Libera", "Impedita")}))
+                            d.PalBeta(i).ToString("0.0"), d.PalTeta(i).ToString("0.0"), u.Pre(d.PalModEl(i), "0.##"), d.PalCoeffPoisson(i).ToString("0.000"), If(d.PalIncernierato(i), "Libera", "Impedita")}))
 
             rel.Titolo("Terreno", 2)
-            rel.Paragrafo("Modulo di taglio G = " & u.Pre(d.TerModG) & " " & u.P & " alla testa dei pali, crescente con la profondità di " &
+            rel.Paragrafo("Modulo di taglio G = " & u.Pre(d.TerModG, "0.##") & " " & u.P & " alla testa dei pali, crescente con la profondità di " &
                           d.TerDeltaModG.ToString("0.###") & " kN/m³; coefficiente di Poisson " & d.TerCoeffPoisson.ToString("0.00") & ".")
 
             rel.Titolo("Sollecitazioni applicate", 2)
@@ -444,47 +428,6 @@ Namespace OmniaIS.ProGeo
             cad.Testo(New G2dPunto(x0, y0 - croce), "P", Color.Red, ContentAlignment.TopCenter)
         End Sub
 
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_il, m_id, m_ip, m_if, m_im As Integer
-            Friend ReadOnly L, D, P, F, M As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_il = c.IndiceTipologia(UMisConvenzioni.Tipologia.LunghezzaTerrain)
-                m_id = c.IndiceTipologia(UMisConvenzioni.Tipologia.LunghezzaPaliDiametro)
-                m_ip = c.IndiceTipologia(UMisConvenzioni.Tipologia.ModuloElasticoPressione)
-                m_if = c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-                m_im = c.IndiceTipologia(UMisConvenzioni.Tipologia.Momento)
-                L = UMisGrandezza.Lunghezza.NomeUnita(m_il)
-                D = UMisGrandezza.Lunghezza.NomeUnita(m_id)
-                P = UMisGrandezza.Pressione.NomeUnita(m_ip)
-                F = UMisGrandezza.Forza.NomeUnita(m_if)
-                M = UMisGrandezza.Coppia.NomeUnita(m_im)
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_il).ToString("0.00")
-            End Function
-
-            Friend Function Dia(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_id).ToString("0.00")
-            End Function
-
-            Friend Function Pre(ByVal v As Double) As String
-                Return UMisGrandezza.Pressione.DaBase(v, m_ip).ToString("0.##")
-            End Function
-
-            Friend Function [For](ByVal v As Double) As String
-                Return UMisGrandezza.Forza.DaBase(v, m_if).ToString("0.00")
-            End Function
-
-            Friend Function Mom(ByVal v As Double) As String
-                Return UMisGrandezza.Coppia.DaBase(v, m_im).ToString("0.00")
-            End Function
-        End Class
-
 #End Region
 
     End Class
@@ -496,6 +439,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class DatiPaliSol
+        Inherits ModDati
 
         <Serializable>
         Private Class Palo
@@ -524,29 +468,12 @@ Namespace OmniaIS.ProGeo
         Private m_x0 As Double
         Private m_y0 As Double
         Private m_z0 As Double
-        Private m_controlla As Boolean = True
 
         Public Sub New()
             For Each p In m_pali
                 p.D = s_palo.D : p.L = s_palo.L : p.E = s_palo.E : p.Nu = s_palo.Nu
             Next
         End Sub
-
-        Private Sub Verifica(ByVal ok As Boolean, ByVal msg As String)
-            If m_controlla AndAlso Not ok Then Throw New ArgumentException(msg)
-        End Sub
-
-        ''' <summary>
-        ''' False lets a whole table be written row by row with no check.
-        ''' </summary>
-        Public Property ControllaOgniDatoInserito As Boolean
-            Get
-                Return m_controlla
-            End Get
-            Set(ByVal v As Boolean)
-                m_controlla = v
-            End Set
-        End Property
 
 #Region "Pali"
 

@@ -238,38 +238,6 @@ Namespace OmniaIS.ProGeo
 
 #Region "Relazione"
 
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_c As UMisConvenzioni
-            Friend ReadOnly L, F, P, G As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_c = c
-                L = UMisGrandezza.Lunghezza.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza))
-                F = UMisGrandezza.Forza.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza))
-                P = UMisGrandezza.Pressione.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.Pressione))
-                G = UMisGrandezza.PesoDiVolume.NomeUnita(c.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume))
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)).ToString("0.00")
-            End Function
-
-            Friend Function [For](ByVal v As Double) As String
-                Return UMisGrandezza.Forza.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)).ToString("0.00")
-            End Function
-
-            Friend Function Pre(ByVal v As Double) As String
-                Return UMisGrandezza.Pressione.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.Pressione)).ToString("0.00")
-            End Function
-
-            Friend Function Pes(ByVal v As Double) As String
-                Return UMisGrandezza.PesoDiVolume.DaBase(v, m_c.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)).ToString("0.00")
-            End Function
-        End Class
-
         Private Shared ReadOnly s_tipi As String() = {"infisso", "trivellato", "ad elica continua", "micropalo"}
 
         Private Shared Function Num(ByVal v As Double) As String
@@ -278,7 +246,7 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As ModPortaPalDati = m_dati
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni)
             Dim g As GeoDatiPalo = d.DatiPaloCopia()
             Dim opz As GeoPalo.OpzCalcolo = OpzioniCalcolo()
             Dim rel As New RelRelazione("Capacità portante di un palo singolo", ind)

@@ -9,6 +9,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModPortaPalDati
+        Inherits ModDati
 
         ''' <summary>
         ''' A load of a case: the axial force N on the pile head, positive in compression.
@@ -115,7 +116,6 @@ Namespace OmniaIS.ProGeo
         Private ReadOnly m_spt As New List(Of GeoProva)
         Private ReadOnly m_cpt As New List(Of GeoProva)
         Private ReadOnly m_casi As New List(Of Caso)
-        Private m_controlla As Boolean = True
 
         Public Sub New()
             Dim s As New GeoStratoPalo With {.Nome = "Strato 1", .Z0 = 0, .Z1 = -30, .Gd = 18, .Gt = 20, .Fi = 25, .Su = 50}
@@ -124,20 +124,16 @@ Namespace OmniaIS.ProGeo
             m_strati.Add(s)
         End Sub
 
-        Private Sub Verifica(ByVal ok As Boolean, ByVal msg As String)
-            If m_controlla AndAlso Not ok Then Throw New ArgumentException(msg)
-        End Sub
-
         ''' <summary>
         ''' False lets whole tables be written row by row with no check; True again puts the layers
         ''' in order of level, from the highest down, and the readings of each test too.
         ''' </summary>
-        Public Property ControllaOgniDatoInserito As Boolean
+        Public Overrides Property ControllaOgniDatoInserito As Boolean
             Get
-                Return m_controlla
+                Return MyBase.ControllaOgniDatoInserito
             End Get
             Set(ByVal v As Boolean)
-                m_controlla = v
+                MyBase.ControllaOgniDatoInserito = v
                 If v Then
                     Dim ord = m_strati.OrderByDescending(Function(s) s.Z0).ToList()
                     m_strati.Clear()

@@ -44,24 +44,21 @@ Namespace OmniaIS.ProGeo
     ''' that names the program; with the import of a node from DolmenWin.
     ''' </summary>
     Public Class DBPortaPal
+        Inherits DBModello(Of ModPortaPal)
 
-        Public Property Modello As New ModPortaPal
         Public Property Dati As New DatiPortaPal
 
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim o As New XElement("origine", New XAttribute("tipo", CInt(Dati.Origine)), New XAttribute("nodo", Dati.OriDWNodoNome), New XAttribute("descrizione", Dati.Descrizione))
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()), o)
+        ''' <summary>
+        ''' Saves the model with the origin of its data.
+        ''' </summary>
+        Public Overrides Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            Dim x As XElement = FileXml(dp)
+            x.Add(New XElement("origine", New XAttribute("tipo", CInt(Dati.Origine)), New XAttribute("nodo", Dati.OriDWNodoNome), New XAttribute("descrizione", Dati.Descrizione)))
             x.Save(fn)
         End Sub
 
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModPortaPal), x.Elements().First().ToString()), ModPortaPal)
-            Dim o As XElement = x.Element("origine")
+        Public Overrides Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            Dim o As XElement = LeggiXml(fn, dp).Element("origine")
             Dati = New DatiPortaPal With {.Origine = CType(CInt(o.@tipo), DatiPortaPal.OrigineDati), .OriDWNodoNome = CInt(o.@nodo), .Descrizione = o.@descrizione}
             dp.NomeFile = fn
         End Sub

@@ -10,24 +10,7 @@ Namespace OmniaIS.ProGeo
     ''' The file of IS SpintaMuro: the model, saved as XML under a header that names the program.
     ''' </summary>
     Public Class DBSpintaMuro
-
-        Public Property Modello As New ModSpintaMuro
-
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
-            x.Save(fn)
-        End Sub
-
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModSpintaMuro), x.Elements().First().ToString()), ModSpintaMuro)
-            dp.NomeFile = fn
-        End Sub
-
+        Inherits DBModello(Of ModSpintaMuro)
     End Class
 
     ''' <summary>
@@ -498,7 +481,7 @@ Namespace OmniaIS.ProGeo
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As DatiSpintaMuro = m_dati
             Dim r As Risultati = Calcola()
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni)
             Dim rel As New RelRelazione("Calcolo delle spinte su un muro di sostegno", ind)
             rel.Paragrafo("Calcolo delle spinte su un muro di sostegno e verifiche geotecniche secondo " & s_metodi(d.Metodo) & ". " &
                           "Le quote sono misurate dalla sommità del muro; le forze sono per metro di muro.")
@@ -660,35 +643,6 @@ Namespace OmniaIS.ProGeo
                 cad.Testo(pc, " S = " & N2(mod_s) & " kN/m", Color.Red, ContentAlignment.MiddleLeft)
             End If
         End Sub
-
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_il, m_ig, m_if As Integer
-            Friend ReadOnly L, G, F As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_il = c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-                m_ig = c.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)
-                m_if = c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-                L = UMisGrandezza.Lunghezza.NomeUnita(m_il)
-                G = UMisGrandezza.PesoDiVolume.NomeUnita(m_ig)
-                F = UMisGrandezza.Forza.NomeUnita(m_if)
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_il).ToString("0.00")
-            End Function
-
-            Friend Function Pes(ByVal v As Double) As String
-                Return UMisGrandezza.PesoDiVolume.DaBase(v, m_ig).ToString("0.00")
-            End Function
-
-            Friend Function [For](ByVal v As Double) As String
-                Return UMisGrandezza.Forza.DaBase(v, m_if).ToString("0.00")
-            End Function
-        End Class
 
 #End Region
 

@@ -30,23 +30,7 @@ Namespace OmniaIS.ProGeo
     ''' and the import of a beam's loads from DolmenWin.
     ''' </summary>
     Public Class DBSuperFond
-
-        Public Property Modello As New ModSuperFond
-
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()))
-            x.Save(fn)
-        End Sub
-
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModSuperFond), x.Elements().First().ToString()), ModSuperFond)
-            dp.NomeFile = fn
-        End Sub
+        Inherits DBModello(Of ModSuperFond)
 
         ''' <summary>
         ''' Replaces the load cases with those of a beam of DolmenWin under the load case caso
@@ -345,7 +329,7 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As DatiSuperFond = m_dati
-            Dim u As New Unita(ind.UMConvenzioni)
+            Dim u As New UnitaRelazione(ind.UMConvenzioni)
             Dim c As Coefficienti = CoefficientiMetodo()
             Dim rel As New RelRelazione("Capacità portante di una fondazione superficiale", ind)
             rel.Paragrafo("Carico limite di una fondazione superficiale secondo Brinch Hansen, in condizioni drenate e non drenate, e verifica allo scorrimento.")
@@ -415,7 +399,7 @@ Namespace OmniaIS.ProGeo
         ''' The table of the factors of one condition and its bearing capacity with the check of
         ''' the framework.
         ''' </summary>
-        Private Sub RelazionePortanza(ByVal rel As RelRelazione, ByVal u As Unita, ByVal titolo As String, ByVal p As Portanza, ByVal ed As Double, ByVal d As DatiSuperFond)
+        Private Sub RelazionePortanza(ByVal rel As RelRelazione, ByVal u As UnitaRelazione, ByVal titolo As String, ByVal p As Portanza, ByVal ed As Double, ByVal d As DatiSuperFond)
             If p Is Nothing Then Return
             rel.Paragrafo("Parametri in " & titolo.ToLower() & ": c = " & u.Pre(p.C) & " " & u.P & ", φ = " & F(p.Fi * 180 / Math.PI) & "°, q = " & u.Pre(p.Q) & " " & u.P &
                           If(p.Fi > 0, ", γ = " & u.Pes(p.Gamma) & " " & u.G, "") & ".")
@@ -436,7 +420,7 @@ Namespace OmniaIS.ProGeo
             rel.Paragrafo(testo)
         End Sub
 
-        Private Sub RelazioneScorrimento(ByVal rel As RelRelazione, ByVal u As Unita, ByVal cond As String, ByVal rs As Double, ByVal ep As Double, ByVal h As Double, ByVal c As Coefficienti, ByVal d As DatiSuperFond)
+        Private Sub RelazioneScorrimento(ByVal rel As RelRelazione, ByVal u As UnitaRelazione, ByVal cond As String, ByVal rs As Double, ByVal ep As Double, ByVal h As Double, ByVal c As Coefficienti, ByVal d As DatiSuperFond)
             Dim testo As String = "Scorrimento in condizioni " & cond & ": resistenza alla base " & u.[For](rs) & " " & u.F & ", resistenza passiva " & u.[For](ep) & " " & u.F & ", H = " & u.[For](h) & " " & u.F
             Select Case d.Metodo
                 Case ModMetodo.SENZA, ModMetodo.BRINCH_HANSEN
@@ -465,7 +449,7 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Friend Overrides Sub Disegna(ByVal cad As CtrMiniCad, ByVal opz As Model.IndicazioniDisegno)
             Dim d As DatiSuperFond = m_dati
-            Dim u As New Unita(opz.UMConvenzioni)
+            Dim u As New UnitaRelazione(opz.UMConvenzioni)
             Dim bb As Double = d.LarghezzaPiano()
             Dim zp As Double = d.QuotaPiano()
             Dim lar As Double = Math.Max(2 * bb, 3)
@@ -506,41 +490,6 @@ Namespace OmniaIS.ProGeo
                           Color.Red, ContentAlignment.BottomLeft)
             End If
         End Sub
-
-        ''' <summary>
-        ''' Values written in the units of a convention, with the names of the units.
-        ''' </summary>
-        Private Class Unita
-            Private ReadOnly m_il, m_ig, m_if, m_ip As Integer
-            Friend ReadOnly L, G, F, P As String
-
-            Friend Sub New(ByVal c As UMisConvenzioni)
-                m_il = c.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-                m_ig = c.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
-                m_if = c.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-                m_ip = c.IndiceTipologia(UMisConvenzioni.Tipologia.Tensione)
-                L = UMisGrandezza.Lunghezza.NomeUnita(m_il)
-                G = UMisGrandezza.PesoDiVolume.NomeUnita(m_ig)
-                F = UMisGrandezza.Forza.NomeUnita(m_if)
-                P = UMisGrandezza.Pressione.NomeUnita(m_ip)
-            End Sub
-
-            Friend Function Lun(ByVal v As Double) As String
-                Return UMisGrandezza.Lunghezza.DaBase(v, m_il).ToString("0.00")
-            End Function
-
-            Friend Function Pes(ByVal v As Double) As String
-                Return UMisGrandezza.PesoDiVolume.DaBase(v, m_ig).ToString("0.00")
-            End Function
-
-            Friend Function [For](ByVal v As Double) As String
-                Return UMisGrandezza.Forza.DaBase(v, m_if).ToString("0.00")
-            End Function
-
-            Friend Function Pre(ByVal v As Double) As String
-                Return UMisGrandezza.Pressione.DaBase(v, m_ip).ToString("0.00")
-            End Function
-        End Class
 
 #End Region
 
