@@ -20,13 +20,21 @@ Module CedoGran
     Friend g_dp As EstDatiProgramma
 
     ''' <summary>
+    ''' The positions in ParGlo of the categories that Main lists.
+    ''' </summary>
+    Friend Enum NumParGlo
+        PI_OPZIONI_VARIE = 0
+        PI_DATIRELAZIONE = 1
+    End Enum
+
+    ''' <summary>
     ''' Windows Forms needs a single-threaded apartment on the UI thread for dialogs, the clipboard
     ''' and drag-and-drop.
     ''' </summary>
     <System.STAThread()> _
     Public Sub Main()
         Dim ComandiAttivi(0) As IndiceModulo
-        ComandiAttivi(0) = Chiave
+        ComandiAttivi(0) = IndiceModulo.Chiave
 
         g_dp = New EstDatiProgramma("", LivelloProtezione.NoEXE, "IS CedoGran", "pg", "cgr", _
                                     "", "19", ComandiAttivi, "0001", _

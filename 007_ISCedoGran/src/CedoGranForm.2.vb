@@ -147,7 +147,7 @@ Partial Public Class CedoGranForm
     ''' Only the selected tab is rebuilt. Any other tab regenerates the report, and rv is used only
     ''' by the drawing.
     ''' </summary>
-    Friend Sub DisAggiorna(ByVal rv As Boolean)
+    Friend Sub DisAggiorna(Optional ByVal rv As Boolean = False)
         If c_tabcad.SelectedTab Is c_tabcad_cad Then
             Disegna(rv)
         Else

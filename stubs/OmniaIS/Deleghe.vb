@@ -32,6 +32,8 @@ Namespace OmniaIS.Err
 
     Public Enum LivelloErrore
         Errore
+        ' IS CedoGran: an error that ends the command it comes from.
+        BloccoComando
     End Enum
 
 End Namespace

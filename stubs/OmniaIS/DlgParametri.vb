@@ -95,7 +95,7 @@ Namespace OmniaIS
 
         ''' <summary>
         ''' Fills the right side with a row for each parameter of the chosen folder: a check box
-        ''' for a Boolean, a text box for the rest.
+        ''' for a Boolean, a list for a choice, a text box for the rest.
         ''' </summary>
         Private Sub MostraCartella()
             c_valori.SuspendLayout()
@@ -110,6 +110,12 @@ Namespace OmniaIS
                         Dim cb As New CheckBox With {.Checked = Boolean.Parse(m_testi(p)), .Tag = p}
                         AddHandler cb.CheckedChanged, Sub() m_testi(par) = cb.Checked.ToString()
                         c_valori.Controls.Add(cb)
+                    ElseIf p.Voci IsNot Nothing Then
+                        Dim cmb As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Tag = p, .Dock = DockStyle.Fill}
+                        cmb.Items.AddRange(p.Voci)
+                        cmb.SelectedIndex = Integer.Parse(m_testi(p), CultureInfo.CurrentCulture)
+                        AddHandler cmb.SelectedIndexChanged, Sub() m_testi(par) = cmb.SelectedIndex.ToString(CultureInfo.CurrentCulture)
+                        c_valori.Controls.Add(cmb)
                     Else
                         Dim tb As New TextBox With {.Text = m_testi(p), .Tag = p, .Dock = DockStyle.Fill}
                         AddHandler tb.TextChanged, Sub() m_testi(par) = tb.Text

@@ -13,15 +13,31 @@
 '   VINCOLO_RIGIDEZZA name row(1-6) k1..k6: 6×6 stiffness of a support, ux uy uz rx ry rz (kN, m, rad); IS PaliSol writes it
 '   nodo         n  descrizione  z     a constrained node n of the structure, its description
 '                                      (the name of its file) and its level z (m) (IS PortaPalo)
-'   nodo_sol     n  combinazione  N    the axial force N (kN, compression positive) on node n in
-'                                      a combination of loads (IS PortaPalo)
+'   nodo_sol     n  combinazione  N  [tipo]
+'                                      the axial force N (kN, compression positive) on node n in
+'                                      a combination of loads (IS PortaPalo); tipo, the kind of
+'                                      combination: Rara, Frequente or QuasiPermanente (IS CedoGran)
 '   nodo_spt     n  prova  z  N        a reading of an SPT test under node n: level z (m) and blow
 '                                      count N (IS PortaPalo)
 '   nodo_strato  n  nome  tipo  classe  z0  z1  gd  gt  c  fi  su  qu
 '                                      a layer under node n: Terreno or Roccia, its category
 '                                      (Ghiaia ... Torba) or class (R0 ... R6), top and bottom
 '                                      levels (m), dry and saturated unit weights (kN/m³), c', φ'
-'                                      (degrees), su, qu (kPa) (IS PortaPalo)
+'                                      (degrees), su, qu (kPa) (IS PortaPalo); then OCR, 1 when
+'                                      missing (IS CedoGran)
+'   IS CedoGran reads the four above and these (levels z in m, loads in kN, compression positive):
+'   nodo_cpt     n  prova  z  qc       a reading of a CPT test under node n: cone resistance (kPa)
+'   nodo_plinto  n  B  L  H            the footing under node n: its sides and its height (m)
+'   travata      id  descrizione  z  B  L  H  nodo
+'                                      a foundation beam: its level, width, length and height, and
+'                                      the node whose tests and layers lie under it
+'   travata_sol  id  combinazione  N  tipo    the load of beam id in a combination, as nodo_sol
+'   macroguscio  id  descrizione  nodo a macro-shell (a raft) and the node of its tests and layers
+'   guscio       id  macroguscio  x1  y1  x2  y2  z  spessore
+'                                      a shell of the macro-shell, rectangular in plan from (x1, y1)
+'                                      to (x2, y2), at level z, and its thickness
+'   guscio_sol   id  combinazione  N  tipo    the load of shell id in a combination, as nodo_sol
+'   p_leggi3D.LegStr.legstr reads the ids and descriptions of the travata records.
 '
 ' A reader takes the fields it knows and leaves any that follow them.
 
@@ -49,7 +65,13 @@ Namespace OmniaIS
         ''' follow the key. Throws when the file is missing.
         ''' </summary>
         Friend Shared Function Leggi(ByVal dp As EstDatiProgramma, ByVal tipo As String, ByVal ParamArray chiave() As String) As List(Of String())
-            Dim fn As String = Percorso(dp)
+            Return Leggi(Percorso(dp), tipo, chiave)
+        End Function
+
+        ''' <summary>
+        ''' As above, in the exchange file fn.
+        ''' </summary>
+        Friend Shared Function Leggi(ByVal fn As String, ByVal tipo As String, ByVal ParamArray chiave() As String) As List(Of String())
             If Not File.Exists(fn) Then Throw New FileNotFoundException("File di scambio di DolmenWin non trovato: " & fn & ".", fn)
             Dim l As New List(Of String())
             For Each r In Records(File.ReadAllLines(fn))

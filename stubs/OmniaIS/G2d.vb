@@ -17,6 +17,11 @@ Namespace OmniaIS
             Punto = 0
             Circolo = 1
             LineaSegmento = 1
+            ' IS CedoGran writes them as useria_fo0 and useria_fo1, reads them as Forma0 and Forma1.
+            Forma0 = 0
+            useria_fo0 = 0
+            Forma1 = 1
+            useria_fo1 = 1
         End Enum
 
     End Class

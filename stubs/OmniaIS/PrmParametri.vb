@@ -63,6 +63,15 @@ Namespace OmniaIS
         End Property
 
         ''' <summary>
+        ''' The position of the choice in the list of a parameter of AggiungiParIndiceStringa.
+        ''' </summary>
+        Public ReadOnly Property ParIndiceStringa(ByVal i As Integer) As Integer
+            Get
+                Return CInt(Cerca(PrmTipo.IndiceStringa, i).Valore)
+            End Get
+        End Property
+
+        ''' <summary>
         ''' Every parameter, branch by branch and folder by folder.
         ''' </summary>
         Friend Iterator Function Tutti() As IEnumerable(Of PrmPar)
@@ -189,6 +198,17 @@ Namespace OmniaIS
             m_parametri.Add(New PrmPar(PrmTipo.Reale, indice, descrizione, def, min, max))
         End Sub
 
+        Public Sub AggiungiParDouble(ByVal indice As Integer, ByVal descrizione As String, ByVal dimensione As UMis.Dimensione, ByVal def As Double)
+            m_parametri.Add(New PrmPar(PrmTipo.Reale, indice, descrizione, def, Nothing, Nothing))
+        End Sub
+
+        ''' <summary>
+        ''' A choice among voci, kept as its position in the list.
+        ''' </summary>
+        Public Sub AggiungiParIndiceStringa(ByVal indice As Integer, ByVal descrizione As String, ByVal voci As String(), ByVal def As Integer)
+            m_parametri.Add(New PrmPar(PrmTipo.IndiceStringa, indice, descrizione, def, 0, voci.Length - 1) With {.Voci = voci})
+        End Sub
+
     End Class
 
     Friend Enum PrmTipo
@@ -196,6 +216,7 @@ Namespace OmniaIS
         Intero
         Reale
         Stringa
+        IndiceStringa
     End Enum
 
     ''' <summary>
@@ -206,6 +227,10 @@ Namespace OmniaIS
         Friend ReadOnly Tipo As PrmTipo
         Friend ReadOnly Indice As Integer
         Friend ReadOnly Descrizione As String
+        ''' <summary>
+        ''' The texts of the choices of an IndiceStringa parameter.
+        ''' </summary>
+        Friend Voci As String()
         Private ReadOnly m_min As Object
         Private ReadOnly m_max As Object
         Private m_valore As Object
@@ -259,7 +284,7 @@ Namespace OmniaIS
         Friend Function Converti(ByVal s As String, ByVal cultura As IFormatProvider) As Object
             Select Case Tipo
                 Case PrmTipo.Booleano : Return Boolean.Parse(s)
-                Case PrmTipo.Intero : Return Integer.Parse(s, cultura)
+                Case PrmTipo.Intero, PrmTipo.IndiceStringa : Return Integer.Parse(s, cultura)
                 Case PrmTipo.Reale : Return Double.Parse(s, cultura)
                 Case Else : Return s
             End Select

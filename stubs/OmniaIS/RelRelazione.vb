@@ -58,6 +58,8 @@ Namespace OmniaIS
             ''' </summary>
             Centro = Automatico
             Centrato = Automatico
+            ' IS CedoGran
+            ISAllineato = Automatico
         End Enum
     End Class
 

@@ -31,6 +31,10 @@ Namespace OmniaIS
             LunghezzaXY = 1
             Forza_Area = Carico_Areale
             VarArea_Z = 2
+            ' IS CedoGran: a thickness, a generic number and a time (AngFase), kept in seconds.
+            Spessore = 1
+            Generico = 0
+            AngFase = 6
         End Enum
 
         Public Enum TipoDimensione
@@ -41,6 +45,8 @@ Namespace OmniaIS
             Valore
             Generica
             Standard = 0
+            ' IS CedoGran
+            dimNessuna = 0
         End Enum
 
         ''' <summary>
@@ -71,6 +77,10 @@ Namespace OmniaIS
                 ' IS SpintaMuro
                 DecimaleFisso = NumFisso
                 ArrotondaCifreDopoVirgola = Automatico
+                ' IS CedoGran
+                MantieniCifreSignificative = Automatico
+                MantieniDecimali = Decimali
+                MantieniNumeroDiCifre = NumFisso
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -141,6 +151,25 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
         Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665)}
         Friend Shared ReadOnly TabVelocita As Unita() = {New Unita("m/s", 1), New Unita("cm/s", 0.01)}
+        ' IS CedoGran: times in seconds, in the order of UnitaTempo.
+        Friend Shared ReadOnly TabTempo As Unita() = {New Unita("s", 1), New Unita("min", 60), New Unita("h", 3600), New Unita("giorni", 86400),
+                                                      New Unita("mesi", 86400 * 365 / 12), New Unita("anni", 86400 * 365)}
+
+        Public Enum UnitaTempo
+            Secondi
+            Minuti
+            Ore
+            Giorni
+            Mesi
+            Anni
+        End Enum
+
+        ''' <summary>
+        ''' The time v, given in the unit da, in the unit a.
+        ''' </summary>
+        Public Shared Function ConvertiTempo(ByVal v As Double, ByVal da As UnitaTempo, ByVal a As UnitaTempo) As Double
+            Return v * TabTempo(da).Fattore / TabTempo(a).Fattore
+        End Function
 
     End Class
 
@@ -174,6 +203,7 @@ Namespace OmniaIS
                 Case UMis.Dimensione.Angolo : Return UMis.TabAngolo
                 Case UMis.Dimensione.Carico_Areale : Return UMis.TabPressione
                 Case UMis.Dimensione.Accelerazione : Return UMis.TabAccelerazione
+                Case UMis.Dimensione.AngFase : Return UMis.TabTempo
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function

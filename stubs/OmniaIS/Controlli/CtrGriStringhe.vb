@@ -27,6 +27,8 @@ Namespace OmniaIS
             Reale = Numero
             Testo = Stringa
             Numerico = Numero
+            ' IS CedoGran: a cell that is clicked and drawn by its handlers.
+            Pulsante = Personalizzato
         End Enum
 
         ''' <summary>

@@ -92,6 +92,10 @@ Namespace OmniaIS
             ''' IS PortaPalo's name of the same drawing.
             ''' </summary>
             S = Linea
+            ''' <summary>
+            ''' IS CedoGran's name of the same drawing.
+            ''' </summary>
+            Folder = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20
