@@ -483,8 +483,8 @@ Partial Public Class CedoGranForm
     Private Sub c_mbur_aft_a_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_mbur_aft_a.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
-            ' The field takes a time in days, and the model stores it in years.
-            m_db.Modello.Dati.MetBurApplicaFtAnni = UMis.ConvertiTempo(e.ValoreNuovo, OmniaIS.UMis.UnitaTempo.giorni, UMis.UnitaTempo.anni)
+            ' The field holds the time in seconds, as CtrlAggiorna writes it, and the model stores it in years.
+            m_db.Modello.Dati.MetBurApplicaFtAnni = UMis.ConvertiTempo(e.ValoreNuovo, OmniaIS.UMis.UnitaTempo.secondi, UMis.UnitaTempo.anni)
 
             e.ConsentiModifica = True
         Catch ex As Exception
@@ -544,8 +544,8 @@ Partial Public Class CedoGranForm
     Private Sub c_msch_ac2_a_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_msch_ac2_a.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
-            ' As for MetBurApplicaFtAnni, the field takes days and the model stores years.
-            m_db.Modello.Dati.MetSchApplicaC2Anni = UMis.ConvertiTempo(e.ValoreNuovo, OmniaIS.UMis.UnitaTempo.giorni, UMis.UnitaTempo.anni)
+            ' As for MetBurApplicaFtAnni, the field holds seconds and the model stores years.
+            m_db.Modello.Dati.MetSchApplicaC2Anni = UMis.ConvertiTempo(e.ValoreNuovo, OmniaIS.UMis.UnitaTempo.secondi, UMis.UnitaTempo.anni)
 
             e.ConsentiModifica = True
         Catch ex As Exception
@@ -593,9 +593,9 @@ Partial Public Class CedoGranForm
         If m_evoff Then Exit Sub
         Select Case c_mber_metdr.SelectedIndex
             Case 0
-                m_db.Modello.Dati.MetBerCorrelazioneDR = ModCedoGran.CorrelazioneDR.Jamiolkowski
-            Case 1
                 m_db.Modello.Dati.MetBerCorrelazioneDR = ModCedoGran.CorrelazioneDR.Skempton
+            Case 1
+                m_db.Modello.Dati.MetBerCorrelazioneDR = ModCedoGran.CorrelazioneDR.Jamiolkowski
             Case 2
                 m_db.Modello.Dati.MetBerCorrelazioneDR = ModCedoGran.CorrelazioneDR.Lancellotta
         End Select
