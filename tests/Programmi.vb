@@ -23,6 +23,14 @@ Friend Module Programmi
         Return NormeRen.CedoEdo.g_dp
     End Function
 
+    Friend Function DatiCedoGran(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
+        Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISCedoGran.CedoGran), "GeneraParametriGlobaliDefault", c), PrmParametri)
+        ISCedoGran.CedoGran.g_dp = New EstDatiProgramma("", livello, "IS CedoGran", "pg", "cgr", "", "19",
+                                                        New OmniaIS03.Chiave.IndiceModulo() {OmniaIS03.Chiave.IndiceModulo.Chiave}, "0001",
+                                                        genera, New String() {"IS_CedoGran", "IS_CedoGran_Relazione", "IS_CedoGran_Dolmen"}, Nothing, Nothing)
+        Return ISCedoGran.CedoGran.g_dp
+    End Function
+
     Friend Function DatiPaliSol(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
         Dim genera As App.GeneraParametriDefault = Function(c) CType(Chiama(GetType(ISPaliSol.PaliSol), "GeneraParametriGlobaliDefault", c), PrmParametri)
         ISPaliSol.PaliSol.g_dp = New EstDatiProgramma("", livello, "IS PaliSol", "pg", "pso", "", "19",
