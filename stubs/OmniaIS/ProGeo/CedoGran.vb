@@ -383,10 +383,9 @@ Namespace OmniaIS.ProGeo
                 Case ModMetodo.Schmertmann : r = Schmertmann(i)
                 Case Else : r = Berardi(i)
             End Select
-            If r.Motivo Is Nothing Then
-                If (m_dati.TipoVerifica And ModCedoGranDati.ModTipoVerifica.CedimentoImmediato) <> 0 Then r.VerImm = r.Immediato <= m_dati.CedimentoImmMax
-                If (m_dati.TipoVerifica And ModCedoGranDati.ModTipoVerifica.CedimentoLungTerm) <> 0 Then r.VerLun = r.LungoTermine <= m_dati.CedimentoLunTerMax
-            End If
+            ' A check that the method cannot make is not passed.
+            If (m_dati.TipoVerifica And ModCedoGranDati.ModTipoVerifica.CedimentoImmediato) <> 0 Then r.VerImm = r.Motivo Is Nothing AndAlso r.Immediato <= m_dati.CedimentoImmMax
+            If (m_dati.TipoVerifica And ModCedoGranDati.ModTipoVerifica.CedimentoLungTerm) <> 0 Then r.VerLun = r.Motivo Is Nothing AndAlso r.LungoTermine <= m_dati.CedimentoLunTerMax
             Return r
         End Function
 
