@@ -121,7 +121,7 @@ Public MustInherit Class CedoGranBase
     ''' <summary>
     ''' Closes the window, answering No when it asks to save.
     ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Protected Sub Chiudi()
         If f IsNot Nothing AndAlso Not f.IsDisposed Then
             If Not CedoGran.g_dp.DemoAttiva Then Rispondi(Premi("No"))
             f.Close()
@@ -130,6 +130,10 @@ Public MustInherit Class CedoGranBase
             Next
             f.Dispose()
         End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Chiudi()
         Directory.Delete(cartella, True)
     End Sub
 

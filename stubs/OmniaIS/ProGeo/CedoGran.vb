@@ -245,7 +245,7 @@ Namespace OmniaIS.ProGeo
             Dim ft As Double = If(d.MetBurApplicaFt, 1 + r3 + rt * Math.Log10(Math.Max(d.MetBurApplicaFtAnni, 3) / 3), 1)
             r.Immediato = fs * fl * qe * b ^ 0.7 * ic / 1000
             r.LungoTermine = r.Immediato * If(d.SolDurata(i) = DurataCarico.Breve, 1, ft)
-            r.Parametri = String.Format("zI = {0:0.00} m, N = {1:0.0}, Ic = {2:0.0000}, q' = {3:0.0} kPa, OCR = {4:0.00}, fs = {5:0.000}, fl = {6:0.000}, ft = {7:0.000}",
+            r.Parametri = String.Format("zI = {0:0.00} m; N = {1:0.0}; Ic = {2:0.0000}; q' = {3:0.0} kPa; OCR = {4:0.00}; fs = {5:0.000}; fl = {6:0.000}; ft = {7:0.000}",
                                         zi, n, ic, qe, ocr, fs, fl, ft)
             Return r
         End Function
@@ -290,7 +290,7 @@ Namespace OmniaIS.ProGeo
             Dim c2 As Double = If(d.MetSchApplicaC2, 1 + 0.2 * Math.Log10(d.MetSchApplicaC2Anni / 0.1), 1)
             r.Immediato = c1 * dq * somma
             r.LungoTermine = r.Immediato * If(d.SolDurata(i) = DurataCarico.Breve, 1, c2)
-            r.Parametri = String.Format("Δq = {0:0.0} kPa, C1 = {1:0.000}, C2 = {2:0.000}, Izp = {3:0.000} a {4:0.00} m, zmax = {5:0.00} m, E = {6:0.00}·qc",
+            r.Parametri = String.Format("Δq = {0:0.0} kPa; C1 = {1:0.000}; C2 = {2:0.000}; Izp = {3:0.000} a {4:0.00} m; zmax = {5:0.00} m; E = {6:0.00}·qc",
                                         dq, c1, c2, izp, zp, zmax, ke)
             Return r
         End Function
@@ -369,7 +369,7 @@ Namespace OmniaIS.ProGeo
             Dim iw As Double = Math.PI / 4 * 2 * (1 - nu * nu) * (f1 + (1 - 2 * nu) / (1 - nu) * f2)
             r.Immediato = iw * dq * b / e
             r.LungoTermine = r.Immediato
-            r.Parametri = String.Format("Δq = {0:0.0} kPa, H = {1:0.00} m, Dr = {2:0.0} %, E' = {3:0.0} MPa, Iw = {4:0.000}", dq, h, drm * 100, e / 1000, iw)
+            r.Parametri = String.Format("Δq = {0:0.0} kPa; H = {1:0.00} m; Dr = {2:0.0} %; E' = {3:0.0} MPa; Iw = {4:0.000}", dq, h, drm * 100, e / 1000, iw)
             Return r
         End Function
 
