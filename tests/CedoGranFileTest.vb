@@ -227,9 +227,12 @@ Public Class CedoGranFileTest
         Assert.False(f.c_mber_usa.Checked)
         Assert.Equal("Sabbia densa", f.c_stra.GriValoreStringa(0, 0))
         Assert.Equal(1, f.c_fald.GriNumRig)
-        Rispondi(ScegliFile(fn))
+        ' The file opened is the current one: Salva writes it with no question.
+        Scrivi(f.c_fon_bx, "4")
         f.c_menu_file_salva.PerformClick()
-        Assert.Equal("IS CedoGran - " & Path.GetFileName(fn), f.Text)
+        Dim db As New DBCedoGran
+        db.ApriFile(fn, CedoGran.g_dp)
+        Assert.Equal(4.0, db.Modello.Dati.FonRetBase)
     End Sub
 
     <Fact>
