@@ -529,8 +529,8 @@ Namespace OmniaIS.ProGeo
             Dim z0 As Double = d.FonZ0
             Dim h As Double = Math.Max(d.FonAltezza, 0.05)
             cad.Poligono({New G2dPunto(x0 - b / 2, z0), New G2dPunto(x0 + b / 2, z0), New G2dPunto(x0 + b / 2, z0 + h), New G2dPunto(x0 - b / 2, z0 + h)}, Color.Silver, Color.Black)
-            ' The depth of influence of Burland and Burbidge, or 2B.
-            Dim zi As Double = If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, d.MetBurProfonditaInfluenzaUtente, 2 * d.Larghezza)
+            ' The depth of influence of Burland and Burbidge: the user's, or B^0.763.
+            Dim zi As Double = If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, d.MetBurProfonditaInfluenzaUtente, d.Larghezza ^ 0.763)
             cad.Linea(New G2dPunto(x0 - b, z0 - zi), New G2dPunto(x0 + b, z0 - zi), Color.DarkOrange)
             cad.Testo(New G2dPunto(x0 + b, z0 - zi), " zI", Color.DarkOrange, ContentAlignment.MiddleLeft)
             If ic >= 0 AndAlso ic < d.SolNumero Then
