@@ -180,12 +180,12 @@ Public Class SuperFondFileTest
     Public Sub ImportaDaDolmenLeSollecitazioniDellaTravata()
         Apri()
         File.WriteAllLines(Path.Combine(cartella, "struttur.str"), {
-            "travata" & vbTab & "3" & vbTab & "Trave T3",
-            "travata_sol" & vbTab & "3" & vbTab & "slu_geo" & vbTab & "GEO 1" & vbTab & "800" & vbTab & "40" & vbTab & "-25",
-            "travata_sol" & vbTab & "3" & vbTab & "slu_geo" & vbTab & "GEO 2" & vbTab & "650.5" & vbTab & "0" & vbTab & "0",
-            "travata_sol" & vbTab & "3" & vbTab & "slu" & vbTab & "STR 1" & vbTab & "900" & vbTab & "0" & vbTab & "0",
-            "travata_str" & vbTab & "3" & vbTab & "Limo" & vbTab & "0.5" & vbTab & "-0.5" & vbTab & "17" & vbTab & "19" & vbTab & "0" & vbTab & "28" & vbTab & "0",
-            "travata_str" & vbTab & "3" & vbTab & "Argilla" & vbTab & "-0.5" & vbTab & "-10" & vbTab & "19" & vbTab & "20" & vbTab & "5" & vbTab & "25" & vbTab & "80"})
+            "travata" & vbTab & "3" & vbTab & "Trave T3" & vbTab & "0" & vbTab & "1" & vbTab & "10" & vbTab & "1" & vbTab & "12",
+            "travata_sol" & vbTab & "3" & vbTab & "GEO 1" & vbTab & "800" & vbTab & "slu_geo" & vbTab & "40" & vbTab & "-25",
+            "travata_sol" & vbTab & "3" & vbTab & "GEO 2" & vbTab & "650.5" & vbTab & "slu_geo" & vbTab & "0" & vbTab & "0",
+            "travata_sol" & vbTab & "3" & vbTab & "STR 1" & vbTab & "900" & vbTab & "slu" & vbTab & "0" & vbTab & "0",
+            "nodo_strato" & vbTab & "12" & vbTab & "Limo" & vbTab & "Terreno" & vbTab & "Limo" & vbTab & "0.5" & vbTab & "-0.5" & vbTab & "17" & vbTab & "19" & vbTab & "0" & vbTab & "28" & vbTab & "0" & vbTab & "0",
+            "nodo_strato" & vbTab & "12" & vbTab & "Argilla" & vbTab & "Terreno" & vbTab & "Argilla" & vbTab & "-0.5" & vbTab & "-10" & vbTab & "19" & vbTab & "20" & vbTab & "5" & vbTab & "25" & vbTab & "80" & vbTab & "0"})
         Dim esito As New List(Of String)
         Importa("3", Nothing, False, True, esito)
         Assert.Equal("Importazione riuscita", esito(0))

@@ -63,6 +63,8 @@ Namespace OmniaIS
             ''' IS GeoRel's name of Left.
             ''' </summary>
             RelAllFixTopLeft = Left
+            ' IS CedoGran
+            ISAllineato = Automatico
         End Enum
     End Class
 

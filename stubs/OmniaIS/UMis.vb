@@ -34,6 +34,10 @@ Namespace OmniaIS
             ' IS SuperFond: PesoSpecifico is Densita; value 13 is the acceleration (m/s²).
             PesoSpecifico = 2
             Pressione = Carico_Areale
+            ' IS CedoGran: a thickness, a generic number and a time (AngFase), kept in seconds.
+            Spessore = 1
+            Generico = 0
+            AngFase = 6
         End Enum
 
         Public Enum TipoDimensione
@@ -45,6 +49,8 @@ Namespace OmniaIS
             Generica
             Standard = 0
             Lineare = 0
+            ' IS CedoGran
+            dimNessuna = 0
         End Enum
 
         ''' <summary>
@@ -82,6 +88,10 @@ Namespace OmniaIS
                 ' IS GeoRel: Significativo is Automatico, NoArrotondamento CifreSignificative.
                 Significativo = Automatico
                 NoArrotondamento = CifreSignificative
+                ' IS CedoGran
+                MantieniCifreSignificative = Automatico
+                MantieniDecimali = Decimali
+                MantieniNumeroDiCifre = NumFisso
             End Enum
 
             Public Property Arrotondamento As MetodoArrotondamento = MetodoArrotondamento.Automatico
@@ -152,6 +162,25 @@ Namespace OmniaIS
         Friend Shared ReadOnly TabAngolo As Unita() = {New Unita("°", 1)}
         Friend Shared ReadOnly TabAccelerazione As Unita() = {New Unita("m/s²", 1), New Unita("g", 9.80665), New Unita("cm/s²", 0.01)}
         Friend Shared ReadOnly TabVelocita As Unita() = {New Unita("m/s", 1), New Unita("cm/s", 0.01)}
+        ' IS CedoGran: times in seconds, in the order of UnitaTempo.
+        Friend Shared ReadOnly TabTempo As Unita() = {New Unita("s", 1), New Unita("min", 60), New Unita("h", 3600), New Unita("giorni", 86400),
+                                                      New Unita("mesi", 86400 * 365 / 12), New Unita("anni", 86400 * 365)}
+
+        Public Enum UnitaTempo
+            Secondi
+            Minuti
+            Ore
+            Giorni
+            Mesi
+            Anni
+        End Enum
+
+        ''' <summary>
+        ''' The time v, given in the unit da, in the unit a.
+        ''' </summary>
+        Public Shared Function ConvertiTempo(ByVal v As Double, ByVal da As UnitaTempo, ByVal a As UnitaTempo) As Double
+            Return v * TabTempo(da).Fattore / TabTempo(a).Fattore
+        End Function
 
     End Class
 
@@ -185,6 +214,7 @@ Namespace OmniaIS
                 Case UMis.Dimensione.Angolo : Return UMis.TabAngolo
                 Case UMis.Dimensione.Carico_Areale : Return UMis.TabPressione
                 Case UMis.Dimensione.Accelerazione : Return UMis.TabAccelerazione
+                Case UMis.Dimensione.AngFase : Return UMis.TabTempo
                 Case Else : Return UMis.TabNessuna
             End Select
         End Function

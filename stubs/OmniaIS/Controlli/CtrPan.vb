@@ -100,6 +100,10 @@ Namespace OmniaIS
             ''' IS GeoRel's name of the same drawing.
             ''' </summary>
             Riempimento = Linea
+            ''' <summary>
+            ''' IS CedoGran's name of the same drawing.
+            ''' </summary>
+            Folder = Linea
         End Enum
 
         Friend Const AltezzaTitolo As Integer = 20

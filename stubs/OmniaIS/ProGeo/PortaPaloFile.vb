@@ -125,19 +125,7 @@ Namespace OmniaIS.ProGeo
                     Next
                 End If
                 If importaStratigrafia Then
-                    Dim ctl As New CtlStratigrafia
-                    For Each r In DolmenScambio.Leggi(dp, "nodo_strato", chiave)
-                        Dim s As New CtlStrato With {.Nome = r(0), .Tipo = CType([Enum].Parse(GetType(Geo.TipoTerreno), r(1)), Geo.TipoTerreno),
-                                                     .Z0 = DolmenScambio.Num(r(3)), .Z1 = DolmenScambio.Num(r(4)), .Gd = DolmenScambio.Num(r(5)), .Gt = DolmenScambio.Num(r(6)),
-                                                     .Coe = DolmenScambio.Num(r(7)), .Fi = DolmenScambio.Num(r(8)), .Su = DolmenScambio.Num(r(9)), .Qu = DolmenScambio.Num(r(10))}
-                        If s.Tipo = Geo.TipoTerreno.Roccia Then
-                            s.ClasseRoccia.ClasseResistenza = CType([Enum].Parse(GetType(GeoClasseRoccia.Classe), r(2)), GeoClasseRoccia.Classe)
-                        Else
-                            s.ClasseTerreno.Categoria = CType([Enum].Parse(GetType(GeoClasseTerreno.CategoriaTerreno), r(2)), GeoClasseTerreno.CategoriaTerreno)
-                        End If
-                        ctl.Strati.Add(s)
-                    Next
-                    d.StrCopiaDatiCtl(ctl)
+                    d.StrCopiaDatiCtl(DolmenScambio.Stratigrafia(dp, chiave))
                 End If
                 d.ControllaOgniDatoInserito = True
                 If impostaMetodi Then Modello.ProponiMetodiCalcolo(Util.Scala5Valori.Media, True, err)

@@ -40,27 +40,22 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Public Function ImportaDaDolmenTravata(ByVal id As String, ByVal perNome As Integer, ByVal caso As String, ByVal stratigrafia As Boolean, ByVal dp As EstDatiProgramma) As String
             Try
-                Dim indice As String
+                Dim t As String()
                 If perNome = 1 Then
-                    Dim t As String() = DolmenScambio.Leggi(dp, "travata").FirstOrDefault(Function(r) r.Length > 1 AndAlso r(1) = id)
+                    t = DolmenScambio.Leggi(dp, "travata").FirstOrDefault(Function(r) r.Length > 1 AndAlso r(1) = id)
                     If t Is Nothing Then Return "Travata """ & id & """ non trovata in DolmenWin."
-                    indice = t(0)
                 Else
                     Dim n As Integer
                     If Not Integer.TryParse(id, NumberStyles.Integer, CultureInfo.InvariantCulture, n) Then Return "Indice della travata non valido: """ & id & """."
-                    indice = n.ToString(CultureInfo.InvariantCulture)
-                    If DolmenScambio.Leggi(dp, "travata", indice).Count = 0 Then Return "Travata di indice " & indice & " non trovata in DolmenWin."
+                    t = DolmenScambio.Leggi(dp, "travata").FirstOrDefault(Function(r) r(0) = n.ToString(CultureInfo.InvariantCulture))
+                    If t Is Nothing Then Return "Travata di indice " & n & " non trovata in DolmenWin."
                 End If
-                Dim sol As List(Of String()) = DolmenScambio.Leggi(dp, "travata_sol", indice, caso)
+                Dim indice As String = t(0)
+                Dim sol As List(Of String()) = DolmenScambio.Leggi(dp, "travata_sol", indice).Where(Function(r) r.Length > 4 AndAlso r(2) = caso).ToList()
                 If sol.Count = 0 Then Return "La travata " & indice & " non ha sollecitazioni del caso " & caso & "."
                 Dim ctl As CtlStratigrafia = Nothing
                 If stratigrafia Then
-                    ctl = New CtlStratigrafia
-                    For Each r In DolmenScambio.Leggi(dp, "travata_str", indice)
-                        ctl.Strati.Add(New CtlStrato With {.Nome = r(0), .Z0 = DolmenScambio.Num(r(1)) * 100, .Z1 = DolmenScambio.Num(r(2)) * 100,
-                                                           .Gd = DolmenScambio.Num(r(3)), .Gt = DolmenScambio.Num(r(4)), .Coe = DolmenScambio.Num(r(5)),
-                                                           .Fi = DolmenScambio.Num(r(6)), .Su = DolmenScambio.Num(r(7))})
-                    Next
+                    ctl = DolmenScambio.Stratigrafia(dp, If(t.Length > 6, t(6), ""))
                     If ctl.Strati.Count = 0 Then Return "La travata " & indice & " non ha stratigrafia."
                 End If
                 Dim nuovo As ModSuperFond = CType(ModModello.DaXml(GetType(ModSuperFond), Modello.InXml()), ModSuperFond)
@@ -69,8 +64,8 @@ Namespace OmniaIS.ProGeo
                 For i As Integer = 0 To sol.Count - 1
                     d.SolNome(i) = sol(i)(0)
                     d.SolN(i) = DolmenScambio.Num(sol(i)(1))
-                    d.SolT(i) = DolmenScambio.Num(sol(i)(2))
-                    d.SolM(i) = DolmenScambio.Num(sol(i)(3))
+                    d.SolT(i) = DolmenScambio.Num(sol(i)(3))
+                    d.SolM(i) = DolmenScambio.Num(sol(i)(4))
                 Next
                 If ctl IsNot Nothing Then d.StrCopiaDatiCtl(ctl)
                 Modello = nuovo
@@ -1286,10 +1281,10 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Public Sub StrCopiaDatiCtl(ByVal c As CtlStratigrafia)
             If c.Strati.Count = 0 Then Throw New ArgumentException("La stratigrafia " & c.Nome & " non ha strati.")
-            Dim zp As Double = QuotaPiano() * 100
+            Dim zp As Double = QuotaPiano()
             Dim s As CtlStrato = c.Strati.FirstOrDefault(Function(x) x.Z0 >= zp AndAlso x.Z1 < zp)
             If s Is Nothing Then s = c.Strati.OrderBy(Function(x) x.Z1).First()
-            Dim z0 As Double = c.Strati.Max(Function(x) x.Z0) / 100
+            Dim z0 As Double = c.Strati.Max(Function(x) x.Z0)
             TerGd = s.Gd
             TerGt = s.Gt
             TerCoe = s.Coe
@@ -1300,11 +1295,11 @@ Namespace OmniaIS.ProGeo
 
         ''' <summary>
         ''' The soil as a stratigraphy of one layer, from the ground down to 2·B under the bearing
-        ''' plane (levels in cm).
+        ''' plane (levels in m).
         ''' </summary>
         Public Function StrCopiaDatiCtl() As CtlStratigrafia
             Dim c As New CtlStratigrafia With {.Nome = "Terreno di fondazione"}
-            c.Strati.Add(New CtlStrato With {.Nome = "Terreno di fondazione", .Z0 = m_terz0 * 100, .Z1 = (QuotaPiano() - 2 * LarghezzaPiano()) * 100,
+            c.Strati.Add(New CtlStrato With {.Nome = "Terreno di fondazione", .Z0 = m_terz0, .Z1 = QuotaPiano() - 2 * LarghezzaPiano(),
                                              .Gd = m_tergd, .Gt = m_tergt, .Coe = m_tercoe, .Fi = m_terfi, .Su = m_tersu})
             Return c
         End Function
