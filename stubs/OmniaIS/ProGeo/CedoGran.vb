@@ -416,51 +416,45 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As ModCedoGranDati = m_dati
-            Dim uc As UMisConvenzioni = If(ind.UMConvenzioni, New UMisConvenzioni)
-            Dim il As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-            Dim ig As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)
-            Dim ifo As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-            Dim ip As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Pressione)
-            Dim ul As String = UMisGrandezza.Lunghezza.NomeUnita(il)
-            Dim lun As Func(Of Double, String) = Function(v) UMisGrandezza.Lunghezza.DaBase(v, il).ToString("0.00")
+            Dim u As New UnitaRelazione(If(ind.UMConvenzioni, New UMisConvenzioni))
             Dim rel As New RelRelazione("Calcolo dei cedimenti di una fondazione superficiale su terreni granulari", ind)
             rel.Paragrafo("Cedimenti di una fondazione " & If(d.Circolare, "circolare", "rettangolare") & " su terreni granulari, dalle prove penetrometriche SPT e CPT.")
 
             rel.Titolo("Stratigrafia", 2)
-            rel.Tabella({"Strato", "Tipo", "Z ini. [" & ul & "]", "Z fin. [" & ul & "]", "gd [" & UMisGrandezza.PesoDiVolume.NomeUnita(ig) & "]", "gt [" & UMisGrandezza.PesoDiVolume.NomeUnita(ig) & "]", "OCR"},
+            rel.Tabella({"Strato", "Tipo", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gd [" & u.G & "]", "gt [" & u.G & "]", "OCR"},
                         d.Strati.Select(Function(s) New String() {s.Nome,
                             If(s.Tipo = Geo.TipoTerreno.Roccia, GeoClasseRoccia.DescrizioneClasseResistenza(s.ClasseRoccia.ClasseResistenza, True), GeoClasseTerreno.DescrizioneCategoria(s.ClasseTerreno.Categoria)),
-                            lun(s.Z0), lun(s.Z1), UMisGrandezza.PesoDiVolume.DaBase(s.Gd, ig).ToString("0.00"), UMisGrandezza.PesoDiVolume.DaBase(s.Gt, ig).ToString("0.00"), s.OCR.ToString("0.00")}))
+                            u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), s.OCR.ToString("0.00")}))
             If d.Falde.Any(Function(f) f.Attiva) Then
-                rel.Tabella({"Falda", "Z ini. [" & ul & "]", "Z fin. [" & ul & "]", "gw [kN/m³]", "Z acqua [" & ul & "]"},
-                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), lun(f.Z0), lun(f.Z1), f.Gw.ToString("0.00"), lun(f.QuotaAcqua)}))
+                rel.Tabella({"Falda", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gw [kN/m³]", "Z acqua [" & u.L & "]"},
+                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), u.Lun(f.Z0), u.Lun(f.Z1), f.Gw.ToString("0.00"), u.Lun(f.QuotaAcqua)}))
             Else
                 rel.Paragrafo("Falda assente.")
             End If
-            If d.SptNum > 0 Then rel.Tabella({"Quota SPT [" & ul & "]", "Nspt"}, Enumerable.Range(0, d.SptNum).Select(Function(k) New String() {lun(d.SptZ(k)), d.SptN(k).ToString()}))
-            If d.CptNum > 0 Then rel.Tabella({"Quota CPT [" & ul & "]", "qc [" & UMisGrandezza.Pressione.NomeUnita(ip) & "]"},
-                                             Enumerable.Range(0, d.CptNum).Select(Function(k) New String() {lun(d.CptZ(k)), UMisGrandezza.Pressione.DaBase(d.CptQc(k), ip).ToString("0.00")}))
+            If d.SptNum > 0 Then rel.Tabella({"Quota SPT [" & u.L & "]", "Nspt"}, Enumerable.Range(0, d.SptNum).Select(Function(k) New String() {u.Lun(d.SptZ(k)), d.SptN(k).ToString()}))
+            If d.CptNum > 0 Then rel.Tabella({"Quota CPT [" & u.L & "]", "qc [" & u.P & "]"},
+                                             Enumerable.Range(0, d.CptNum).Select(Function(k) New String() {u.Lun(d.CptZ(k)), u.Pre(d.CptQc(k))}))
 
             rel.Titolo("Fondazione e carichi", 2)
             If d.Circolare Then
-                rel.Paragrafo("Fondazione circolare di diametro " & lun(d.FonCerDiametro) & " " & ul & ", piano di posa alla quota " & lun(d.FonZ0) & " " & ul & ", altezza " & lun(d.FonAltezza) & " " & ul & ".")
+                rel.Paragrafo("Fondazione circolare di diametro " & u.Lun(d.FonCerDiametro) & " " & u.L & ", piano di posa alla quota " & u.Lun(d.FonZ0) & " " & u.L & ", altezza " & u.Lun(d.FonAltezza) & " " & u.L & ".")
             Else
-                rel.Paragrafo("Fondazione rettangolare di base " & lun(d.FonRetBase) & " " & ul & " e lunghezza " & lun(d.FonRetLunghezza) & " " & ul & ", piano di posa alla quota " & lun(d.FonZ0) & " " & ul & ", altezza " & lun(d.FonAltezza) & " " & ul & ".")
+                rel.Paragrafo("Fondazione rettangolare di base " & u.Lun(d.FonRetBase) & " " & u.L & " e lunghezza " & u.Lun(d.FonRetLunghezza) & " " & u.L & ", piano di posa alla quota " & u.Lun(d.FonZ0) & " " & u.L & ", altezza " & u.Lun(d.FonAltezza) & " " & u.L & ".")
             End If
             Dim durate As String() = {"Media", "Breve", "Lunga"}
-            rel.Tabella({"Condizione", "N [" & UMisGrandezza.Forza.NomeUnita(ifo) & "]", "Durata", "q [kPa]"},
-                        Enumerable.Range(0, d.SolNumero).Select(Function(k) New String() {d.SolNome(k), UMisGrandezza.Forza.DaBase(d.SolN(k), ifo).ToString("0.00"), durate(d.SolDurata(k)), Pressione(k).ToString("0.00")}))
+            rel.Tabella({"Condizione", "N [" & u.F & "]", "Durata", "q [kPa]"},
+                        Enumerable.Range(0, d.SolNumero).Select(Function(k) New String() {d.SolNome(k), u.For(d.SolN(k)), durate(d.SolDurata(k)), Pressione(k).ToString("0.00")}))
             rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Sezione del modello")
 
             rel.Titolo("Metodi di calcolo", 2)
             If d.UsaMetodo(ModMetodo.Burland) Then
                 rel.Paragrafo("Burland e Burbidge (1985): s = fs·fl·q'·B^0.7·Ic, Ic = 1.71/N^1.4 con N medio sulla profondità di influenza " &
-                              If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, lun(d.MetBurProfonditaInfluenzaUtente) & " " & ul, "zI = B^0.763 (2B se N decresce con la profondità)") &
+                              If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, u.Lun(d.MetBurProfonditaInfluenzaUtente) & " " & u.L, "zI = B^0.763 (2B se N decresce con la profondità)") &
                               If(d.MetBurApplicaTerzaghiPeck, ", correzione di Terzaghi e Peck sotto falda", "") & "; a lungo termine ft = 1 + R3 + R·log(t/3) per t = " &
                               d.MetBurApplicaFtAnni.ToString("0.##") & " anni" & If(d.MetBurCarichiCiclici, ", carichi ciclici", ", carichi statici") & ".")
             End If
             If d.UsaMetodo(ModMetodo.Schmertmann) Then
-                rel.Paragrafo("Schmertmann (1978): s = C1·C2·Δq·Σ(Iz/E·Δz), passo " & lun(d.MetSchPasso) & " " & ul & ", C2 per t = " & d.MetSchApplicaC2Anni.ToString("0.##") &
+                rel.Paragrafo("Schmertmann (1978): s = C1·C2·Δq·Σ(Iz/E·Δz), passo " & u.Lun(d.MetSchPasso) & " " & u.L & ", C2 per t = " & d.MetSchApplicaC2Anni.ToString("0.##") &
                               " anni, coefficiente riduttore per sabbie sovraconsolidate " & d.MetSchRiduzioneOC.ToString("0.00") & ".")
             End If
             If d.UsaMetodo(ModMetodo.Bericchi) Then

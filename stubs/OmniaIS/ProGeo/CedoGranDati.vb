@@ -9,6 +9,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModCedoGranDati
+        Inherits ModDati
 
         ''' <summary>
         ''' The checks asked for, as bits: the immediate settlement and the long-term one.
@@ -91,23 +92,6 @@ Namespace OmniaIS.ProGeo
         Private m_schoc As Double = 0.5
         Private m_berdr As ModCedoGran.CorrelazioneDR = ModCedoGran.CorrelazioneDR.Skempton
         Private m_bersab As ModCedoGran.TipoSabbia = ModCedoGran.TipoSabbia.Normale
-        Private m_controlla As Boolean = True
-
-        Private Sub Verifica(ByVal ok As Boolean, ByVal msg As String)
-            If m_controlla AndAlso Not ok Then Throw New ArgumentException(msg)
-        End Sub
-
-        ''' <summary>
-        ''' False lets a whole table be written row by row with no check.
-        ''' </summary>
-        Public Property ControllaOgniDatoInserito As Boolean
-            Get
-                Return m_controlla
-            End Get
-            Set(ByVal v As Boolean)
-                m_controlla = v
-            End Set
-        End Property
 
 #Region "Strati"
 

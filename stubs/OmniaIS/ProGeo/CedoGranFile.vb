@@ -41,6 +41,7 @@ Namespace OmniaIS.ProGeo
     ''' names the program; with the imports of the elements of DolmenWin and of their loads.
     ''' </summary>
     Public Class DBCedoGran
+        Inherits DBModello(Of ModCedoGran)
 
         ''' <summary>
         ''' What an import from DolmenWin takes: the combinations of loads (rare and quasi-permanent
@@ -69,24 +70,20 @@ Namespace OmniaIS.ProGeo
 
         End Class
 
-        Public Property Modello As New ModCedoGran
         Public Property Dati As New DatiCedoGran
 
-        Public Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim o As New XElement("origine", New XAttribute("tipo", CInt(Dati.Origine)), New XAttribute("nodo", Dati.OriDWNodoNome), New XAttribute("travata", Dati.OriDWTravataId),
-                                  New XAttribute("macroguscio", Dati.OriDWMacroguscioId), New XAttribute("gusci", String.Join(",", Dati.OriDWGusciId)), New XAttribute("descrizione", Dati.OriDwDescFile))
-            Dim x As New XElement("file", New XAttribute("programma", dp.TitoloProg), XElement.Parse(Modello.InXml()), o)
+        ''' <summary>
+        ''' Saves the model with the origin of its data.
+        ''' </summary>
+        Public Overrides Sub SalvaFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            Dim x As XElement = FileXml(dp)
+            x.Add(New XElement("origine", New XAttribute("tipo", CInt(Dati.Origine)), New XAttribute("nodo", Dati.OriDWNodoNome), New XAttribute("travata", Dati.OriDWTravataId),
+                               New XAttribute("macroguscio", Dati.OriDWMacroguscioId), New XAttribute("gusci", String.Join(",", Dati.OriDWGusciId)), New XAttribute("descrizione", Dati.OriDwDescFile)))
             x.Save(fn)
         End Sub
 
-        ''' <summary>
-        ''' Reads a file written by SalvaFile, which becomes the program's current file.
-        ''' </summary>
-        Public Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
-            Dim x As XElement = XElement.Load(fn)
-            If x.Name <> "file" OrElse x.@programma <> dp.TitoloProg Then Throw New InvalidDataException("Il file " & fn & " non è un file di " & dp.TitoloProg & ".")
-            Modello = CType(ModModello.DaXml(GetType(ModCedoGran), x.Elements().First().ToString()), ModCedoGran)
-            Dim o As XElement = x.Element("origine")
+        Public Overrides Sub ApriFile(ByVal fn As String, ByVal dp As EstDatiProgramma)
+            Dim o As XElement = LeggiXml(fn, dp).Element("origine")
             Dati = New DatiCedoGran With {.Origine = CType(CInt(o.@tipo), DatiCedoGran.OrigineDati), .OriDWNodoNome = CInt(o.@nodo), .OriDWTravataId = CInt(o.@travata),
                                           .OriDWMacroguscioId = CInt(o.@macroguscio), .OriDwDescFile = o.@descrizione,
                                           .OriDWGusciId = o.@gusci.Split({","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) CInt(s)).ToArray()}
