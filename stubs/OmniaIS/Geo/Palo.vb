@@ -92,26 +92,6 @@ Namespace OmniaIS
     End Class
 
     ''' <summary>
-    ''' A water table: water from Z0 down to Z1, with unit weight Gw; the water pressure rises from
-    ''' the level Z0, or from the piezometric level Zp when UsaZp.
-    ''' </summary>
-    <Serializable>
-    Friend Class GeoFalda
-        Friend Z0, Z1, Gw, Zp As Double
-        Friend Attiva, UsaZp As Boolean
-
-        Friend Function Copia() As GeoFalda
-            Return CType(MemberwiseClone(), GeoFalda)
-        End Function
-
-        Friend ReadOnly Property QuotaPiezometrica As Double
-            Get
-                Return If(UsaZp, Zp, Z0)
-            End Get
-        End Property
-    End Class
-
-    ''' <summary>
     ''' The methods of a layer for one resistance, and the step of caution that combines them.
     ''' </summary>
     <Serializable>

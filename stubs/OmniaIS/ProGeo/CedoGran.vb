@@ -427,7 +427,7 @@ Namespace OmniaIS.ProGeo
                             u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), s.OCR.ToString("0.00")}))
             If d.Falde.Any(Function(f) f.Attiva) Then
                 rel.Tabella({"Falda", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gw [kN/m³]", "Z acqua [" & u.L & "]"},
-                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), u.Lun(f.Z0), u.Lun(f.Z1), f.Gw.ToString("0.00"), u.Lun(f.QuotaAcqua)}))
+                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), u.Lun(f.Z0), u.Lun(f.Z1), f.Gw.ToString("0.00"), u.Lun(f.QuotaPiezometrica)}))
             Else
                 rel.Paragrafo("Falda assente.")
             End If
@@ -516,7 +516,7 @@ Namespace OmniaIS.ProGeo
                 cad.Testo(New G2dPunto(x0 - lar, s.Z0), " " & s.Nome, Color.Black, ContentAlignment.TopLeft)
             Next
             For Each f In d.Falde.Where(Function(x) x.Attiva)
-                Dim zw As Double = f.QuotaAcqua
+                Dim zw As Double = f.QuotaPiezometrica
                 cad.Linea(New G2dPunto(x0 - lar, zw), New G2dPunto(x0 + lar, zw), Color.Blue)
                 cad.Poligono({New G2dPunto(x0 + lar * 0.7 - 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7 + 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7, zw)}, Color.Blue, Color.Blue)
             Next

@@ -9,7 +9,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModCedoGranDati
-        Inherits ModDati
+        Inherits ModDatiTerreno
 
         ''' <summary>
         ''' The checks asked for, as bits: the immediate settlement and the long-term one.
@@ -37,22 +37,6 @@ Namespace OmniaIS.ProGeo
             End Function
         End Class
 
-        ''' <summary>
-        ''' A water table between the levels Z0 (top) and Z1; the water stands at Z0, or at the
-        ''' piezometric level Zp when UsaZp is True.
-        ''' </summary>
-        <Serializable>
-        Friend Class Falda
-            Friend Z0, Z1, Gw, Zp As Double
-            Friend Attiva, UsaZp As Boolean
-
-            Friend ReadOnly Property QuotaAcqua As Double
-                Get
-                    Return If(UsaZp, Zp, Z0)
-                End Get
-            End Property
-        End Class
-
         <Serializable>
         Friend Class Carico
             Friend Nome As String
@@ -61,7 +45,6 @@ Namespace OmniaIS.ProGeo
         End Class
 
         Private ReadOnly m_strati As New List(Of Strato) From {New Strato With {.Nome = "Strato 1", .Z0 = 0, .Z1 = -20, .Gd = 18, .Gt = 20, .OCR = 1}}
-        Private ReadOnly m_falde As New List(Of Falda)
         Private m_spt As New GeoProva With {.Nome = "SPT"}
         Private m_cpt As New GeoProva With {.Nome = "CPT"}
         Private ReadOnly m_carichi As New List(Of Carico) From {New Carico With {.Nome = "Carico 1", .N = 400, .Durata = ModCedoGran.DurataCarico.Lunga}}
@@ -260,108 +243,14 @@ Namespace OmniaIS.ProGeo
             Return c
         End Function
 
-#End Region
-
-#Region "Falde"
-
-        Friend ReadOnly Property Falde As List(Of Falda)
-            Get
-                Return m_falde
-            End Get
-        End Property
-
-        Public Property FalNumero As Integer
-            Get
-                Return m_falde.Count
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero delle falde non può essere negativo.")
-                Do While m_falde.Count > n
-                    m_falde.RemoveAt(m_falde.Count - 1)
-                Loop
-                Do While m_falde.Count < n
-                    FalAggiungi()
-                Loop
-            End Set
-        End Property
-
         ''' <summary>
-        ''' Adds an active water table at -2 down to the bottom of the layers, or a copy of the last.
+        ''' An active water table at -2 down to the bottom of the layers, or a copy of the last.
         ''' </summary>
-        Public Sub FalAggiungi()
-            If m_falde.Count > 0 Then
-                Dim u As Falda = m_falde.Last()
-                m_falde.Add(New Falda With {.Z0 = u.Z0, .Z1 = u.Z1, .Gw = u.Gw, .Zp = u.Zp, .Attiva = u.Attiva, .UsaZp = u.UsaZp})
-            Else
-                Dim fondo As Double = If(m_strati.Count > 0, m_strati.Min(Function(s) s.Z1), -20)
-                m_falde.Add(New Falda With {.Z0 = -2, .Z1 = Math.Min(fondo, -3), .Gw = 9.81, .Zp = -2, .Attiva = True})
-            End If
-        End Sub
-
-        Public Sub FalElimina(ByVal i As Integer)
-            m_falde.RemoveAt(i)
-        End Sub
-
-        Public Sub FalSvuota()
-            m_falde.Clear()
-        End Sub
-
-        Public Property FalZ0(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Z0
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > m_falde(i).Z1, "La quota iniziale della falda deve essere maggiore di quella finale.")
-                m_falde(i).Z0 = v
-            End Set
-        End Property
-
-        Public Property FalZ1(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Z1
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v < m_falde(i).Z0, "La quota finale della falda deve essere minore di quella iniziale.")
-                m_falde(i).Z1 = v
-            End Set
-        End Property
-
-        Public Property FalGw(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Gw
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume dell'acqua deve essere positivo.")
-                m_falde(i).Gw = v
-            End Set
-        End Property
-
-        Public Property FalAttiva(ByVal i As Integer) As Boolean
-            Get
-                Return m_falde(i).Attiva
-            End Get
-            Set(ByVal v As Boolean)
-                m_falde(i).Attiva = v
-            End Set
-        End Property
-
-        Public Property FalUsaZp(ByVal i As Integer) As Boolean
-            Get
-                Return m_falde(i).UsaZp
-            End Get
-            Set(ByVal v As Boolean)
-                m_falde(i).UsaZp = v
-            End Set
-        End Property
-
-        Public Property FalZp(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Zp
-            End Get
-            Set(ByVal v As Double)
-                m_falde(i).Zp = v
-            End Set
-        End Property
+        Friend Overrides Function NuovaFalda() As GeoFalda
+            If Falde.Count > 0 Then Return Falde.Last().Copia()
+            Dim fondo As Double = If(m_strati.Count > 0, m_strati.Min(Function(s) s.Z1), -20)
+            Return New GeoFalda With {.Z0 = -2, .Z1 = Math.Min(fondo, -3), .Gw = 9.81, .Zp = -2, .Attiva = True}
+        End Function
 
 #End Region
 
@@ -864,17 +753,17 @@ Namespace OmniaIS.ProGeo
         ''' <summary>
         ''' The active water table that holds the level z, or Nothing.
         ''' </summary>
-        Friend Function FaldaIn(ByVal z As Double) As Falda
-            Return m_falde.FirstOrDefault(Function(f) f.Attiva AndAlso z <= f.Z0 AndAlso z >= f.Z1)
+        Friend Function FaldaIn(ByVal z As Double) As GeoFalda
+            Return Falde.FirstOrDefault(Function(f) f.Attiva AndAlso z <= f.Z0 AndAlso z >= f.Z1)
         End Function
 
         ''' <summary>
         ''' Pore pressure at level z: γw times the depth under the water's level.
         ''' </summary>
         Friend Function Pressione(ByVal z As Double) As Double
-            Dim f As Falda = FaldaIn(z)
+            Dim f As GeoFalda = FaldaIn(z)
             If f Is Nothing Then Return 0
-            Return f.Gw * Math.Max(0, f.QuotaAcqua - z)
+            Return f.Gw * Math.Max(0, f.QuotaPiezometrica - z)
         End Function
 
         ''' <summary>
@@ -886,7 +775,7 @@ Namespace OmniaIS.ProGeo
             For Each s In m_strati
                 If s.Z0 <= z Then Continue For
                 Dim tagli As New List(Of Double) From {s.Z0, Math.Max(s.Z1, z)}
-                For Each f In m_falde.Where(Function(x) x.Attiva)
+                For Each f In Falde.Where(Function(x) x.Attiva)
                     For Each q In {f.Z0, f.Z1}
                         If q < tagli(0) AndAlso q > tagli(1) Then tagli.Add(q)
                     Next

@@ -9,7 +9,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModPortaPalDati
-        Inherits ModDati
+        Inherits ModDatiTerreno
 
         ''' <summary>
         ''' A load of a case: the axial force N on the pile head, positive in compression.
@@ -112,7 +112,6 @@ Namespace OmniaIS.ProGeo
         Private m_inc As Double
         Private m_tipo As Geo.ModEsecPalo = Geo.ModEsecPalo.CFA
         Private ReadOnly m_strati As New List(Of GeoStratoPalo)
-        Private ReadOnly m_falde As New List(Of GeoFalda)
         Private ReadOnly m_spt As New List(Of GeoProva)
         Private ReadOnly m_cpt As New List(Of GeoProva)
         Private ReadOnly m_casi As New List(Of Caso)
@@ -208,7 +207,7 @@ Namespace OmniaIS.ProGeo
         Public Function DatiPaloCopia() As GeoDatiPalo
             Dim d As New GeoDatiPalo With {.Z0 = m_z0, .Lunghezza = m_lun, .Diametro = m_dia, .Inclinazione = m_inc, .Tipo = m_tipo}
             d.Strati.AddRange(m_strati.Select(Function(s) s.Copia()))
-            d.Falde.AddRange(m_falde.Select(Function(f) f.Copia()))
+            d.Falde.AddRange(Falde.Select(Function(f) f.Copia()))
             d.Spt.AddRange(m_spt.Select(Function(p) p.Copia()))
             d.Cpt.AddRange(m_cpt.Select(Function(p) p.Copia()))
             Return d
@@ -448,101 +447,14 @@ Namespace OmniaIS.ProGeo
             Return c
         End Function
 
-#End Region
-
-#Region "Falde"
-
-        Public Property FalNumero As Integer
-            Get
-                Return m_falde.Count
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero delle falde non può essere negativo.")
-                Do While m_falde.Count > n
-                    m_falde.RemoveAt(m_falde.Count - 1)
-                Loop
-                Do While m_falde.Count < n
-                    FalAggiungi()
-                Loop
-            End Set
-        End Property
-
         ''' <summary>
-        ''' Adds an active water table from the top of the layers to their bottom.
+        ''' An active water table from the top of the layers to their bottom.
         ''' </summary>
-        Public Sub FalAggiungi()
+        Friend Overrides Function NuovaFalda() As GeoFalda
             Dim z0 As Double = If(m_strati.Count > 0, m_strati.Max(Function(s) s.Z0), 0)
             Dim z1 As Double = If(m_strati.Count > 0, m_strati.Min(Function(s) s.Z1), -30)
-            m_falde.Add(New GeoFalda With {.Z0 = z0, .Z1 = z1, .Gw = 9.81, .Zp = z0, .Attiva = True})
-        End Sub
-
-        Public Sub FalElimina(ByVal i As Integer)
-            m_falde.RemoveAt(i)
-        End Sub
-
-        Public Sub FalSvuota()
-            m_falde.Clear()
-        End Sub
-
-        Public Property FalZ0(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Z0
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > m_falde(i).Z1, "La quota iniziale della falda deve essere maggiore di quella finale.")
-                m_falde(i).Z0 = v
-            End Set
-        End Property
-
-        Public Property FalZ1(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Z1
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v < m_falde(i).Z0, "La quota finale della falda deve essere minore di quella iniziale.")
-                m_falde(i).Z1 = v
-            End Set
-        End Property
-
-        Public Property FalGw(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Gw
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume dell'acqua deve essere positivo.")
-                m_falde(i).Gw = v
-            End Set
-        End Property
-
-        Public Property FalAttiva(ByVal i As Integer) As Boolean
-            Get
-                Return m_falde(i).Attiva
-            End Get
-            Set(ByVal v As Boolean)
-                m_falde(i).Attiva = v
-            End Set
-        End Property
-
-        Public Property FalUsaZp(ByVal i As Integer) As Boolean
-            Get
-                Return m_falde(i).UsaZp
-            End Get
-            Set(ByVal v As Boolean)
-                m_falde(i).UsaZp = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The piezometric level, which the water pressure rises from when FalUsaZp.
-        ''' </summary>
-        Public Property FalZp(ByVal i As Integer) As Double
-            Get
-                Return m_falde(i).Zp
-            End Get
-            Set(ByVal v As Double)
-                m_falde(i).Zp = v
-            End Set
-        End Property
+            Return New GeoFalda With {.Z0 = z0, .Z1 = z1, .Gw = 9.81, .Zp = z0, .Attiva = True}
+        End Function
 
 #End Region
 
