@@ -18,6 +18,17 @@ Namespace OmniaIS
 
         Friend MustOverride Sub Disegna(ByVal cad As CtrMiniCad, ByVal opz As Model.IndicazioniDisegno)
 
+        ''' <summary>
+        ''' Draws the model as opz says in the rectangle r of g, on white: the report's image.
+        ''' </summary>
+        Friend Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal opz As Model.IndicazioniDisegno)
+            Using cad As New CtrMiniCad With {.BackColor = Color.White}
+                cad.CadLivelli.Attiva("Disegno")
+                Disegna(cad, opz)
+                cad.Disegna(g, r)
+            End Using
+        End Sub
+
         Friend Function InXml() As String
             Dim sw As New StringWriter
             Using xw As XmlWriter = XmlWriter.Create(sw, New XmlWriterSettings With {.Indent = True})

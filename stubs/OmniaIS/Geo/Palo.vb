@@ -52,19 +52,15 @@ Namespace OmniaIS
     ''' c', su and qu in kPa, φ' in degrees) and the methods for its base and shaft resistance.
     ''' </summary>
     <Serializable>
-    Friend Class GeoStratoPalo
-        Friend Nome As String = ""
-        Friend Tipo As Geo.TipoTerreno
-        Friend ClasseTerreno As New GeoClasseTerreno
-        Friend ClasseRoccia As New GeoClasseRoccia
-        Friend Z0, Z1, Gd, Gt, Coe, Fi, Su, Qu As Double
+    Public Class GeoStratoPalo
+        Inherits GeoStrato
+
+        Friend Coe, Fi, Su, Qu As Double
         Friend MetQb As New GeoPaloInsMetQb
         Friend MetQs As New GeoPaloInsMetQs
 
-        Friend Function Copia() As GeoStratoPalo
-            Dim s As GeoStratoPalo = CType(MemberwiseClone(), GeoStratoPalo)
-            s.ClasseTerreno = New GeoClasseTerreno With {.Categoria = ClasseTerreno.Categoria}
-            s.ClasseRoccia = New GeoClasseRoccia With {.ClasseResistenza = ClasseRoccia.ClasseResistenza}
+        Friend Shadows Function Copia() As GeoStratoPalo
+            Dim s As GeoStratoPalo = CType(MyBase.Copia(), GeoStratoPalo)
             s.MetQb = MetQb.Copia()
             s.MetQs = MetQs.Copia()
             Return s
@@ -84,11 +80,6 @@ Namespace OmniaIS
                 Return Tipo = Geo.TipoTerreno.Terreno AndAlso Not ClasseTerreno.Granulare
             End Get
         End Property
-
-        Friend Function Descrizione() As String
-            If Tipo = Geo.TipoTerreno.Roccia Then Return "Roccia " & GeoClasseRoccia.DescrizioneClasseResistenza(ClasseRoccia.ClasseResistenza, True)
-            Return GeoClasseTerreno.DescrizioneCategoria(ClasseTerreno.Categoria)
-        End Function
     End Class
 
     ''' <summary>

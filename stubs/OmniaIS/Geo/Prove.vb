@@ -8,7 +8,7 @@ Namespace OmniaIS
     ''' above the first and below the last it is the nearest reading.
     ''' </summary>
     <Serializable>
-    Friend Class GeoProva
+    Public Class GeoProva
 
         Friend Nome As String = ""
         Friend ReadOnly Z As New List(Of Double)
@@ -95,18 +95,21 @@ Namespace OmniaIS
             Return s / 20
         End Function
 
-        Friend Shared Function DaCtl(ByVal c As CtlProvaSpt) As GeoProva
-            Dim p As New GeoProva With {.Nome = c.Nome}
-            p.Z.AddRange(c.Z)
-            p.V.AddRange(c.N.Select(Function(n) CDbl(n)))
-            Return p
+        ''' <summary>
+        ''' A new test of type P with the readings of a test of the archive.
+        ''' </summary>
+        Friend Shared Function DaCtl(Of P As {GeoProva, New})(ByVal c As CtlProvaSpt) As P
+            Dim t As New P With {.Nome = c.Nome}
+            t.Z.AddRange(c.Z)
+            t.V.AddRange(c.N.Select(Function(n) CDbl(n)))
+            Return t
         End Function
 
-        Friend Shared Function DaCtl(ByVal c As CtlProvaCpt) As GeoProva
-            Dim p As New GeoProva With {.Nome = c.Nome}
-            p.Z.AddRange(c.Z)
-            p.V.AddRange(c.Qc)
-            Return p
+        Friend Shared Function DaCtl(Of P As {GeoProva, New})(ByVal c As CtlProvaCpt) As P
+            Dim t As New P With {.Nome = c.Nome}
+            t.Z.AddRange(c.Z)
+            t.V.AddRange(c.Qc)
+            Return t
         End Function
 
         Friend Function CtlSpt() As CtlProvaSpt
@@ -122,6 +125,18 @@ Namespace OmniaIS
             c.Qc.AddRange(V)
             Return c
         End Function
+
+        ''' <summary>
+        ''' Draws the readings, from the highest down, as a line through x0 + lar·V/vmax at each
+        ''' level; with scritta, also the name of the test at the highest.
+        ''' </summary>
+        Friend Sub Disegna(ByVal cad As CtrMiniCad, ByVal x0 As Double, ByVal lar As Double, ByVal vmax As Double, ByVal colore As Color, ByVal scritta As Boolean)
+            Dim ord = Enumerable.Range(0, Z.Count).OrderByDescending(Function(j) Z(j)).ToList()
+            For k As Integer = 1 To ord.Count - 1
+                cad.Linea(New G2dPunto(x0 + lar * V(ord(k - 1)) / vmax, Z(ord(k - 1))), New G2dPunto(x0 + lar * V(ord(k)) / vmax, Z(ord(k))), colore)
+            Next
+            If scritta AndAlso ord.Count > 0 Then cad.Testo(New G2dPunto(x0 + lar * V(ord(0)) / vmax, Z(ord(0))), Nome, colore, ContentAlignment.BottomLeft)
+        End Sub
 
     End Class
 

@@ -80,4 +80,42 @@ Namespace OmniaIS
 
     End Class
 
+    ''' <summary>
+    ''' A layer of soil or rock from the level Z0 down to Z1, with its class and its unit weights
+    ''' dry (Gd) and saturated (Gt); each program's layer adds its own parameters.
+    ''' </summary>
+    <Serializable>
+    Public Class GeoStrato
+        Friend Nome As String = ""
+        Friend Tipo As Geo.TipoTerreno
+        Friend ClasseTerreno As New GeoClasseTerreno
+        Friend ClasseRoccia As New GeoClasseRoccia
+        Friend Z0, Z1, Gd, Gt As Double
+
+        ''' <summary>
+        ''' A copy with classes of its own.
+        ''' </summary>
+        Friend Function Copia() As GeoStrato
+            Dim s As GeoStrato = CType(MemberwiseClone(), GeoStrato)
+            s.ClasseTerreno = New GeoClasseTerreno With {.Categoria = ClasseTerreno.Categoria}
+            s.ClasseRoccia = New GeoClasseRoccia With {.ClasseResistenza = ClasseRoccia.ClasseResistenza}
+            Return s
+        End Function
+
+        ''' <summary>
+        ''' The soil category, or the rock class.
+        ''' </summary>
+        Friend Function Classe() As String
+            If Tipo = Geo.TipoTerreno.Roccia Then Return "Roccia " & GeoClasseRoccia.DescrizioneClasseResistenza(ClasseRoccia.ClasseResistenza, True)
+            Return GeoClasseTerreno.DescrizioneCategoria(ClasseTerreno.Categoria)
+        End Function
+
+        ''' <summary>
+        ''' The colour of the layer in a drawing: rock, granular or cohesive soil.
+        ''' </summary>
+        Friend Function Colore() As Color
+            Return If(Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia, If(ClasseTerreno.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
+        End Function
+    End Class
+
 End Namespace

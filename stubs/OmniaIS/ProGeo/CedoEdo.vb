@@ -162,7 +162,7 @@ Namespace OmniaIS.ProGeo
                 rel.Paragrafo("Fondazione rettangolare di base " & u.Lun(d.CarRettLatoX) & " " & u.L & " e lunghezza " & u.Lun(d.CarRettLatoY) & " " & u.L & ", piano di posa alla quota " & u.Lun(d.CarQuota) & " " & u.L & ".")
             End If
             rel.Tabella({"Condizione", "N [" & u.F & "]"}, Enumerable.Range(0, d.CarNumero).Select(Function(i) New String() {d.CarNome(i), u.For(d.CarValore(i))}))
-            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Sezione del modello")
+            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni}), "Sezione del modello")
 
             rel.Titolo("Metodo di calcolo", 2)
             rel.Paragrafo("Deformabilità: " & s_metodi(d.MetCalc) & ". Incremento di tensione al centro della fondazione secondo Boussinesq; " &
@@ -179,14 +179,6 @@ Namespace OmniaIS.ProGeo
             Next
             Return rel
         End Function
-
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
 
         ''' <summary>
         ''' A vertical section: the layers as bands with their names down to the depth of the

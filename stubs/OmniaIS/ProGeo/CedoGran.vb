@@ -225,7 +225,7 @@ Namespace OmniaIS.ProGeo
             Dim ic As Double = 1.71 / n ^ 1.4
             Dim q As Double = Pressione(i) - d.Pressione(z0)
             Dim sv0 As Double = d.TensioneEfficace(z0)
-            Dim s As ModCedoGranDati.Strato = d.StratoIn(z0 - 0.001)
+            Dim s As GeoStratoCedoGran = d.StratoIn(z0 - 0.001)
             Dim ocr As Double = If(s Is Nothing, 1, s.OCR)
             Dim sp As Double = ocr * sv0
             Dim qe As Double
@@ -284,7 +284,7 @@ Namespace OmniaIS.ProGeo
                 Dim iz As Double = If(z < zp, iz0 + (izp - iz0) * z / zp, izp * (zmax - z) / (zmax - zp))
                 Dim qc As Double = Lettura(d.Cpt, z0 - z)
                 If qc <= 0 Then Return New Risultato With {.Motivo = "resistenza alla punta nulla a " & (z0 - z).ToString("0.00") & " m"}
-                Dim s As ModCedoGranDati.Strato = d.StratoIn(z0 - z)
+                Dim s As GeoStratoCedoGran = d.StratoIn(z0 - z)
                 somma += iz / (ke * qc) * dz * If(s IsNot Nothing AndAlso s.OCR > 1, d.MetSchRiduzioneOC, 1)
             Next
             Dim c2 As Double = If(d.MetSchApplicaC2, 1 + 0.2 * Math.Log10(d.MetSchApplicaC2Anni / 0.1), 1)
@@ -444,7 +444,7 @@ Namespace OmniaIS.ProGeo
             Dim durate As String() = {"Media", "Breve", "Lunga"}
             rel.Tabella({"Condizione", "N [" & u.F & "]", "Durata", "q [kPa]"},
                         Enumerable.Range(0, d.SolNumero).Select(Function(k) New String() {d.SolNome(k), u.For(d.SolN(k)), durate(d.SolDurata(k)), Pressione(k).ToString("0.00")}))
-            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Sezione del modello")
+            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, New ModCedoGranIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceSollecitazione = If(m_dati.SolNumero > 0, 0, -1)}), "Sezione del modello")
 
             rel.Titolo("Metodi di calcolo", 2)
             If d.UsaMetodo(ModMetodo.Burland) Then
@@ -484,14 +484,6 @@ Namespace OmniaIS.ProGeo
             Return rel
         End Function
 
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New ModCedoGranIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceSollecitazione = If(m_dati.SolNumero > 0, 0, -1)})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
-
 #End Region
 
 #Region "Disegno"
@@ -510,16 +502,10 @@ Namespace OmniaIS.ProGeo
             Dim lar As Double = Math.Max(3 * b, 5)
             Dim zsup As Double = Math.Max(If(d.StrNumero > 0, d.Strati.Max(Function(s) s.Z0), 0), d.FonZ0 + d.FonAltezza)
             For Each s In d.Strati
-                Dim colore As Color = If(s.Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia,
-                                         If(s.ClasseTerreno.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
-                cad.Poligono({New G2dPunto(x0 - lar, s.Z0), New G2dPunto(x0 + lar, s.Z0), New G2dPunto(x0 + lar, s.Z1), New G2dPunto(x0 - lar, s.Z1)}, colore, Color.Gray)
+                cad.Poligono({New G2dPunto(x0 - lar, s.Z0), New G2dPunto(x0 + lar, s.Z0), New G2dPunto(x0 + lar, s.Z1), New G2dPunto(x0 - lar, s.Z1)}, s.Colore(), Color.Gray)
                 cad.Testo(New G2dPunto(x0 - lar, s.Z0), " " & s.Nome, Color.Black, ContentAlignment.TopLeft)
             Next
-            For Each f In d.Falde.Where(Function(x) x.Attiva)
-                Dim zw As Double = f.QuotaPiezometrica
-                cad.Linea(New G2dPunto(x0 - lar, zw), New G2dPunto(x0 + lar, zw), Color.Blue)
-                cad.Poligono({New G2dPunto(x0 + lar * 0.7 - 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7 + 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7, zw)}, Color.Blue, Color.Blue)
-            Next
+            GeoFalda.Disegna(cad, d.Falde, x0 - lar, x0 + lar, x0 + lar * 0.7)
             Dim z0 As Double = d.FonZ0
             Dim h As Double = Math.Max(d.FonAltezza, 0.05)
             cad.Poligono({New G2dPunto(x0 - b / 2, z0), New G2dPunto(x0 + b / 2, z0), New G2dPunto(x0 + b / 2, z0 + h), New G2dPunto(x0 - b / 2, z0 + h)}, Color.Silver, Color.Black)
@@ -543,12 +529,9 @@ Namespace OmniaIS.ProGeo
             For Each p In {d.Spt, d.Cpt}
                 If p.NumeroDati = 0 Then Continue For
                 Dim vmax As Double = Math.Max(p.V.Max(), 1)
-                Dim ord = Enumerable.Range(0, p.NumeroDati).OrderByDescending(Function(j) p.Z(j)).ToList()
                 Dim colore As Color = If(p Is d.Spt, Color.DarkGreen, Color.DarkRed)
-                cad.Linea(New G2dPunto(xs, zsup), New G2dPunto(xs, p.Z(ord.Last())), Color.Gray)
-                For k As Integer = 1 To ord.Count - 1
-                    cad.Linea(New G2dPunto(xs + lar * p.V(ord(k - 1)) / vmax, p.Z(ord(k - 1))), New G2dPunto(xs + lar * p.V(ord(k)) / vmax, p.Z(ord(k))), colore)
-                Next
+                cad.Linea(New G2dPunto(xs, zsup), New G2dPunto(xs, p.Z.Min()), Color.Gray)
+                p.Disegna(cad, xs, lar, vmax, colore, False)
                 cad.Testo(New G2dPunto(xs, zsup), If(p Is d.Spt, "Nspt", "qc"), colore, ContentAlignment.BottomLeft)
                 xs += lar * 1.2
             Next

@@ -3,13 +3,23 @@
 Namespace OmniaIS.ProGeo
 
     ''' <summary>
+    ''' A layer of IS CedoGran: its class, levels (m), unit weights (kN/m³) and OCR.
+    ''' </summary>
+    <Serializable>
+    Public Class GeoStratoCedoGran
+        Inherits GeoStrato
+
+        Friend OCR As Double
+    End Class
+
+    ''' <summary>
     ''' The data of IS CedoGran, in base units (m, kN, kPa, kN/m³; times in years). While
     ''' ControllaOgniDatoInserito is True a setter refuses a value out of its range with an
     ''' ArgumentException and leaves the data as they were.
     ''' </summary>
     <Serializable>
     Public Class ModCedoGranDati
-        Inherits ModDatiTerreno
+        Inherits ModDatiTerreno(Of GeoStratoCedoGran)
 
         ''' <summary>
         ''' The checks asked for, as bits: the immediate settlement and the long-term one.
@@ -22,29 +32,12 @@ Namespace OmniaIS.ProGeo
         End Enum
 
         <Serializable>
-        Friend Class Strato
-            Friend Nome As String
-            Friend Tipo As Geo.TipoTerreno
-            Friend ClasseTerreno As New GeoClasseTerreno
-            Friend ClasseRoccia As New GeoClasseRoccia
-            Friend Z0, Z1, Gd, Gt, OCR As Double
-
-            Friend Function Copia() As Strato
-                Dim s As Strato = CType(MemberwiseClone(), Strato)
-                s.ClasseTerreno = New GeoClasseTerreno With {.Categoria = ClasseTerreno.Categoria}
-                s.ClasseRoccia = New GeoClasseRoccia With {.ClasseResistenza = ClasseRoccia.ClasseResistenza}
-                Return s
-            End Function
-        End Class
-
-        <Serializable>
         Friend Class Carico
             Friend Nome As String
             Friend N As Double
             Friend Durata As ModCedoGran.DurataCarico
         End Class
 
-        Private ReadOnly m_strati As New List(Of Strato) From {New Strato With {.Nome = "Strato 1", .Z0 = 0, .Z1 = -20, .Gd = 18, .Gt = 20, .OCR = 1}}
         Private m_spt As New GeoProva With {.Nome = "SPT"}
         Private m_cpt As New GeoProva With {.Nome = "CPT"}
         Private ReadOnly m_carichi As New List(Of Carico) From {New Carico With {.Nome = "Carico 1", .N = 400, .Durata = ModCedoGran.DurataCarico.Lunga}}
@@ -76,143 +69,36 @@ Namespace OmniaIS.ProGeo
         Private m_berdr As ModCedoGran.CorrelazioneDR = ModCedoGran.CorrelazioneDR.Skempton
         Private m_bersab As ModCedoGran.TipoSabbia = ModCedoGran.TipoSabbia.Normale
 
+        Public Sub New()
+            Strati.Add(New GeoStratoCedoGran With {.Nome = "Strato 1", .Z0 = 0, .Z1 = -20, .Gd = 18, .Gt = 20, .OCR = 1})
+        End Sub
+
 #Region "Strati"
-
-        Friend ReadOnly Property Strati As List(Of Strato)
-            Get
-                Return m_strati
-            End Get
-        End Property
-
-        Public Property StrNumero As Integer
-            Get
-                Return m_strati.Count
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero degli strati non può essere negativo.")
-                Do While m_strati.Count > n
-                    m_strati.RemoveAt(m_strati.Count - 1)
-                Loop
-                Do While m_strati.Count < n
-                    StrAggiungi()
-                Loop
-            End Set
-        End Property
 
         ''' <summary>
         ''' Adds a layer as thick as the last one under it, with its properties; the first layer
         ''' goes from 0 to -10.
         ''' </summary>
-        Public Sub StrAggiungi()
-            Dim s As Strato
-            If m_strati.Count = 0 Then
-                s = New Strato With {.Z0 = 0, .Z1 = -10, .Gd = 18, .Gt = 20, .OCR = 1}
+        Public Overrides Sub StrAggiungi()
+            Dim s As GeoStratoCedoGran
+            If Strati.Count = 0 Then
+                s = New GeoStratoCedoGran With {.Z0 = 0, .Z1 = -10, .Gd = 18, .Gt = 20, .OCR = 1}
             Else
-                s = m_strati.Last().Copia()
-                s.Z0 = m_strati.Last().Z1
-                s.Z1 = s.Z0 - Math.Max(m_strati.Last().Z0 - m_strati.Last().Z1, 1)
+                s = CType(Strati.Last().Copia(), GeoStratoCedoGran)
+                s.Z0 = Strati.Last().Z1
+                s.Z1 = s.Z0 - Math.Max(Strati.Last().Z0 - Strati.Last().Z1, 1)
             End If
-            s.Nome = "Strato " & (m_strati.Count + 1)
-            m_strati.Add(s)
+            s.Nome = "Strato " & (Strati.Count + 1)
+            Strati.Add(s)
         End Sub
-
-        Public Sub StrElimina(ByVal i As Integer)
-            m_strati.RemoveAt(i)
-        End Sub
-
-        Public Sub StrSvuota()
-            m_strati.Clear()
-        End Sub
-
-        Public Property StrNome(ByVal i As Integer) As String
-            Get
-                Return m_strati(i).Nome
-            End Get
-            Set(ByVal v As String)
-                m_strati(i).Nome = v
-            End Set
-        End Property
-
-        Public Property StrTipo(ByVal i As Integer) As Geo.TipoTerreno
-            Get
-                Return m_strati(i).Tipo
-            End Get
-            Set(ByVal v As Geo.TipoTerreno)
-                m_strati(i).Tipo = v
-            End Set
-        End Property
-
-        Public Property StrClasseTerreno(ByVal i As Integer) As GeoClasseTerreno
-            Get
-                Return m_strati(i).ClasseTerreno
-            End Get
-            Set(ByVal v As GeoClasseTerreno)
-                m_strati(i).ClasseTerreno = v
-            End Set
-        End Property
-
-        Public Property StrClasseRoccia(ByVal i As Integer) As GeoClasseRoccia
-            Get
-                Return m_strati(i).ClasseRoccia
-            End Get
-            Set(ByVal v As GeoClasseRoccia)
-                m_strati(i).ClasseRoccia = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The level of the top of the layer.
-        ''' </summary>
-        Public Property StrZ0(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Z0
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > m_strati(i).Z1, "La quota iniziale dello strato deve essere maggiore di quella finale.")
-                m_strati(i).Z0 = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The level of the bottom of the layer.
-        ''' </summary>
-        Public Property StrZ1(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Z1
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v < m_strati(i).Z0, "La quota finale dello strato deve essere minore di quella iniziale.")
-                m_strati(i).Z1 = v
-            End Set
-        End Property
-
-        Public Property StrGd(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Gd
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume secco deve essere positivo.")
-                m_strati(i).Gd = v
-            End Set
-        End Property
-
-        Public Property StrGt(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Gt
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume saturo deve essere positivo.")
-                m_strati(i).Gt = v
-            End Set
-        End Property
 
         Public Property StrOCR(ByVal i As Integer) As Double
             Get
-                Return m_strati(i).OCR
+                Return Strati(i).OCR
             End Get
             Set(ByVal v As Double)
                 Verifica(v >= 1, "Il grado di sovraconsolidazione non può essere minore di 1.")
-                m_strati(i).OCR = v
+                Strati(i).OCR = v
             End Set
         End Property
 
@@ -220,12 +106,12 @@ Namespace OmniaIS.ProGeo
         ''' The layers replaced by a stratigraphy of the archive.
         ''' </summary>
         Public Sub StrCopiaDatiCtl(ByVal c As CtlStratigrafia)
-            m_strati.Clear()
+            Strati.Clear()
             For Each x In c.Strati
-                Dim s As New Strato With {.Nome = x.Nome, .Tipo = x.Tipo, .Z0 = x.Z0, .Z1 = x.Z1, .Gd = x.Gd, .Gt = x.Gt, .OCR = Math.Max(1, x.OCR)}
+                Dim s As New GeoStratoCedoGran With {.Nome = x.Nome, .Tipo = x.Tipo, .Z0 = x.Z0, .Z1 = x.Z1, .Gd = x.Gd, .Gt = x.Gt, .OCR = Math.Max(1, x.OCR)}
                 s.ClasseTerreno.Categoria = x.ClasseTerreno.Categoria
                 s.ClasseRoccia.ClasseResistenza = x.ClasseRoccia.ClasseResistenza
-                m_strati.Add(s)
+                Strati.Add(s)
             Next
         End Sub
 
@@ -234,7 +120,7 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Public Function StrCopiaDatiCtl() As CtlStratigrafia
             Dim c As New CtlStratigrafia With {.Nome = "Stratigrafia"}
-            For Each s In m_strati
+            For Each s In Strati
                 Dim x As New CtlStrato With {.Nome = s.Nome, .Tipo = s.Tipo, .Z0 = s.Z0, .Z1 = s.Z1, .Gd = s.Gd, .Gt = s.Gt, .OCR = s.OCR}
                 x.ClasseTerreno.Categoria = s.ClasseTerreno.Categoria
                 x.ClasseRoccia.ClasseResistenza = s.ClasseRoccia.ClasseResistenza
@@ -248,7 +134,7 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Friend Overrides Function NuovaFalda() As GeoFalda
             If Falde.Count > 0 Then Return Falde.Last().Copia()
-            Dim fondo As Double = If(m_strati.Count > 0, m_strati.Min(Function(s) s.Z1), -20)
+            Dim fondo As Double = If(Strati.Count > 0, Strati.Min(Function(s) s.Z1), -20)
             Return New GeoFalda With {.Z0 = -2, .Z1 = Math.Min(fondo, -3), .Gw = 9.81, .Zp = -2, .Attiva = True}
         End Function
 
@@ -306,7 +192,7 @@ Namespace OmniaIS.ProGeo
         End Property
 
         Public Sub SptCopiaDatiCtl(ByVal c As CtlProvaSpt)
-            m_spt = GeoProva.DaCtl(c)
+            m_spt = GeoProva.DaCtl(Of GeoProva)(c)
         End Sub
 
         Public Function SptCopiaDatiCtl() As CtlProvaSpt
@@ -351,7 +237,7 @@ Namespace OmniaIS.ProGeo
         End Property
 
         Public Sub CptCopiaDatiCtl(ByVal c As CtlProvaCpt)
-            m_cpt = GeoProva.DaCtl(c)
+            m_cpt = GeoProva.DaCtl(Of GeoProva)(c)
         End Sub
 
         Public Function CptCopiaDatiCtl() As CtlProvaCpt
@@ -772,7 +658,7 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Friend Function TensioneEfficace(ByVal z As Double) As Double
             Dim sv As Double = 0
-            For Each s In m_strati
+            For Each s In Strati
                 If s.Z0 <= z Then Continue For
                 Dim tagli As New List(Of Double) From {s.Z0, Math.Max(s.Z1, z)}
                 For Each f In Falde.Where(Function(x) x.Attiva)
@@ -792,8 +678,8 @@ Namespace OmniaIS.ProGeo
         ''' <summary>
         ''' The layer that holds the level z, Nothing where there is none.
         ''' </summary>
-        Friend Function StratoIn(ByVal z As Double) As Strato
-            Return m_strati.FirstOrDefault(Function(s) z <= s.Z0 AndAlso z >= s.Z1)
+        Friend Function StratoIn(ByVal z As Double) As GeoStratoCedoGran
+            Return Strati.FirstOrDefault(Function(s) z <= s.Z0 AndAlso z >= s.Z1)
         End Function
 
 #End Region

@@ -84,8 +84,8 @@ Namespace OmniaIS.ProGeo
             Dim g As GeoDatiPalo = Terreno()
             Dim cima As Double = If(m_dati.Strati.Count > 0, m_dati.Strati.Max(Function(s) s.Z0), 0)
             Dim l As New List(Of GeoIntPunto)
-            For j As Integer = 0 To prova.Prova.Z.Count - 1
-                Dim q As Double = prova.Prova.Z(j)
+            For j As Integer = 0 To prova.Z.Count - 1
+                Dim q As Double = prova.Z(j)
                 Dim p As New GeoIntPunto With {.Quota = q, .Profondita = cima - q, .Sv = g.TensioneTotale(q), .U = g.Pressione(q), .Sve = g.TensioneEfficace(q),
                                                .Pa = m_opzioni.Pa, .OCR = 1, .D50 = Double.NaN}
                 Dim i As Integer = g.StratoA(q)
@@ -94,10 +94,10 @@ Namespace OmniaIS.ProGeo
                     p.D50 = m_dati.Strati(i).D50 * 1000
                 End If
                 If cpt Then
-                    p.Qc = prova.Prova.V(j)
+                    p.Qc = prova.V(j)
                     m_dati.IntOpzCopiaDatiCpt().Correggi(p, prova.Cpt)
                 Else
-                    p.N = prova.Prova.V(j)
+                    p.N = prova.V(j)
                     m_dati.IntOpzCopiaDatiSpt().Correggi(p, prova.Spt)
                 End If
                 l.Add(p)
@@ -116,7 +116,7 @@ Namespace OmniaIS.ProGeo
                 Dim c As GeoIntCorrelazioni = m_dati.Strati(i).Met.Correlazioni(cpt, p)
                 If Not c.Attivo OrElse c.Metodi.Count = 0 Then Continue For
                 For Each prova In If(cpt, m_dati.Cpt, m_dati.Spt)
-                    Dim rp As New RisProva With {.Nome = prova.Prova.Nome, .Cpt = cpt}
+                    Dim rp As New RisProva With {.Nome = prova.Nome, .Cpt = cpt}
                     For Each x In Punti(prova, cpt).Where(Function(y) g.StratoA(y.Quota) = i)
                         Dim punto As GeoIntPunto = x
                         Dim v As List(Of Double) = c.Metodi.Select(Function(m) c.Valore(m, punto)).Where(Function(y) Not Double.IsNaN(y) AndAlso Not Double.IsInfinity(y)).ToList()
@@ -154,13 +154,8 @@ Namespace OmniaIS.ProGeo
             rel.Titolo("Stratigrafia", 2)
             rel.Tabella({"Strato", "Tipo", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gd [" & u.G & "]", "gt [" & u.G & "]", "OCR", "D50 [mm]", "Descrizione"},
                         d.Strati.Select(Function(s) New String() {s.Nome, s.Classe(), u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), s.OCR.ToString("0.00"), (s.D50 * 1000).ToString("0.000"), s.Descrizione}))
-            If d.Falde.Count = 0 Then
-                rel.Paragrafo("Nessuna falda.")
-            Else
-                rel.Tabella({"Falda", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gw [" & u.G & "]", "Attiva", "Z piez. [" & u.L & "]"},
-                            d.Falde.Select(Function(f, k) New String() {"Falda " & (k + 1), u.Lun(f.Z0), u.Lun(f.Z1), u.Pes(f.Gw), If(f.Attiva, "Si", "No"), u.Lun(f.QuotaPiezometrica)}))
-            End If
-            rel.Immagine(Sub(gr, r) DisegnaImmagine(gr, r, ind), "Stratigrafia e prove")
+            GeoFalda.Relazione(rel, u, d.Falde)
+            rel.Immagine(Sub(gr, r) DisegnaImmagine(gr, r, New ModCarTerIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni}), "Stratigrafia e prove")
 
             Dim os As GeoIntOpzSpt = d.IntOpzCopiaDatiSpt()
             Dim oc As GeoIntOpzCpt = d.IntOpzCopiaDatiCpt()
@@ -169,7 +164,7 @@ Namespace OmniaIS.ProGeo
                                         "sovraccarico {4} ((N1)60 = CN·N60, CN = √(pa/σ'v0) ≤ {5}); pa = {6} kPa.",
                                         SiNo(os.Energia), SiNo(os.Aste), SiNo(os.Campionatore), SiNo(os.Foro), SiNo(os.Sovraccarico), GeoIntOpzSpt.CnMax, m_opzioni.Pa))
             For Each p In d.Spt
-                rel.Titolo("Prova " & p.Prova.Nome, 3)
+                rel.Titolo("Prova " & p.Nome, 3)
                 rel.Paragrafo(String.Format("Rapporto di energia {0}%, diametro del foro {1} mm, campionatore {2}, aste fuori terra {3} m.",
                                             p.Spt.Energia, p.Spt.DiametroForo, If(p.Spt.ConAstuccio, "con astuccio", "senza astuccio"), p.Spt.AsteFuoriTerra))
                 rel.Tabella({"Quota [" & u.L & "]", "N", "σ'v0 [" & u.P & "]", "CE", "CR", "CS", "CB", "N60", "CN", "Ncorr"},
@@ -178,7 +173,7 @@ Namespace OmniaIS.ProGeo
             rel.Titolo("Prove CPT", 2)
             rel.Paragrafo(String.Format("Correzione per l'area netta delle punte elettriche {0} (qt = qc + u0·(1 - a)); qc1 = (qt/pa)·(pa/σ'v0)^{1}.", SiNo(oc.AreaNetta), oc.Esponente))
             For Each p In d.Cpt
-                rel.Titolo("Prova " & p.Prova.Nome, 3)
+                rel.Titolo("Prova " & p.Nome, 3)
                 rel.Paragrafo("Punta " & If(p.Cpt.Elettrica, "elettrica, rapporto delle aree a = " & p.Cpt.RapportoAree, "meccanica") & ".")
                 rel.Tabella({"Quota [" & u.L & "]", "qc [" & u.P & "]", "σv0 [" & u.P & "]", "u0 [" & u.P & "]", "σ'v0 [" & u.P & "]", "qt [" & u.P & "]", "qc1"},
                             Punti(p, True).Select(Function(x) New String() {u.Lun(x.Quota), u.Pre(x.Qc), u.Pre(x.Sv), u.Pre(x.U), u.Pre(x.Sve), u.Pre(x.Qt), Num(x.Qc1)}))
@@ -226,14 +221,6 @@ Namespace OmniaIS.ProGeo
             Return s
         End Function
 
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New ModCarTerIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
-
 #End Region
 
 #Region "Disegno"
@@ -250,8 +237,7 @@ Namespace OmniaIS.ProGeo
             Dim lar As Double = Math.Max(1, (cima - fondo) / 3)
             For i As Integer = 0 To d.Strati.Count - 1
                 Dim s As GeoStratoCarTer = d.Strati(i)
-                Dim colore As Color = If(s.Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia, If(s.ClasseTerreno.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
-                cad.Poligono({New G2dPunto(0, s.Z0), New G2dPunto(lar, s.Z0), New G2dPunto(lar, s.Z1), New G2dPunto(0, s.Z1)}, colore, Color.Gray)
+                cad.Poligono({New G2dPunto(0, s.Z0), New G2dPunto(lar, s.Z0), New G2dPunto(lar, s.Z1), New G2dPunto(0, s.Z1)}, s.Colore(), Color.Gray)
                 cad.Testo(New G2dPunto(0, s.Z0), " " & s.Nome & " - " & s.Classe(), Color.Black, ContentAlignment.TopLeft)
                 Dim righe As New List(Of String)
                 For k As Integer = 0 To 3
@@ -260,24 +246,15 @@ Namespace OmniaIS.ProGeo
                 Next
                 If righe.Count > 0 Then cad.Testo(New G2dPunto(lar, (s.Z0 + s.Z1) / 2), String.Join(vbLf, righe) & " ", Color.DarkBlue, ContentAlignment.MiddleRight)
             Next
-            For Each f In d.Falde.Where(Function(x) x.Attiva)
-                Dim zw As Double = f.QuotaPiezometrica
-                cad.Linea(New G2dPunto(0, zw), New G2dPunto(lar, zw), Color.Blue)
-                cad.Poligono({New G2dPunto(lar * 0.9 - 0.2, zw + 0.3), New G2dPunto(lar * 0.9 + 0.2, zw + 0.3), New G2dPunto(lar * 0.9, zw)}, Color.Blue, Color.Blue)
-            Next
+            GeoFalda.Disegna(cad, d.Falde, 0, lar, lar * 0.9)
             ' The test profiles: a width of lar for the largest reading of each kind.
             Dim xs As Double = lar * 1.2
             For Each prove In {d.Spt, d.Cpt}
                 Dim colore As Color = If(prove Is d.Spt, Color.DarkGreen, Color.DarkRed)
-                Dim vmax As Double = prove.SelectMany(Function(p) p.Prova.V).DefaultIfEmpty(0).Max()
+                Dim vmax As Double = prove.SelectMany(Function(p) p.V).DefaultIfEmpty(0).Max()
                 If vmax <= 0 Then vmax = 1
-                For Each x In prove
-                    Dim p As GeoProva = x.Prova
-                    Dim ord = Enumerable.Range(0, p.Z.Count).OrderByDescending(Function(j) p.Z(j)).ToList()
-                    For k As Integer = 1 To ord.Count - 1
-                        cad.Linea(New G2dPunto(xs + lar * p.V(ord(k - 1)) / vmax, p.Z(ord(k - 1))), New G2dPunto(xs + lar * p.V(ord(k)) / vmax, p.Z(ord(k))), colore)
-                    Next
-                    If ord.Count > 0 Then cad.Testo(New G2dPunto(xs + lar * p.V(ord(0)) / vmax, p.Z(ord(0))), p.Nome, colore, ContentAlignment.BottomLeft)
+                For Each p In prove
+                    p.Disegna(cad, xs, lar, vmax, colore, True)
                 Next
                 If prove.Count > 0 Then
                     cad.Linea(New G2dPunto(xs, cima), New G2dPunto(xs, fondo), Color.Gray)

@@ -358,7 +358,7 @@ Namespace OmniaIS.ProGeo
             rel.Tabella({"Condizione", "Nz [" & u.F & "]", "Tx [" & u.F & "]", "Ty [" & u.F & "]", "Mx [" & u.M & "]", "My [" & u.M & "]", "Mz [" & u.M & "]"},
                         Enumerable.Range(0, d.SolNumero).Select(Function(c) New String() {
                             d.SolNome(c), u.[For](d.SolNz(c)), u.[For](d.SolTx(c)), u.[For](d.SolTy(c)), u.Mom(d.SolMx(c)), u.Mom(d.SolMy(c)), u.Mom(d.SolMz(c))}))
-            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Pianta dei pali e punto di applicazione")
+            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni}), "Pianta dei pali e punto di applicazione")
 
             rel.Titolo("Metodo di calcolo", 2)
             rel.Paragrafo("Rigidezza assiale dei pali secondo Randolph e Wroth (1978) con G crescente con la profondità; rigidezza trasversale, rotazionale e torsionale " &
@@ -396,14 +396,6 @@ Namespace OmniaIS.ProGeo
         Private Shared Function Num(ByVal v As Double) As String
             Return v.ToString("0.000E+0")
         End Function
-
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
 
         ''' <summary>
         ''' The plan: each pile as a circle of its diameter with its number, the plan of an

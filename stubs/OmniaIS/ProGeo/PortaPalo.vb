@@ -258,13 +258,8 @@ Namespace OmniaIS.ProGeo
 
             rel.Titolo("Stratigrafia", 2)
             rel.Tabella({"Strato", "Tipo", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gd [" & u.G & "]", "gt [" & u.G & "]", "c' [" & u.P & "]", "fi [°]", "su [" & u.P & "]", "qu [" & u.P & "]"},
-                        g.Strati.Select(Function(s) New String() {s.Nome, s.Descrizione(), u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), u.Pre(s.Coe), s.Fi.ToString("0.0"), u.Pre(s.Su), u.Pre(s.Qu)}))
-            If g.Falde.Count = 0 Then
-                rel.Paragrafo("Nessuna falda.")
-            Else
-                rel.Tabella({"Falda", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gw [" & u.G & "]", "Attiva", "Z piez. [" & u.L & "]"},
-                            g.Falde.Select(Function(f, k) New String() {"Falda " & (k + 1), u.Lun(f.Z0), u.Lun(f.Z1), u.Pes(f.Gw), If(f.Attiva, "Si", "No"), u.Lun(f.QuotaPiezometrica)}))
-            End If
+                        g.Strati.Select(Function(s) New String() {s.Nome, s.Classe(), u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), u.Pre(s.Coe), s.Fi.ToString("0.0"), u.Pre(s.Su), u.Pre(s.Qu)}))
+            GeoFalda.Relazione(rel, u, g.Falde)
             For Each p In g.Spt
                 rel.Paragrafo("Prova SPT " & p.Nome & ":")
                 rel.Tabella({"Quota [" & u.L & "]", "Nspt"}, p.Z.Select(Function(z, k) New String() {u.Lun(z), p.V(k).ToString("0")}))
@@ -273,7 +268,7 @@ Namespace OmniaIS.ProGeo
                 rel.Paragrafo("Prova CPT " & p.Nome & ":")
                 rel.Tabella({"Quota [" & u.L & "]", "qc [" & u.P & "]"}, p.Z.Select(Function(z, k) New String() {u.Lun(z), u.Pre(p.V(k))}))
             Next
-            rel.Immagine(Sub(gr, r) DisegnaImmagine(gr, r, ind), "Sezione del palo e del terreno")
+            rel.Immagine(Sub(gr, r) DisegnaImmagine(gr, r, New ModPortaPalIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceCaso = -1}), "Sezione del palo e del terreno")
 
             rel.Titolo("Metodi di calcolo", 2)
             rel.Tabella({"Strato", "Portata di base (qb)", "Portata laterale (fs)", "Combinazione"},
@@ -309,14 +304,6 @@ Namespace OmniaIS.ProGeo
             Return rel
         End Function
 
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New ModPortaPalIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceCaso = -1})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
-
 #End Region
 
 #Region "Disegno"
@@ -333,14 +320,9 @@ Namespace OmniaIS.ProGeo
             If ind IsNot Nothing Then ic = ind.IndiceCaso
             Dim lar As Double = Math.Max(d.Lunghezza / 3, 5 * d.Diametro)
             For Each s In d.Strati
-                Dim colore As Color = If(s.Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia, If(s.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
-                cad.Poligono({New G2dPunto(-lar, s.Z0), New G2dPunto(lar, s.Z0), New G2dPunto(lar, s.Z1), New G2dPunto(-lar, s.Z1)}, colore, Color.Gray)
+                cad.Poligono({New G2dPunto(-lar, s.Z0), New G2dPunto(lar, s.Z0), New G2dPunto(lar, s.Z1), New G2dPunto(-lar, s.Z1)}, s.Colore(), Color.Gray)
             Next
-            For Each f In d.Falde.Where(Function(x) x.Attiva)
-                Dim zw As Double = f.QuotaPiezometrica
-                cad.Linea(New G2dPunto(-lar, zw), New G2dPunto(lar, zw), Color.Blue)
-                cad.Poligono({New G2dPunto(lar * 0.7 - 0.2, zw + 0.3), New G2dPunto(lar * 0.7 + 0.2, zw + 0.3), New G2dPunto(lar * 0.7, zw)}, Color.Blue, Color.Blue)
-            Next
+            GeoFalda.Disegna(cad, d.Falde, -lar, lar, lar * 0.7)
             Dim a As Double = d.Inclinazione * Math.PI / 180
             Dim dx As Double = Math.Sin(a) * d.Lunghezza
             Dim r As Double = d.Diametro / 2 / Math.Cos(a)
@@ -348,7 +330,7 @@ Namespace OmniaIS.ProGeo
             Dim zp As Double = d.QuotaPunta
             cad.Poligono({New G2dPunto(x0 - r, d.Z0), New G2dPunto(x0 + r, d.Z0), New G2dPunto(x0 + dx + r, zp), New G2dPunto(x0 + dx - r, zp)}, Color.Silver, Color.Black)
             For Each s In d.Strati
-                cad.Testo(New G2dPunto(-lar, s.Z0), " " & s.Nome & " - " & s.Descrizione(), Color.Black, ContentAlignment.TopLeft)
+                cad.Testo(New G2dPunto(-lar, s.Z0), " " & s.Nome & " - " & s.Classe(), Color.Black, ContentAlignment.TopLeft)
             Next
             ' The test profiles: a width of lar for the largest reading of each kind.
             Dim xs As Double = lar * 1.2
@@ -356,11 +338,7 @@ Namespace OmniaIS.ProGeo
                 Dim vmax As Double = prove.SelectMany(Function(p) p.V).DefaultIfEmpty(0).Max()
                 If vmax <= 0 Then vmax = 1
                 For Each p In prove
-                    Dim ord = Enumerable.Range(0, p.Z.Count).OrderByDescending(Function(j) p.Z(j)).ToList()
-                    For k As Integer = 1 To ord.Count - 1
-                        cad.Linea(New G2dPunto(xs + lar * p.V(ord(k - 1)) / vmax, p.Z(ord(k - 1))), New G2dPunto(xs + lar * p.V(ord(k)) / vmax, p.Z(ord(k))), If(prove Is d.Spt, Color.DarkGreen, Color.DarkRed))
-                    Next
-                    If ord.Count > 0 Then cad.Testo(New G2dPunto(xs + lar * p.V(ord(0)) / vmax, p.Z(ord(0))), p.Nome, If(prove Is d.Spt, Color.DarkGreen, Color.DarkRed), ContentAlignment.BottomLeft)
+                    p.Disegna(cad, xs, lar, vmax, If(prove Is d.Spt, Color.DarkGreen, Color.DarkRed), True)
                 Next
                 If prove.Count > 0 Then xs += lar * 1.2
             Next

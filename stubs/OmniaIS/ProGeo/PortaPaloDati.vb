@@ -9,7 +9,7 @@ Namespace OmniaIS.ProGeo
     ''' </summary>
     <Serializable>
     Public Class ModPortaPalDati
-        Inherits ModDatiTerreno
+        Inherits ModDatiProve(Of GeoStratoPalo, GeoProva)
 
         ''' <summary>
         ''' A load of a case: the axial force N on the pile head, positive in compression.
@@ -111,38 +111,14 @@ Namespace OmniaIS.ProGeo
         Private m_dia As Double = 0.6
         Private m_inc As Double
         Private m_tipo As Geo.ModEsecPalo = Geo.ModEsecPalo.CFA
-        Private ReadOnly m_strati As New List(Of GeoStratoPalo)
-        Private ReadOnly m_spt As New List(Of GeoProva)
-        Private ReadOnly m_cpt As New List(Of GeoProva)
         Private ReadOnly m_casi As New List(Of Caso)
 
         Public Sub New()
             Dim s As New GeoStratoPalo With {.Nome = "Strato 1", .Z0 = 0, .Z1 = -30, .Gd = 18, .Gt = 20, .Fi = 25, .Su = 50}
             s.ClasseTerreno.Categoria = GeoClasseTerreno.CategoriaTerreno.Argilla
             MetodiPredefiniti(s)
-            m_strati.Add(s)
+            Strati.Add(s)
         End Sub
-
-        ''' <summary>
-        ''' False lets whole tables be written row by row with no check; True again puts the layers
-        ''' in order of level, from the highest down, and the readings of each test too.
-        ''' </summary>
-        Public Overrides Property ControllaOgniDatoInserito As Boolean
-            Get
-                Return MyBase.ControllaOgniDatoInserito
-            End Get
-            Set(ByVal v As Boolean)
-                MyBase.ControllaOgniDatoInserito = v
-                If v Then
-                    Dim ord = m_strati.OrderByDescending(Function(s) s.Z0).ToList()
-                    m_strati.Clear()
-                    m_strati.AddRange(ord)
-                    For Each p In m_spt.Concat(m_cpt)
-                        p.Ordina()
-                    Next
-                End If
-            End Set
-        End Property
 
 #Region "Palo"
 
@@ -206,10 +182,10 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Public Function DatiPaloCopia() As GeoDatiPalo
             Dim d As New GeoDatiPalo With {.Z0 = m_z0, .Lunghezza = m_lun, .Diametro = m_dia, .Inclinazione = m_inc, .Tipo = m_tipo}
-            d.Strati.AddRange(m_strati.Select(Function(s) s.Copia()))
+            d.Strati.AddRange(Strati.Select(Function(s) s.Copia()))
             d.Falde.AddRange(Falde.Select(Function(f) f.Copia()))
-            d.Spt.AddRange(m_spt.Select(Function(p) p.Copia()))
-            d.Cpt.AddRange(m_cpt.Select(Function(p) p.Copia()))
+            d.Spt.AddRange(Spt.Select(Function(p) p.Copia()))
+            d.Cpt.AddRange(Cpt.Select(Function(p) p.Copia()))
             Return d
         End Function
 
@@ -228,193 +204,88 @@ Namespace OmniaIS.ProGeo
 
         Public ReadOnly Property QbNomi(ByVal i As Integer) As String
             Get
-                Return m_strati(i).MetQb.Nomi()
+                Return Strati(i).MetQb.Nomi()
             End Get
         End Property
 
         Public ReadOnly Property QsNomi(ByVal i As Integer) As String
             Get
-                Return m_strati(i).MetQs.Nomi()
+                Return Strati(i).MetQs.Nomi()
             End Get
         End Property
 
         Public Function QbCopiaDati(ByVal i As Integer) As GeoPaloInsMetQb
-            Return m_strati(i).MetQb.Copia()
+            Return Strati(i).MetQb.Copia()
         End Function
 
         Public Sub QbCopiaDati(ByVal i As Integer, ByVal ins As GeoPaloInsMetQb)
-            m_strati(i).MetQb = ins.Copia()
+            Strati(i).MetQb = ins.Copia()
         End Sub
 
         Public Function QsCopiaDati(ByVal i As Integer) As GeoPaloInsMetQs
-            Return m_strati(i).MetQs.Copia()
+            Return Strati(i).MetQs.Copia()
         End Function
 
         Public Sub QsCopiaDati(ByVal i As Integer, ByVal ins As GeoPaloInsMetQs)
-            m_strati(i).MetQs = ins.Copia()
+            Strati(i).MetQs = ins.Copia()
         End Sub
 
 #End Region
 
 #Region "Strati"
 
-        Public Property StrNumero As Integer
-            Get
-                Return m_strati.Count
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero degli strati non può essere negativo.")
-                Do While m_strati.Count > n
-                    m_strati.RemoveAt(m_strati.Count - 1)
-                Loop
-                Do While m_strati.Count < n
-                    StrAggiungi()
-                Loop
-            End Set
-        End Property
-
         ''' <summary>
         ''' Adds a layer 5 m thick under the last one, with its class, parameters and methods.
         ''' </summary>
-        Public Sub StrAggiungi()
-            If m_strati.Count = 0 Then
-                m_strati.Add(New ModPortaPalDati().m_strati(0))
+        Public Overrides Sub StrAggiungi()
+            If Strati.Count = 0 Then
+                Strati.Add(New ModPortaPalDati().Strati(0))
                 Return
             End If
-            Dim s As GeoStratoPalo = m_strati(m_strati.Count - 1).Copia()
-            s.Nome = "Strato " & (m_strati.Count + 1)
+            Dim s As GeoStratoPalo = Strati(Strati.Count - 1).Copia()
+            s.Nome = "Strato " & (Strati.Count + 1)
             s.Z0 = s.Z1
             s.Z1 = s.Z0 - 5
-            m_strati.Add(s)
+            Strati.Add(s)
         End Sub
-
-        Public Sub StrElimina(ByVal i As Integer)
-            m_strati.RemoveAt(i)
-        End Sub
-
-        Public Sub StrSvuota()
-            m_strati.Clear()
-        End Sub
-
-        Public Property StrNome(ByVal i As Integer) As String
-            Get
-                Return m_strati(i).Nome
-            End Get
-            Set(ByVal v As String)
-                m_strati(i).Nome = v
-            End Set
-        End Property
-
-        Public Property StrTipo(ByVal i As Integer) As Geo.TipoTerreno
-            Get
-                Return m_strati(i).Tipo
-            End Get
-            Set(ByVal v As Geo.TipoTerreno)
-                m_strati(i).Tipo = v
-            End Set
-        End Property
-
-        Public Property StrClasseTerreno(ByVal i As Integer) As GeoClasseTerreno
-            Get
-                Return New GeoClasseTerreno With {.Categoria = m_strati(i).ClasseTerreno.Categoria}
-            End Get
-            Set(ByVal v As GeoClasseTerreno)
-                m_strati(i).ClasseTerreno = New GeoClasseTerreno With {.Categoria = v.Categoria}
-            End Set
-        End Property
-
-        Public Property StrClasseRoccia(ByVal i As Integer) As GeoClasseRoccia
-            Get
-                Return New GeoClasseRoccia With {.ClasseResistenza = m_strati(i).ClasseRoccia.ClasseResistenza}
-            End Get
-            Set(ByVal v As GeoClasseRoccia)
-                m_strati(i).ClasseRoccia = New GeoClasseRoccia With {.ClasseResistenza = v.ClasseResistenza}
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The level of the top of the layer.
-        ''' </summary>
-        Public Property StrZ0(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Z0
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > m_strati(i).Z1, "La quota iniziale dello strato deve essere maggiore di quella finale.")
-                m_strati(i).Z0 = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The level of the bottom of the layer.
-        ''' </summary>
-        Public Property StrZ1(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Z1
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v < m_strati(i).Z0, "La quota finale dello strato deve essere minore di quella iniziale.")
-                m_strati(i).Z1 = v
-            End Set
-        End Property
-
-        Public Property StrGd(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Gd
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume secco deve essere positivo.")
-                m_strati(i).Gd = v
-            End Set
-        End Property
-
-        Public Property StrGt(ByVal i As Integer) As Double
-            Get
-                Return m_strati(i).Gt
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v > 0, "Il peso di volume saturo deve essere positivo.")
-                m_strati(i).Gt = v
-            End Set
-        End Property
 
         Public Property StrCoe(ByVal i As Integer) As Double
             Get
-                Return m_strati(i).Coe
+                Return Strati(i).Coe
             End Get
             Set(ByVal v As Double)
                 Verifica(v >= 0, "La coesione efficace non può essere negativa.")
-                m_strati(i).Coe = v
+                Strati(i).Coe = v
             End Set
         End Property
 
         Public Property StrFi(ByVal i As Integer) As Double
             Get
-                Return m_strati(i).Fi
+                Return Strati(i).Fi
             End Get
             Set(ByVal v As Double)
                 Verifica(v >= 0 AndAlso v < 60, "L'angolo di resistenza al taglio deve essere compreso tra 0° e 60°.")
-                m_strati(i).Fi = v
+                Strati(i).Fi = v
             End Set
         End Property
 
         Public Property StrSu(ByVal i As Integer) As Double
             Get
-                Return m_strati(i).Su
+                Return Strati(i).Su
             End Get
             Set(ByVal v As Double)
                 Verifica(v >= 0, "La resistenza al taglio non drenata non può essere negativa.")
-                m_strati(i).Su = v
+                Strati(i).Su = v
             End Set
         End Property
 
         Public Property StrQu(ByVal i As Integer) As Double
             Get
-                Return m_strati(i).Qu
+                Return Strati(i).Qu
             End Get
             Set(ByVal v As Double)
                 Verifica(v >= 0, "La resistenza a compressione non può essere negativa.")
-                m_strati(i).Qu = v
+                Strati(i).Qu = v
             End Set
         End Property
 
@@ -423,13 +294,13 @@ Namespace OmniaIS.ProGeo
         ''' methods that suit its class.
         ''' </summary>
         Public Sub StrCopiaDatiCtl(ByVal c As CtlStratigrafia)
-            m_strati.Clear()
+            Strati.Clear()
             For Each x In c.Strati
                 Dim s As New GeoStratoPalo With {.Nome = x.Nome, .Tipo = x.Tipo, .Z0 = x.Z0, .Z1 = x.Z1, .Gd = x.Gd, .Gt = x.Gt, .Coe = x.Coe, .Fi = x.Fi, .Su = x.Su, .Qu = x.Qu}
                 s.ClasseTerreno.Categoria = x.ClasseTerreno.Categoria
                 s.ClasseRoccia.ClasseResistenza = x.ClasseRoccia.ClasseResistenza
                 MetodiPredefiniti(s)
-                m_strati.Add(s)
+                Strati.Add(s)
             Next
         End Sub
 
@@ -438,191 +309,13 @@ Namespace OmniaIS.ProGeo
         ''' </summary>
         Public Function StrCopiaDatiCtl() As CtlStratigrafia
             Dim c As New CtlStratigrafia With {.Nome = "Stratigrafia"}
-            For Each s In m_strati
-                Dim x As New CtlStrato With {.Nome = s.Nome, .Descrizione = s.Descrizione(), .Tipo = s.Tipo, .Z0 = s.Z0, .Z1 = s.Z1, .Gd = s.Gd, .Gt = s.Gt, .Coe = s.Coe, .Fi = s.Fi, .Su = s.Su, .Qu = s.Qu}
+            For Each s In Strati
+                Dim x As New CtlStrato With {.Nome = s.Nome, .Descrizione = s.Classe(), .Tipo = s.Tipo, .Z0 = s.Z0, .Z1 = s.Z1, .Gd = s.Gd, .Gt = s.Gt, .Coe = s.Coe, .Fi = s.Fi, .Su = s.Su, .Qu = s.Qu}
                 x.ClasseTerreno.Categoria = s.ClasseTerreno.Categoria
                 x.ClasseRoccia.ClasseResistenza = s.ClasseRoccia.ClasseResistenza
                 c.Strati.Add(x)
             Next
             Return c
-        End Function
-
-        ''' <summary>
-        ''' An active water table from the top of the layers to their bottom.
-        ''' </summary>
-        Friend Overrides Function NuovaFalda() As GeoFalda
-            Dim z0 As Double = If(m_strati.Count > 0, m_strati.Max(Function(s) s.Z0), 0)
-            Dim z1 As Double = If(m_strati.Count > 0, m_strati.Min(Function(s) s.Z1), -30)
-            Return New GeoFalda With {.Z0 = z0, .Z1 = z1, .Gw = 9.81, .Zp = z0, .Attiva = True}
-        End Function
-
-#End Region
-
-#Region "Prove SPT e CPT"
-
-        Private Shared Function Prova(ByVal l As List(Of GeoProva), ByVal sigla As String) As GeoProva
-            Return New GeoProva With {.Nome = sigla & " " & (l.Count + 1)}
-        End Function
-
-        Public ReadOnly Property SptNumero As Integer
-            Get
-                Return m_spt.Count
-            End Get
-        End Property
-
-        Public Sub SptAggiungi()
-            m_spt.Add(Prova(m_spt, "SPT"))
-        End Sub
-
-        Public Sub SptElimina(ByVal i As Integer)
-            m_spt.RemoveAt(i)
-        End Sub
-
-        Public Sub SptSvuota()
-            m_spt.Clear()
-        End Sub
-
-        Public Property SptNome(ByVal i As Integer) As String
-            Get
-                Return m_spt(i).Nome
-            End Get
-            Set(ByVal v As String)
-                m_spt(i).Nome = v
-            End Set
-        End Property
-
-        Public Property SptNumeroDati(ByVal i As Integer) As Integer
-            Get
-                Return m_spt(i).NumeroDati
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero delle letture non può essere negativo.")
-                m_spt(i).NumeroDati = n
-            End Set
-        End Property
-
-        Public Sub SptAggiungiDato(ByVal i As Integer)
-            m_spt(i).AggiungiDato()
-        End Sub
-
-        Public Sub SptEliminaDato(ByVal i As Integer, ByVal j As Integer)
-            m_spt(i).EliminaDato(j)
-        End Sub
-
-        Public Sub SptSvuotaDati(ByVal i As Integer)
-            m_spt(i).NumeroDati = 0
-        End Sub
-
-        Public Property SptZ(ByVal i As Integer, ByVal j As Integer) As Double
-            Get
-                Return m_spt(i).Z(j)
-            End Get
-            Set(ByVal v As Double)
-                m_spt(i).Z(j) = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The blow count of a reading.
-        ''' </summary>
-        Public Property SptN(ByVal i As Integer, ByVal j As Integer) As Integer
-            Get
-                Return CInt(m_spt(i).V(j))
-            End Get
-            Set(ByVal v As Integer)
-                Verifica(v >= 0, "Il numero di colpi non può essere negativo.")
-                m_spt(i).V(j) = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' Adds tests of the archive after these.
-        ''' </summary>
-        Public Sub SptCopiaDatiCtl(ByVal c As CtlProvaSpt())
-            m_spt.AddRange(c.Select(Function(x) GeoProva.DaCtl(x)))
-        End Sub
-
-        Public Function SptCopiaDatiCtl() As CtlProvaSpt()
-            Return m_spt.Select(Function(p) p.CtlSpt()).ToArray()
-        End Function
-
-        Public ReadOnly Property CptNumero As Integer
-            Get
-                Return m_cpt.Count
-            End Get
-        End Property
-
-        Public Sub CptAggiungi()
-            m_cpt.Add(Prova(m_cpt, "CPT"))
-        End Sub
-
-        Public Sub CptElimina(ByVal i As Integer)
-            m_cpt.RemoveAt(i)
-        End Sub
-
-        Public Sub CptSvuota()
-            m_cpt.Clear()
-        End Sub
-
-        Public Property CptNome(ByVal i As Integer) As String
-            Get
-                Return m_cpt(i).Nome
-            End Get
-            Set(ByVal v As String)
-                m_cpt(i).Nome = v
-            End Set
-        End Property
-
-        Public Property CptNumeroDati(ByVal i As Integer) As Integer
-            Get
-                Return m_cpt(i).NumeroDati
-            End Get
-            Set(ByVal n As Integer)
-                Verifica(n >= 0, "Il numero delle letture non può essere negativo.")
-                m_cpt(i).NumeroDati = n
-            End Set
-        End Property
-
-        Public Sub CptAggiungiDato(ByVal i As Integer)
-            m_cpt(i).AggiungiDato()
-        End Sub
-
-        Public Sub CptEliminaDato(ByVal i As Integer, ByVal j As Integer)
-            m_cpt(i).EliminaDato(j)
-        End Sub
-
-        Public Sub CptSvuotaDati(ByVal i As Integer)
-            m_cpt(i).NumeroDati = 0
-        End Sub
-
-        Public Property CptZ(ByVal i As Integer, ByVal j As Integer) As Double
-            Get
-                Return m_cpt(i).Z(j)
-            End Get
-            Set(ByVal v As Double)
-                m_cpt(i).Z(j) = v
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' The cone resistance of a reading.
-        ''' </summary>
-        Public Property CptQc(ByVal i As Integer, ByVal j As Integer) As Double
-            Get
-                Return m_cpt(i).V(j)
-            End Get
-            Set(ByVal v As Double)
-                Verifica(v >= 0, "La resistenza alla punta non può essere negativa.")
-                m_cpt(i).V(j) = v
-            End Set
-        End Property
-
-        Public Sub CptCopiaDatiCtl(ByVal c As CtlProvaCpt())
-            m_cpt.AddRange(c.Select(Function(x) GeoProva.DaCtl(x)))
-        End Sub
-
-        Public Function CptCopiaDatiCtl() As CtlProvaCpt()
-            Return m_cpt.Select(Function(p) p.CtlCpt()).ToArray()
         End Function
 
 #End Region

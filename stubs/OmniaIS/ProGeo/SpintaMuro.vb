@@ -505,7 +505,7 @@ Namespace OmniaIS.ProGeo
                              " sopra la base; peso di volume dell'acqua " & N2(m_opzioni.GammaW) & " kN/m³.", "Falda assente."))
             rel.Paragrafo(If(d.CNaAttivo, "Carico a monte a distanza " & u.Lun(d.CNaDistanza) & " " & u.L & " dal muro, largo " & u.Lun(d.CNaLarghezza) & " " & u.L &
                              ", da " & N2(d.CNaPresInizio) & " a " & N2(d.CNaPresFine) & " kPa.", "Nessun carico a monte."))
-            rel.Immagine(Sub(g, a) DisegnaImmagine(g, a, ind), "Sezione del muro")
+            rel.Immagine(Sub(g, a) DisegnaImmagine(g, a, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni}), "Sezione del muro")
 
             rel.Titolo("Normativa", 2)
             If r.Globale Then
@@ -557,14 +557,6 @@ Namespace OmniaIS.ProGeo
         Private Shared Function Esito(ByVal v As Double, ByVal min As Double) As String
             Return If(v >= min, "verificata", "NON verificata")
         End Function
-
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
 
         ''' <summary>
         ''' The section: the upslope layers with their names, the foundation soil and the soil in

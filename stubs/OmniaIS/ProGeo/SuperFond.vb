@@ -343,7 +343,7 @@ Namespace OmniaIS.ProGeo
                                        u.Lun(d.FonSottofondoAltezza), u.Lun(d.FonSottofondoFuoriuscita), u.Pes(d.FonGamma)}})
             rel.Paragrafo("Piano di posa alla quota " & u.Lun(d.QuotaPiano()) & " " & u.L & ", largo " & u.Lun(d.LarghezzaPiano()) & " " & u.L & " e lungo " & u.Lun(d.LunghezzaPiano()) & " " & u.L &
                           ", affondamento D = " & u.Lun(d.Affondamento()) & " " & u.L & ". Peso proprio " & If(d.FonUsaPesoProprio, "aggiunto alle azioni.", "non considerato."))
-            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Sezione del modello")
+            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni}), "Sezione del modello")
 
             rel.Titolo("Sollecitazioni", 2)
             rel.Tabella({"Condizione", "N [" & u.F & "]", "T [" & u.F & "]", "M [" & u.F & u.L & "]"},
@@ -427,14 +427,6 @@ Namespace OmniaIS.ProGeo
                     testo &= ", Rd = " & u.[For](rd) & " " & u.F & If(rd >= h, ": verificata", ": NON verificata")
             End Select
             rel.Paragrafo(testo & ".")
-        End Sub
-
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New Model.IndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni})
-                cad.Disegna(g, r)
-            End Using
         End Sub
 
         ''' <summary>
