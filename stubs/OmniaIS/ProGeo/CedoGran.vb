@@ -225,7 +225,7 @@ Namespace OmniaIS.ProGeo
             Dim ic As Double = 1.71 / n ^ 1.4
             Dim q As Double = Pressione(i) - d.Pressione(z0)
             Dim sv0 As Double = d.TensioneEfficace(z0)
-            Dim s As ModCedoGranDati.Strato = d.StratoIn(z0 - 0.001)
+            Dim s As GeoStratoCedoGran = d.StratoIn(z0 - 0.001)
             Dim ocr As Double = If(s Is Nothing, 1, s.OCR)
             Dim sp As Double = ocr * sv0
             Dim qe As Double
@@ -284,7 +284,7 @@ Namespace OmniaIS.ProGeo
                 Dim iz As Double = If(z < zp, iz0 + (izp - iz0) * z / zp, izp * (zmax - z) / (zmax - zp))
                 Dim qc As Double = Lettura(d.Cpt, z0 - z)
                 If qc <= 0 Then Return New Risultato With {.Motivo = "resistenza alla punta nulla a " & (z0 - z).ToString("0.00") & " m"}
-                Dim s As ModCedoGranDati.Strato = d.StratoIn(z0 - z)
+                Dim s As GeoStratoCedoGran = d.StratoIn(z0 - z)
                 somma += iz / (ke * qc) * dz * If(s IsNot Nothing AndAlso s.OCR > 1, d.MetSchRiduzioneOC, 1)
             Next
             Dim c2 As Double = If(d.MetSchApplicaC2, 1 + 0.2 * Math.Log10(d.MetSchApplicaC2Anni / 0.1), 1)
@@ -416,51 +416,45 @@ Namespace OmniaIS.ProGeo
 
         Public Overrides Function CreaRelazione(ByVal ind As Model.IndicazioniRelazione) As RelRelazione
             Dim d As ModCedoGranDati = m_dati
-            Dim uc As UMisConvenzioni = If(ind.UMConvenzioni, New UMisConvenzioni)
-            Dim il As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-            Dim ig As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.PesoDiVolume)
-            Dim ifo As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-            Dim ip As Integer = uc.IndiceTipologia(UMisConvenzioni.Tipologia.Pressione)
-            Dim ul As String = UMisGrandezza.Lunghezza.NomeUnita(il)
-            Dim lun As Func(Of Double, String) = Function(v) UMisGrandezza.Lunghezza.DaBase(v, il).ToString("0.00")
+            Dim u As New UnitaRelazione(If(ind.UMConvenzioni, New UMisConvenzioni))
             Dim rel As New RelRelazione("Calcolo dei cedimenti di una fondazione superficiale su terreni granulari", ind)
             rel.Paragrafo("Cedimenti di una fondazione " & If(d.Circolare, "circolare", "rettangolare") & " su terreni granulari, dalle prove penetrometriche SPT e CPT.")
 
             rel.Titolo("Stratigrafia", 2)
-            rel.Tabella({"Strato", "Tipo", "Z ini. [" & ul & "]", "Z fin. [" & ul & "]", "gd [" & UMisGrandezza.PesoDiVolume.NomeUnita(ig) & "]", "gt [" & UMisGrandezza.PesoDiVolume.NomeUnita(ig) & "]", "OCR"},
+            rel.Tabella({"Strato", "Tipo", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gd [" & u.G & "]", "gt [" & u.G & "]", "OCR"},
                         d.Strati.Select(Function(s) New String() {s.Nome,
                             If(s.Tipo = Geo.TipoTerreno.Roccia, GeoClasseRoccia.DescrizioneClasseResistenza(s.ClasseRoccia.ClasseResistenza, True), GeoClasseTerreno.DescrizioneCategoria(s.ClasseTerreno.Categoria)),
-                            lun(s.Z0), lun(s.Z1), UMisGrandezza.PesoDiVolume.DaBase(s.Gd, ig).ToString("0.00"), UMisGrandezza.PesoDiVolume.DaBase(s.Gt, ig).ToString("0.00"), s.OCR.ToString("0.00")}))
+                            u.Lun(s.Z0), u.Lun(s.Z1), u.Pes(s.Gd), u.Pes(s.Gt), s.OCR.ToString("0.00")}))
             If d.Falde.Any(Function(f) f.Attiva) Then
-                rel.Tabella({"Falda", "Z ini. [" & ul & "]", "Z fin. [" & ul & "]", "gw [kN/m³]", "Z acqua [" & ul & "]"},
-                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), lun(f.Z0), lun(f.Z1), f.Gw.ToString("0.00"), lun(f.QuotaAcqua)}))
+                rel.Tabella({"Falda", "Z ini. [" & u.L & "]", "Z fin. [" & u.L & "]", "gw [kN/m³]", "Z acqua [" & u.L & "]"},
+                            d.Falde.Where(Function(f) f.Attiva).Select(Function(f, k) New String() {(k + 1).ToString(), u.Lun(f.Z0), u.Lun(f.Z1), f.Gw.ToString("0.00"), u.Lun(f.QuotaPiezometrica)}))
             Else
                 rel.Paragrafo("Falda assente.")
             End If
-            If d.SptNum > 0 Then rel.Tabella({"Quota SPT [" & ul & "]", "Nspt"}, Enumerable.Range(0, d.SptNum).Select(Function(k) New String() {lun(d.SptZ(k)), d.SptN(k).ToString()}))
-            If d.CptNum > 0 Then rel.Tabella({"Quota CPT [" & ul & "]", "qc [" & UMisGrandezza.Pressione.NomeUnita(ip) & "]"},
-                                             Enumerable.Range(0, d.CptNum).Select(Function(k) New String() {lun(d.CptZ(k)), UMisGrandezza.Pressione.DaBase(d.CptQc(k), ip).ToString("0.00")}))
+            If d.SptNum > 0 Then rel.Tabella({"Quota SPT [" & u.L & "]", "Nspt"}, Enumerable.Range(0, d.SptNum).Select(Function(k) New String() {u.Lun(d.SptZ(k)), d.SptN(k).ToString()}))
+            If d.CptNum > 0 Then rel.Tabella({"Quota CPT [" & u.L & "]", "qc [" & u.P & "]"},
+                                             Enumerable.Range(0, d.CptNum).Select(Function(k) New String() {u.Lun(d.CptZ(k)), u.Pre(d.CptQc(k))}))
 
             rel.Titolo("Fondazione e carichi", 2)
             If d.Circolare Then
-                rel.Paragrafo("Fondazione circolare di diametro " & lun(d.FonCerDiametro) & " " & ul & ", piano di posa alla quota " & lun(d.FonZ0) & " " & ul & ", altezza " & lun(d.FonAltezza) & " " & ul & ".")
+                rel.Paragrafo("Fondazione circolare di diametro " & u.Lun(d.FonCerDiametro) & " " & u.L & ", piano di posa alla quota " & u.Lun(d.FonZ0) & " " & u.L & ", altezza " & u.Lun(d.FonAltezza) & " " & u.L & ".")
             Else
-                rel.Paragrafo("Fondazione rettangolare di base " & lun(d.FonRetBase) & " " & ul & " e lunghezza " & lun(d.FonRetLunghezza) & " " & ul & ", piano di posa alla quota " & lun(d.FonZ0) & " " & ul & ", altezza " & lun(d.FonAltezza) & " " & ul & ".")
+                rel.Paragrafo("Fondazione rettangolare di base " & u.Lun(d.FonRetBase) & " " & u.L & " e lunghezza " & u.Lun(d.FonRetLunghezza) & " " & u.L & ", piano di posa alla quota " & u.Lun(d.FonZ0) & " " & u.L & ", altezza " & u.Lun(d.FonAltezza) & " " & u.L & ".")
             End If
             Dim durate As String() = {"Media", "Breve", "Lunga"}
-            rel.Tabella({"Condizione", "N [" & UMisGrandezza.Forza.NomeUnita(ifo) & "]", "Durata", "q [kPa]"},
-                        Enumerable.Range(0, d.SolNumero).Select(Function(k) New String() {d.SolNome(k), UMisGrandezza.Forza.DaBase(d.SolN(k), ifo).ToString("0.00"), durate(d.SolDurata(k)), Pressione(k).ToString("0.00")}))
-            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, ind), "Sezione del modello")
+            rel.Tabella({"Condizione", "N [" & u.F & "]", "Durata", "q [kPa]"},
+                        Enumerable.Range(0, d.SolNumero).Select(Function(k) New String() {d.SolNome(k), u.For(d.SolN(k)), durate(d.SolDurata(k)), Pressione(k).ToString("0.00")}))
+            rel.Immagine(Sub(g, r) DisegnaImmagine(g, r, New ModCedoGranIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceSollecitazione = If(m_dati.SolNumero > 0, 0, -1)}), "Sezione del modello")
 
             rel.Titolo("Metodi di calcolo", 2)
             If d.UsaMetodo(ModMetodo.Burland) Then
                 rel.Paragrafo("Burland e Burbidge (1985): s = fs·fl·q'·B^0.7·Ic, Ic = 1.71/N^1.4 con N medio sulla profondità di influenza " &
-                              If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, lun(d.MetBurProfonditaInfluenzaUtente) & " " & ul, "zI = B^0.763 (2B se N decresce con la profondità)") &
+                              If(d.MetBurMetodoProfonditaInfluenza = ProfonditaInfluenza.Utente, u.Lun(d.MetBurProfonditaInfluenzaUtente) & " " & u.L, "zI = B^0.763 (2B se N decresce con la profondità)") &
                               If(d.MetBurApplicaTerzaghiPeck, ", correzione di Terzaghi e Peck sotto falda", "") & "; a lungo termine ft = 1 + R3 + R·log(t/3) per t = " &
                               d.MetBurApplicaFtAnni.ToString("0.##") & " anni" & If(d.MetBurCarichiCiclici, ", carichi ciclici", ", carichi statici") & ".")
             End If
             If d.UsaMetodo(ModMetodo.Schmertmann) Then
-                rel.Paragrafo("Schmertmann (1978): s = C1·C2·Δq·Σ(Iz/E·Δz), passo " & lun(d.MetSchPasso) & " " & ul & ", C2 per t = " & d.MetSchApplicaC2Anni.ToString("0.##") &
+                rel.Paragrafo("Schmertmann (1978): s = C1·C2·Δq·Σ(Iz/E·Δz), passo " & u.Lun(d.MetSchPasso) & " " & u.L & ", C2 per t = " & d.MetSchApplicaC2Anni.ToString("0.##") &
                               " anni, coefficiente riduttore per sabbie sovraconsolidate " & d.MetSchRiduzioneOC.ToString("0.00") & ".")
             End If
             If d.UsaMetodo(ModMetodo.Bericchi) Then
@@ -490,14 +484,6 @@ Namespace OmniaIS.ProGeo
             Return rel
         End Function
 
-        Private Sub DisegnaImmagine(ByVal g As Graphics, ByVal r As Rectangle, ByVal ind As Model.IndicazioniRelazione)
-            Using cad As New CtrMiniCad With {.BackColor = Color.White}
-                cad.CadLivelli.Attiva("Disegno")
-                Disegna(cad, New ModCedoGranIndicazioniDisegno With {.UMConvenzioni = ind.UMConvenzioni, .IndiceSollecitazione = If(m_dati.SolNumero > 0, 0, -1)})
-                cad.Disegna(g, r)
-            End Using
-        End Sub
-
 #End Region
 
 #Region "Disegno"
@@ -516,16 +502,10 @@ Namespace OmniaIS.ProGeo
             Dim lar As Double = Math.Max(3 * b, 5)
             Dim zsup As Double = Math.Max(If(d.StrNumero > 0, d.Strati.Max(Function(s) s.Z0), 0), d.FonZ0 + d.FonAltezza)
             For Each s In d.Strati
-                Dim colore As Color = If(s.Tipo = Geo.TipoTerreno.Roccia, AppColoriStandard.ColoreRoccia,
-                                         If(s.ClasseTerreno.Granulare, AppColoriStandard.ColoreTerrenoNonCoesivo, AppColoriStandard.ColoreTerrenoCoesivo))
-                cad.Poligono({New G2dPunto(x0 - lar, s.Z0), New G2dPunto(x0 + lar, s.Z0), New G2dPunto(x0 + lar, s.Z1), New G2dPunto(x0 - lar, s.Z1)}, colore, Color.Gray)
+                cad.Poligono({New G2dPunto(x0 - lar, s.Z0), New G2dPunto(x0 + lar, s.Z0), New G2dPunto(x0 + lar, s.Z1), New G2dPunto(x0 - lar, s.Z1)}, s.Colore(), Color.Gray)
                 cad.Testo(New G2dPunto(x0 - lar, s.Z0), " " & s.Nome, Color.Black, ContentAlignment.TopLeft)
             Next
-            For Each f In d.Falde.Where(Function(x) x.Attiva)
-                Dim zw As Double = f.QuotaAcqua
-                cad.Linea(New G2dPunto(x0 - lar, zw), New G2dPunto(x0 + lar, zw), Color.Blue)
-                cad.Poligono({New G2dPunto(x0 + lar * 0.7 - 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7 + 0.2, zw + 0.3), New G2dPunto(x0 + lar * 0.7, zw)}, Color.Blue, Color.Blue)
-            Next
+            GeoFalda.Disegna(cad, d.Falde, x0 - lar, x0 + lar, x0 + lar * 0.7)
             Dim z0 As Double = d.FonZ0
             Dim h As Double = Math.Max(d.FonAltezza, 0.05)
             cad.Poligono({New G2dPunto(x0 - b / 2, z0), New G2dPunto(x0 + b / 2, z0), New G2dPunto(x0 + b / 2, z0 + h), New G2dPunto(x0 - b / 2, z0 + h)}, Color.Silver, Color.Black)
@@ -549,12 +529,9 @@ Namespace OmniaIS.ProGeo
             For Each p In {d.Spt, d.Cpt}
                 If p.NumeroDati = 0 Then Continue For
                 Dim vmax As Double = Math.Max(p.V.Max(), 1)
-                Dim ord = Enumerable.Range(0, p.NumeroDati).OrderByDescending(Function(j) p.Z(j)).ToList()
                 Dim colore As Color = If(p Is d.Spt, Color.DarkGreen, Color.DarkRed)
-                cad.Linea(New G2dPunto(xs, zsup), New G2dPunto(xs, p.Z(ord.Last())), Color.Gray)
-                For k As Integer = 1 To ord.Count - 1
-                    cad.Linea(New G2dPunto(xs + lar * p.V(ord(k - 1)) / vmax, p.Z(ord(k - 1))), New G2dPunto(xs + lar * p.V(ord(k)) / vmax, p.Z(ord(k))), colore)
-                Next
+                cad.Linea(New G2dPunto(xs, zsup), New G2dPunto(xs, p.Z.Min()), Color.Gray)
+                p.Disegna(cad, xs, lar, vmax, colore, False)
                 cad.Testo(New G2dPunto(xs, zsup), If(p Is d.Spt, "Nspt", "qc"), colore, ContentAlignment.BottomLeft)
                 xs += lar * 1.2
             Next
