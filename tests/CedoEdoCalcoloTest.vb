@@ -15,11 +15,7 @@ Public Class CedoEdoCalcoloTest
     ''' Sets the sublayers to 5 m in the options dialog, as the user does.
     ''' </summary>
     Private Sub SottostratiDiCinqueMetri()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "5"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "5"))
         f.c_menu_imp_opzioni.PerformClick()
     End Sub
 

@@ -84,11 +84,9 @@ Public Class CedoEdoDatiTest
     <Fact>
     Public Sub StratiIncollaTabellaCsv()
         Apri()
-        Clipboard.SetText(String.Join(vbCrLf, {
-            "Sabbia" & vbTab & "-4" & vbTab & "19" & vbTab & "21" & vbTab & "1" & vbTab & "0.6" & vbTab & "0.0001" & vbTab & "0.01" & vbTab & "0.1" & vbTab & "0.02" & vbTab & "0.2",
-            "Riporto" & vbTab & "0" & vbTab & "16" & vbTab & "18" & vbTab & "1" & vbTab & "1.0" & vbTab & "0.0003" & vbTab & "0.02" & vbTab & "0.2" & vbTab & "0.04" & vbTab & "0.4"}))
-        f.c_stra.Griglia.SelectAll()
-        f.c_stra.Incolla()
+        Incolla(f.c_stra,
+                "Sabbia" & vbTab & "-4" & vbTab & "19" & vbTab & "21" & vbTab & "1" & vbTab & "0.6" & vbTab & "0.0001" & vbTab & "0.01" & vbTab & "0.1" & vbTab & "0.02" & vbTab & "0.2",
+                "Riporto" & vbTab & "0" & vbTab & "16" & vbTab & "18" & vbTab & "1" & vbTab & "1.0" & vbTab & "0.0003" & vbTab & "0.02" & vbTab & "0.2" & vbTab & "0.04" & vbTab & "0.4")
         ' The layers come back in order of elevation.
         Assert.Equal(2, f.c_stra.GriNumRig)
         Assert.Equal("Riporto", Dati().StrNome(0))

@@ -46,7 +46,7 @@ Public Class CedoEdoFileTest
         Dim titolo As String = Nothing
         Dim base As Double
         Try
-            AvviaProgramma(Of CedoEdoForm)(Sub() Assert.True(CBool(Chiama(GetType(CedoEdo), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of CedoEdoForm)(Sub() Assert.True(RigaDiComando(dp)),
                                            Sub(w)
                                                titolo = w.Text
                                                base = w.c_car_bx.NumValore
@@ -59,9 +59,9 @@ Public Class CedoEdoFileTest
 
         dp.DatiCmd = "fileinp=manca.cde"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(CedoEdo), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
         dp.DatiCmd = ""
-        Assert.False(CBool(Chiama(GetType(CedoEdo), "ProcessaRigaComando", dp)))
+        Assert.False(RigaDiComando(dp))
     End Sub
 
     <Fact>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports NormeRen
 Imports OmniaIS
 Imports OmniaIS.ProGeo
@@ -9,23 +8,6 @@ Imports OmniaIS.ProGeo
 ''' </summary>
 Public Class CedoEdoStrumentiTest
     Inherits CedoEdoBase
-
-    ''' <summary>
-    ''' Raises a control's own input event, as the user's mouse or keyboard does.
-    ''' </summary>
-    Private Shared Sub Evento(c As Object, nome As String, e As EventArgs)
-        c.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>
-    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
-    ''' </summary>
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.c_cad.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.c_cad, "OnMouseMove", e)
-        If clic Then Evento(f.c_cad, "OnMouseClick", e)
-    End Sub
 
     <Fact>
     Public Sub CopiaEIncollaIlModello()
@@ -124,11 +106,7 @@ Public Class CedoEdoStrumentiTest
         Apri()
         Rispondi(Premi("Annulla"))
         f.c_menu_imp_opzioni.PerformClick()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().Last().Text = "20"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().Last().Text = "20"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(20.0, DatiCedoEdo().ParGlo(0).ParDouble(1))
         ' The drawing reaches 20 m under the base of the footing.
@@ -185,13 +163,11 @@ Public Class CedoEdoStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_tool.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 

@@ -10,13 +10,6 @@ Imports OmniaIS.ProGeo
 Public Class CedoGranDatiTest
     Inherits CedoGranBase
 
-    Private Shared Function Scegli(k As Integer) As Action(Of Form)
-        Return Sub(w)
-                   CType(w, DlgArchivio).c_lista.SelectedIndex = k
-                   Premi("OK")(w)
-               End Sub
-    End Function
-
     <Fact>
     Public Sub StratiColonneClassiEArchivio()
         Apri()

@@ -36,9 +36,9 @@ Public Class CedoGranFileTest
         File.WriteAllLines(fn, {"#is_cedogran_3d 1"}.Concat(righe))
         dp.DatiCmd = "fileinp=is_cedogran_3d.tmp"
         Try
-            If finestra Is Nothing Then Return CBool(Chiama(GetType(CedoGran), "ProcessaRigaComando", dp))
+            If finestra Is Nothing Then Return RigaDiComando(dp)
             Dim ris As Boolean
-            AvviaProgramma(Of CedoGranForm)(Sub() ris = CBool(Chiama(GetType(CedoGran), "ProcessaRigaComando", dp)),
+            AvviaProgramma(Of CedoGranForm)(Sub() ris = RigaDiComando(dp),
                                             Sub(w)
                                                 f = w
                                                 finestra(w)
@@ -103,7 +103,7 @@ Public Class CedoGranFileTest
         Dim titolo As String = Nothing
         Dim b As Double
         Try
-            AvviaProgramma(Of CedoGranForm)(Sub() Assert.True(CBool(Chiama(GetType(CedoGran), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of CedoGranForm)(Sub() Assert.True(RigaDiComando(dp)),
                                             Sub(w)
                                                 titolo = w.Text
                                                 b = w.c_fon_bx.NumValore
@@ -115,7 +115,7 @@ Public Class CedoGranFileTest
         Assert.Equal(3.5, b)
         dp.DatiCmd = "fileinp=manca.cgr"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(CedoGran), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
     End Sub
 
     ''' <summary>

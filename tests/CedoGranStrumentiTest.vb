@@ -10,13 +10,6 @@ Imports OmniaIS.ProGeo
 Public Class CedoGranStrumentiTest
     Inherits CedoGranBase
 
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.c_cad.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.c_cad, "OnMouseMove", e)
-        If clic Then Evento(f.c_cad, "OnMouseClick", e)
-    End Sub
-
     <Fact>
     Public Sub CopiaEIncollaIlModello()
         Apri()
@@ -49,29 +42,19 @@ Public Class CedoGranStrumentiTest
         Incolla(f.c_spt, "0 20", "-20 20")
         Dim iw = Function() Text.RegularExpressions.Regex.Match(Relazione(), "Iw = ([0-9.,]+)").Groups(1).Value
         Dim prima As String = iw()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().Last().Text = "0.3"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().Last().Text = "0.3"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(0.3, CedoGran.g_dp.ParGlo(0).ParDouble(1))
         Assert.NotEqual(prima, iw())
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False))
         f.c_menu_imp_opzrel.PerformClick()
         Assert.False(CedoGran.g_dp.ParGlo(1).ParBoolean(0))
         Assert.DoesNotContain("data:image/png", Relazione())
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of CheckBox)().ElementAt(1).Checked = True
-                     dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).ElementAt(2)
-                     Tutti(dlg.c_valori).OfType(Of ComboBox)().First().SelectedIndex = 2
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg)
+                             Tutti(dlg.c_valori).OfType(Of CheckBox)().ElementAt(1).Checked = True
+                             dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).ElementAt(2)
+                             Tutti(dlg.c_valori).OfType(Of ComboBox)().First().SelectedIndex = 2
+                         End Sub))
         f.c_menu_imp_opzdol3d.PerformClick()
         Assert.Equal(2, CedoGran.g_dp.ParGlo(2).ParIndiceStringa(ParIndiceStringaEnum.PRC_DolCedNodoQuotaZ))
         Struttura("nodo 12 P3 -1", "nodo_plinto 12 2 2 0.5", "nodo_sol 12 R1 400 Rara", "nodo_sol 12 F1 300 Frequente")
@@ -117,8 +100,7 @@ Public Class CedoGranStrumentiTest
         Assert.True(f.c_tool_inp_lab.Available)
         Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
         Mouse(-2, -1)
-        f.c_tool_inp_txt.Text = "2;-5"
-        Evento(f.c_tool_inp_txt.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Digita("2;-5")
         Assert.False(f.c_tool_inp_lab.Available)
         Dim c As PointF = f.c_cad.ASchermo(New G2dPunto(0, -3))
         Assert.InRange(c.X - f.c_cad.ClientSize.Width / 2, -3, 3)
@@ -152,8 +134,7 @@ Public Class CedoGranStrumentiTest
         Mouse(-1, -1)
         Mouse(1, -3)
         Dim zoom As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
-        GetType(CedoGranForm).GetField("m_wsold", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, FormWindowState.Minimized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Minimized)
         Dim dopo As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         f.c_cad.CadVistaOttimizza()
         Assert.NotEqual(zoom, dopo)
@@ -185,13 +166,11 @@ Public Class CedoGranStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_menu_mod.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 

@@ -1,3 +1,5 @@
+Imports OmniaIS
+
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -47,6 +49,27 @@ Friend Module Dialoghi
         Return Sub(f)
                    Tutti(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fn
                    CType(f.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Chooses the row k of the archive's list, and confirms.
+    ''' </summary>
+    Friend Function Scegli(k As Integer) As Action(Of Form)
+        Return Sub(w)
+                   CType(w, DlgArchivio).c_lista.SelectedIndex = k
+                   Premi("OK")(w)
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Sets the values of the options' dialog, and confirms.
+    ''' </summary>
+    Friend Function Opzioni(imposta As Action(Of DlgParametri)) As Action(Of Form)
+        Return Sub(d)
+                   Dim dlg = CType(d, DlgParametri)
+                   imposta(dlg)
+                   dlg.c_ok.PerformClick()
                End Sub
     End Function
 

@@ -11,13 +11,6 @@ Imports OmniaIS.ProGeo
 Public Class GeoRelDatiTest
     Inherits GeoRelBase
 
-    Private Shared Function Scegli(indice As Integer) As Action(Of Form)
-        Return Sub(w)
-                   CType(w, DlgArchivio).c_lista.SelectedIndex = indice
-                   Premi("OK")(w)
-               End Sub
-    End Function
-
     Private Shared Function Annulla(titoli As List(Of String)) As Action(Of Form)
         Return Sub(w)
                    titoli.Add(w.Text)

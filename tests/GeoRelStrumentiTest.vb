@@ -9,16 +9,6 @@ Imports OmniaIS.ProGeo
 Public Class GeoRelStrumentiTest
     Inherits GeoRelBase
 
-    ''' <summary>
-    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
-    ''' </summary>
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.CadControl.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.CadControl, "OnMouseMove", e)
-        If clic Then Evento(f.CadControl, "OnMouseClick", e)
-    End Sub
-
     <Fact>
     Public Sub CopiaEIncollaIlModello()
         Apri()
@@ -47,22 +37,14 @@ Public Class GeoRelStrumentiTest
         Apri()
         Clic(f.TemplateListAddButton)
         Incolla(f.TemplateGrid, "-5" & vbTab & "20")
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "90"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "90"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(90.0, GeoRel.g_dp.ParGlo(0).ParDouble(0))
         Dim html As String = Relazione()
         Assert.Contains("pa = 90 kPa", html)
         Assert.Contains("<td>19.00</td><td>1.00</td><td>19.00</td>", html)
         Assert.Contains("data:image/png", html)
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False))
         f.c_menu_imp_opzrel.PerformClick()
         Assert.False(GeoRel.g_dp.ParGlo(1).ParBoolean(0))
         Assert.DoesNotContain("data:image/png", Relazione())
@@ -103,8 +85,7 @@ Public Class GeoRelStrumentiTest
         Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
         Mouse(0, -1)
         ' The second corner typed in the prompt.
-        f.c_tool_inp_txt.Text = "2;-5"
-        Evento(f.c_tool_inp_txt.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Digita("2;-5")
         Assert.False(f.c_tool_inp_lab.Available)
         ' The middle of the window is now the middle of the view.
         Dim c As PointF = f.CadControl.ASchermo(New G2dPunto(1, -3))
@@ -138,8 +119,7 @@ Public Class GeoRelStrumentiTest
         Dim zoom As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
         ' Xvfb has no window manager to maximise the window: the state it had is set, as when
         ' the window was maximised, and the window is resized back to Normal.
-        GetType(GeoRelForm).GetField("m_wsold", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Maximized)
         Dim dopo As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
         f.CadControl.CadVistaOttimizza()
         Assert.NotEqual(zoom, dopo)
@@ -153,19 +133,17 @@ Public Class GeoRelStrumentiTest
     <Fact>
     Public Sub DisegnoDelModello()
         Apri()
-        Dim campo As Reflection.FieldInfo = GetType(CadTesto).GetField("m_testo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim testi = Function() f.CadControl.CadLivelli.Livello("Disegno").Entita.OfType(Of CadTesto)().Select(Function(t) CStr(campo.GetValue(t))).ToList()
         Clic(f.TemplateListAddButton)
         f.c_sptl_nome.Text = "S1"
         Incolla(f.TemplateGrid, "-5" & vbTab & "20")
-        Assert.Contains("S1", testi())
-        Assert.Contains(testi(), Function(t) t.StartsWith("Dr = ") AndAlso t.Contains("φ' = "))
+        Assert.Contains("S1", Testi())
+        Assert.Contains(Testi(), Function(t) t.StartsWith("Dr = ") AndAlso t.Contains("φ' = "))
         Dim n As Integer = f.CadControl.CadLivelli.Livello("Disegno").Entita.Count
         Clic(f.FallbackAddButton)
         Assert.True(f.CadControl.CadLivelli.Livello("Disegno").Entita.Count > n)
         Dati().StrNome(0) = "Rinominato"
         f.c_cmcad_rid.PerformClick()
-        Assert.Contains(" Rinominato - Sabbia", testi())
+        Assert.Contains(" Rinominato - Sabbia", Testi())
     End Sub
 
     <Fact>
@@ -190,13 +168,11 @@ Public Class GeoRelStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_menu_mod.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 

@@ -35,7 +35,7 @@ Public Class PaliSolFileTest
         Dim titolo As String = Nothing
         Dim pali As Integer
         Try
-            AvviaProgramma(Of PaliSolForm)(Sub() Assert.True(CBool(Chiama(GetType(PaliSol), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of PaliSolForm)(Sub() Assert.True(RigaDiComando(dp)),
                                            Sub(w)
                                                titolo = w.Text
                                                pali = w.c_pal.GriNumRig
@@ -48,9 +48,9 @@ Public Class PaliSolFileTest
 
         dp.DatiCmd = "fileinp=manca.pso"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(PaliSol), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
         dp.DatiCmd = ""
-        Assert.False(CBool(Chiama(GetType(PaliSol), "ProcessaRigaComando", dp)))
+        Assert.False(RigaDiComando(dp))
     End Sub
 
     <Fact>

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports ISPaliSol
 Imports OmniaIS
 Imports OmniaIS.ProGeo
@@ -69,8 +68,7 @@ Public Class PaliSolStrumentiTest
         f.c_cmcad_zoomin.PerformClick()
         Mouse(0, 0)
         Mouse(1, 1)
-        GetType(PaliSolForm).GetField("m_wsold", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Maximized)
         Assert.InRange(metro(), ottimizzato - 0.5, ottimizzato + 0.5)
     End Sub
 
@@ -103,11 +101,7 @@ Public Class PaliSolStrumentiTest
         Apri()
         Rispondi(Premi("Annulla"))
         f.c_menu_imp_opzioni.PerformClick()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().Single().Text = "10"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().Single().Text = "10"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(10, DatiPaliSol().ParGlo(0).ParInteger(0))
         Assert.Contains("divisa in 10 elementi", Relazione())
@@ -116,12 +110,10 @@ Public Class PaliSolStrumentiTest
     <Fact>
     Public Sub OpzioniRelazioneCambianoLaRelazione()
         Apri()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).First()
-                     Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg)
+                             dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).First()
+                             Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
+                         End Sub))
         f.c_menu_imp_opzrel.PerformClick()
         Assert.False(PaliSol.g_dp.ParGlo(1).ParBoolean(0))
         Assert.DoesNotContain("data:image/png", Relazione())
@@ -155,13 +147,11 @@ Public Class PaliSolStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_menu_imp.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 

@@ -1,95 +1,20 @@
-Imports System.IO
-Imports System.Reflection
 Imports JaldaTo
-Imports OmniaIS
-Imports OmniaIS.Est
 Imports OmniaIS.ProGeo
 
 ''' <summary>
-''' Opens the window of IS PortaPalo as its start does, with the global parameters of no earlier
-''' test and a working folder of its own, and gives the tests its model and a user's edits.
+''' Opens the window of IS PortaPalo as its start does, in a working folder of its own, and gives
+''' the tests its model and the choice of a case.
 ''' </summary>
 Public MustInherit Class PortaPaloBase
-    Implements IDisposable
-
-    Protected f As PortaPaloForm
-    Protected ReadOnly cartella As String = Path.Combine(Path.GetTempPath(), "portapalo_" & Guid.NewGuid().ToString("N"))
+    Inherits ProgrammaBase(Of PortaPaloForm, DBPortaPal)
 
     Protected Sub New()
-        Directory.CreateDirectory(cartella)
-        Dim parametri As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OmniaIS", "IS PortaPalo")
-        If Directory.Exists(parametri) Then Directory.Delete(parametri, True)
+        MyBase.New(GetType(PortaPalo), AddressOf DatiPortaPalo, True)
     End Sub
-
-    Protected Function Avvia(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As EstDatiProgramma
-        Dim dp As EstDatiProgramma = DatiPortaPalo(livello)
-        dp.DirLavoro = cartella
-        Return dp
-    End Function
-
-    Protected Function Apri(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As PortaPaloForm
-        Avvia(livello)
-        f = New PortaPaloForm
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Protected Function Db() As DBPortaPal
-        Return CType(GetType(PortaPaloForm).GetField("m_db", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DBPortaPal)
-    End Function
 
     Protected Function Dati() As ModPortaPalDati
         Return Db().Modello.Dati
     End Function
-
-    Protected Shared Sub Scrivi(c As CtrNumero, testo As String)
-        c.Casella.Text = testo
-        c.Conferma()
-    End Sub
-
-    Protected Shared Sub Scrivi(c As CtrGriStringhe, r As Integer, k As Integer, testo As String)
-        Dim g As DataGridView = c.Griglia
-        g.CurrentCell = g(k, r)
-        g.BeginEdit(True)
-        g.EditingControl.Text = testo
-        g.EndEdit()
-    End Sub
-
-    ''' <summary>
-    ''' Pastes a table (rows of cells separated by tabs) on the whole grid.
-    ''' </summary>
-    Protected Shared Sub Incolla(c As CtrGriStringhe, ParamArray righe As String())
-        Clipboard.SetText(String.Join(vbCrLf, righe))
-        c.Griglia.SelectAll()
-        c.Incolla()
-    End Sub
-
-    ''' <summary>
-    ''' Raises a control's own input event, as the user's mouse or keyboard does.
-    ''' </summary>
-    Protected Shared Sub Evento(c As Object, nome As String, e As EventArgs)
-        c.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>
-    ''' Clicks (twice when doppio) a cell of a grid.
-    ''' </summary>
-    Protected Shared Sub Clic(c As CtrGriStringhe, r As Integer, k As Integer, Optional doppio As Boolean = False)
-        Evento(c.Griglia, If(doppio, "OnCellDoubleClick", "OnCellClick"), New DataGridViewCellEventArgs(k, r))
-    End Sub
-
-    ''' <summary>
-    ''' Clicks a button of the panels, after showing its tabs as the user does.
-    ''' </summary>
-    Protected Shared Sub Clic(b As Button)
-        Dim p As Control = b.Parent
-        Do Until p Is Nothing
-            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
-            p = p.Parent
-        Loop
-        b.PerformClick()
-    End Sub
 
     ''' <summary>
     ''' Chooses a case row, as a click on it does.
@@ -99,42 +24,6 @@ Public MustInherit Class PortaPaloBase
         Evento(g, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(0, r, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
         g.CurrentCell = g(0, r)
         Evento(g, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, r, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
-    End Sub
-
-    Protected Function NuovoFile(estensione As String) As String
-        Return Path.Combine(cartella, "prova" & Guid.NewGuid().ToString("N").Substring(0, 6) & "." & estensione)
-    End Function
-
-    ''' <summary>
-    ''' The report that "Crea relazione" writes.
-    ''' </summary>
-    Protected Function Relazione() As String
-        Dim fn As String = NuovoFile("htm")
-        Rispondi(ScegliFile(fn))
-        f.c_menu_file_crearel.PerformClick()
-        Return File.ReadAllText(fn)
-    End Function
-
-    ''' <summary>
-    ''' Writes DolmenWin's exchange file in the working folder.
-    ''' </summary>
-    Protected Sub Struttura(ParamArray righe As String())
-        File.WriteAllLines(Path.Combine(cartella, "struttur.str"), righe.Select(Function(r) r.Replace(" ", vbTab)))
-    End Sub
-
-    ''' <summary>
-    ''' Closes the window, answering No when it asks to save.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If f IsNot Nothing AndAlso Not f.IsDisposed Then
-            If Not PortaPalo.g_dp.DemoAttiva Then Rispondi(Premi("No"))
-            f.Close()
-            For Each v As ToolStripItem In f.c_cmcad.Items.Cast(Of ToolStripItem)().ToList()
-                v.Dispose()
-            Next
-            f.Dispose()
-        End If
-        Directory.Delete(cartella, True)
     End Sub
 
 End Class

@@ -30,9 +30,9 @@ Public Class PortaPaloFileTest
         File.WriteAllLines(fn, {"#jaldato_3d 1"}.Concat(righe))
         dp.DatiCmd = "fileinp=jaldato_3d.tmp"
         Try
-            If finestra Is Nothing Then Return CBool(Chiama(GetType(PortaPalo), "ProcessaRigaComando", dp))
+            If finestra Is Nothing Then Return RigaDiComando(dp)
             Dim ris As Boolean
-            AvviaProgramma(Of PortaPaloForm)(Sub() ris = CBool(Chiama(GetType(PortaPalo), "ProcessaRigaComando", dp)), finestra, Premi("No"))
+            AvviaProgramma(Of PortaPaloForm)(Sub() ris = RigaDiComando(dp), finestra, Premi("No"))
             Return ris
         Finally
             File.Delete(fn)
@@ -64,7 +64,7 @@ Public Class PortaPaloFileTest
         Dim titolo As String = Nothing
         Dim lun As Double
         Try
-            AvviaProgramma(Of PortaPaloForm)(Sub() Assert.True(CBool(Chiama(GetType(PortaPalo), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of PortaPaloForm)(Sub() Assert.True(RigaDiComando(dp)),
                                              Sub(w)
                                                  titolo = w.Text
                                                  lun = w.c_pal_lun.NumValore
@@ -76,7 +76,7 @@ Public Class PortaPaloFileTest
         Assert.Equal(12.5, lun)
         dp.DatiCmd = "fileinp=manca.pop"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(PortaPalo), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
     End Sub
 
     <Fact>

@@ -10,16 +10,6 @@ Imports OmniaIS.ProGeo
 Public Class PortaPaloStrumentiTest
     Inherits PortaPaloBase
 
-    ''' <summary>
-    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
-    ''' </summary>
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.c_cad.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.c_cad, "OnMouseMove", e)
-        If clic Then Evento(f.c_cad, "OnMouseClick", e)
-    End Sub
-
     <Fact>
     Public Sub CopiaEIncollaIlModello()
         Apri()
@@ -48,19 +38,11 @@ Public Class PortaPaloStrumentiTest
         Apri()
         Caso(0)
         f.c_cas_sol_pp.Checked = True
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "30"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "30"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(30.0, PortaPalo.g_dp.ParGlo(0).ParDouble(0))
         Assert.Contains("peso del palo 127.23 kN", Relazione().Replace(",", "."))
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of CheckBox)().First().Checked = False))
         f.c_menu_imp_opzrel.PerformClick()
         Assert.False(PortaPalo.g_dp.ParGlo(1).ParBoolean(0))
         Assert.DoesNotContain("data:image/png", Relazione())
@@ -101,8 +83,7 @@ Public Class PortaPaloStrumentiTest
         Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
         Mouse(-2, -1)
         ' The second corner typed in the prompt.
-        f.c_tool_inp_txt.Text = "2;-5"
-        Evento(f.c_tool_inp_txt.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Digita("2;-5")
         Assert.False(f.c_tool_inp_lab.Available)
         ' The middle of the window is now the middle of the view.
         Dim c As PointF = f.c_cad.ASchermo(New G2dPunto(0, -3))
@@ -136,8 +117,7 @@ Public Class PortaPaloStrumentiTest
         Dim zoom As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         ' Xvfb has no window manager to maximise the window: the state it had is set, as when
         ' the window was maximised, and the window is resized back to Normal.
-        GetType(PortaPaloForm).GetField("m_wsold", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Maximized)
         Dim dopo As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         f.c_cad.CadVistaOttimizza()
         Assert.NotEqual(zoom, dopo)
@@ -172,9 +152,7 @@ Public Class PortaPaloStrumentiTest
     <Fact>
     Public Sub CasoDisegnatoDallaBarra()
         Apri()
-        Dim campo As Reflection.FieldInfo = GetType(CadTesto).GetField("m_testo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim testi = Function() f.c_cad.CadLivelli.Livello("Disegno").Entita.OfType(Of CadTesto)().Select(Function(t) CStr(campo.GetValue(t))).ToList()
-        Assert.Contains(testi(), Function(t) t.StartsWith("Caso 1: Rc,d = 453 kN"))
+        Assert.Contains(Testi(), Function(t) t.StartsWith("Caso 1: Rc,d = 453 kN"))
         f.c_tool_cd_cmb.SelectedIndex = 1
         Assert.Equal(0, f.c_cas.GriSelRig)
         Assert.True(f.c_tencas1.Enabled)
@@ -187,7 +165,7 @@ Public Class PortaPaloStrumentiTest
         Assert.Equal(Color.LightGreen.ToArgb(), colore().ToArgb())
         Scrivi(f.c_cas_sol, 0, 1, "600")
         Assert.Equal(Color.Red.ToArgb(), colore().ToArgb())
-        Assert.Contains(testi(), Function(t) t.EndsWith("NON VERIFICATO"))
+        Assert.Contains(Testi(), Function(t) t.EndsWith("NON VERIFICATO"))
         f.c_tool_cd_cmb.SelectedIndex = 0
         Assert.Equal(-1, f.c_cas.GriSelRig)
         Assert.False(f.c_tencas1.Enabled)
@@ -196,13 +174,11 @@ Public Class PortaPaloStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_menu_mod.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 

@@ -1,72 +1,29 @@
 Imports System.Globalization
-Imports System.IO
 Imports System.Net
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports ISSpintaMuro
-Imports OmniaIS
-Imports OmniaIS.Est
 Imports OmniaIS.ProGeo
 
 ''' <summary>
-''' Opens the window of IS SpintaMuro as its start does, with the global parameters of no earlier
-''' test, and gives the tests its model, a user's edits and the report.
+''' Opens the window of IS SpintaMuro as its start does, and gives the tests its model, the
+''' numbers of the report and the wall worked out by hand.
 ''' </summary>
 Public MustInherit Class SpintaMuroBase
-    Implements IDisposable
-
-    Protected f As SpintaMuroForm
-    Protected ReadOnly cartella As String = Path.Combine(Path.GetTempPath(), "spintamuro_" & Guid.NewGuid().ToString("N"))
+    Inherits ProgrammaBase(Of SpintaMuroForm, DBSpintaMuro)
 
     Protected Sub New()
-        Directory.CreateDirectory(cartella)
-        Dim parametri As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OmniaIS", "IS SpintaMuro")
-        If Directory.Exists(parametri) Then Directory.Delete(parametri, True)
+        MyBase.New(GetType(SpintaMuro), AddressOf DatiSpintaMuro)
     End Sub
-
-    Protected Function Apri(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As SpintaMuroForm
-        DatiSpintaMuro(livello)
-        f = New SpintaMuroForm
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
 
     Protected Function Dati() As DatiSpintaMuro
-        Return CType(GetType(SpintaMuroForm).GetField("m_db", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DBSpintaMuro).Modello.Dati
-    End Function
-
-    ''' <summary>
-    ''' Types a value in a number box and confirms it.
-    ''' </summary>
-    Protected Shared Sub Scrivi(c As CtrNumero, testo As String)
-        c.Casella.Text = testo
-        c.Conferma()
-    End Sub
-
-    ''' <summary>
-    ''' Types a value in a cell of a grid and confirms it.
-    ''' </summary>
-    Protected Shared Sub Scrivi(c As CtrGriStringhe, r As Integer, k As Integer, testo As String)
-        Dim g As DataGridView = c.Griglia
-        g.CurrentCell = g(k, r)
-        g.BeginEdit(True)
-        g.EditingControl.Text = testo
-        g.EndEdit()
-    End Sub
-
-    Protected Function NuovoFile(estensione As String) As String
-        Return Path.Combine(cartella, "prova" & Guid.NewGuid().ToString("N").Substring(0, 6) & "." & estensione)
+        Return Db().Modello.Dati
     End Function
 
     ''' <summary>
     ''' The text of the report that "Crea relazione" writes, with its tags.
     ''' </summary>
-    Protected Function Relazione() As String
-        Dim fn As String = NuovoFile("htm")
-        Rispondi(ScegliFile(fn))
-        f.c_menu_file_crearel.PerformClick()
-        Return WebUtility.HtmlDecode(File.ReadAllText(fn))
+    Protected Overrides Function Relazione() As String
+        Return WebUtility.HtmlDecode(MyBase.Relazione())
     End Function
 
     ''' <summary>
@@ -100,23 +57,6 @@ Public MustInherit Class SpintaMuroBase
         Scrivi(f.c_mur_g, "24")
         Scrivi(f.c_d, "0")
         Scrivi(f.c_tef_hv, "0")
-    End Sub
-
-    ''' <summary>
-    ''' Closes the window, answering No when it asks to save.
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If f IsNot Nothing AndAlso Not f.IsDisposed Then
-            If Not SpintaMuro.g_dp.DemoAttiva Then Rispondi(Premi("No"))
-            f.Close()
-            ' Mono's context menu leaves its items to the finalizer, which would then reach the
-            ' display after the run has closed it.
-            For Each v As ToolStripItem In f.c_cmcad.Items.Cast(Of ToolStripItem)().ToList()
-                v.Dispose()
-            Next
-            f.Dispose()
-        End If
-        Directory.Delete(cartella, True)
     End Sub
 
 End Class

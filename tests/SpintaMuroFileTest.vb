@@ -45,7 +45,7 @@ Public Class SpintaMuroFileTest
         Dim titolo As String = Nothing
         Dim altezza As Double
         Try
-            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(RigaDiComando(dp)),
                                               Sub(w)
                                                   titolo = w.Text
                                                   altezza = w.c_mur_alt.NumValore
@@ -58,9 +58,9 @@ Public Class SpintaMuroFileTest
 
         dp.DatiCmd = "fileinp=manca.spm"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
         dp.DatiCmd = ""
-        Assert.False(CBool(Chiama(GetType(SpintaMuro), "ProcessaRigaComando", dp)))
+        Assert.False(RigaDiComando(dp))
     End Sub
 
     ''' <summary>

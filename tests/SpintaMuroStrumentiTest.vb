@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports ISSpintaMuro
 Imports OmniaIS
 Imports OmniaIS.ProGeo
@@ -10,23 +9,6 @@ Imports OmniaIS.ProGeo
 ''' </summary>
 Public Class SpintaMuroStrumentiTest
     Inherits SpintaMuroBase
-
-    ''' <summary>
-    ''' Raises a control's own input event, as the user's mouse or keyboard does.
-    ''' </summary>
-    Private Shared Sub Evento(c As Object, nome As String, e As EventArgs)
-        c.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>
-    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
-    ''' </summary>
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.c_cad.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.c_cad, "OnMouseMove", e)
-        If clic Then Evento(f.c_cad, "OnMouseClick", e)
-    End Sub
 
     ''' <summary>
     ''' Types in the command prompt and presses a key there.
@@ -128,8 +110,7 @@ Public Class SpintaMuroStrumentiTest
         Dim spostato As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         ' With no window manager under Xvfb, Mono reads every window as Normal: the window is
         ' restored here from the Maximized state that the form asks for at start.
-        GetType(SpintaMuroForm).GetField("m_wsold", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Maximized)
         Dim adattato As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         Assert.NotEqual(spostato, adattato)
         f.c_cad.CadVistaOttimizza()
@@ -168,11 +149,7 @@ Public Class SpintaMuroStrumentiTest
         Apri()
         Rispondi(Premi("Annulla"))
         f.c_menu_imp_opzioni.PerformClick()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"))
         f.c_menu_imp_opzioni.PerformClick()
         f.c_fal_att.Checked = True
         Assert.Equal(31.25, Cella(Relazione(), "Spinta dell'acqua a monte"))
@@ -229,14 +206,12 @@ Public Class SpintaMuroStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tab_ctr.Enabled)
         Assert.False(f.c_tool.Enabled)
         Assert.False(f.c_menu_mod.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tab_ctr.Enabled)
     End Sub
 

@@ -133,9 +133,7 @@ Public Class SuperFondDatiTest
     Public Sub SollecitazioniIncollaLaTabella()
         Apri()
         f.c_tabctr.SelectedTab = f.c_tabctr_fon
-        Clipboard.SetText("G1" & vbTab & "400" & vbTab & "10" & vbTab & "0" & vbCrLf & "G1+Q" & vbTab & T(620.5) & vbTab & "25" & vbTab & "-12")
-        f.SolGrid.Griglia.SelectAll()
-        f.SolGrid.Incolla()
+        Incolla(f.SolGrid, "G1" & vbTab & "400" & vbTab & "10" & vbTab & "0", "G1+Q" & vbTab & T(620.5) & vbTab & "25" & vbTab & "-12")
         Assert.Equal(2, Dati().SolNumero)
         Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), f.SolGrid.GriValoreStringa(1, 0)})
         Assert.Equal({620.5, 25, -12}, {Dati().SolN(1), Dati().SolT(1), f.SolGrid.GriValoreNumero(1, 3)})

@@ -47,7 +47,7 @@ Public Class SuperFondFileTest
         Dim titolo As String = Nothing
         Dim base As Double
         Try
-            AvviaProgramma(Of SuperFondForm)(Sub() Assert.True(CBool(Chiama(GetType(SuperFond), "ProcessaRigaComando", dp))),
+            AvviaProgramma(Of SuperFondForm)(Sub() Assert.True(RigaDiComando(dp)),
                                              Sub(w)
                                                  titolo = w.Text
                                                  base = w.FonBxNumber.NumValore
@@ -60,9 +60,9 @@ Public Class SuperFondFileTest
 
         dp.DatiCmd = "fileinp=manca.sfd"
         Rispondi(Premi("OK"))
-        Assert.True(CBool(Chiama(GetType(SuperFond), "ProcessaRigaComando", dp)))
+        Assert.True(RigaDiComando(dp))
         dp.DatiCmd = ""
-        Assert.False(CBool(Chiama(GetType(SuperFond), "ProcessaRigaComando", dp)))
+        Assert.False(RigaDiComando(dp))
     End Sub
 
     <Fact>

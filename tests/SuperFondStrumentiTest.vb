@@ -9,16 +9,6 @@ Imports OmniaIS.ProGeo
 Public Class SuperFondStrumentiTest
     Inherits SuperFondBase
 
-    ''' <summary>
-    ''' Moves the mouse over the drawing to the pixel of a world point, and clicks there when asked.
-    ''' </summary>
-    Private Sub Mouse(x As Double, y As Double, Optional clic As Boolean = True)
-        Dim p As PointF = f.CadControl.ASchermo(New G2dPunto(x, y))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)
-        Evento(f.CadControl, "OnMouseMove", e)
-        If clic Then Evento(f.CadControl, "OnMouseClick", e)
-    End Sub
-
     <Fact>
     Public Sub CopiaEIncollaIlModello()
         Apri()
@@ -142,8 +132,7 @@ Public Class SuperFondStrumentiTest
         Dim traslato As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
         Evento(f, "OnResize", EventArgs.Empty)
         Assert.Equal(traslato, f.CadControl.ASchermo(New G2dPunto(0, 0)))
-        GetType(SuperFondForm).GetField("m_wsold", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, FormWindowState.Maximized)
-        Evento(f, "OnResize", EventArgs.Empty)
+        StatoPrecedente(FormWindowState.Maximized)
         Dim p As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
         Assert.NotEqual(traslato, p)
         f.CadControl.CadVistaOttimizza()
@@ -181,11 +170,7 @@ Public Class SuperFondStrumentiTest
         Apri()
         Rispondi(Premi("Annulla"))
         f.c_menu_imp_opzioni.PerformClick()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "3"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "3"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(3.0, DatiSuperFond().ParGlo(0).ParDouble(0))
         Assert.Contains("inclinazione: iq 3, i", Relazione())
@@ -194,12 +179,10 @@ Public Class SuperFondStrumentiTest
     <Fact>
     Public Sub OpzioniRelazioneCambianoLaRelazione()
         Apri()
-        Rispondi(Sub(d)
-                     Dim dlg = CType(d, DlgParametri)
-                     dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).Last()
-                     Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"
-                     dlg.c_ok.PerformClick()
-                 End Sub)
+        Rispondi(Opzioni(Sub(dlg)
+                             dlg.c_albero.SelectedNode = DlgParametri.Cartelle(dlg.c_albero.Nodes).Last()
+                             Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"
+                         End Sub))
         f.c_menu_imp_opzrel.PerformClick()
         Assert.Equal(10, SuperFond.g_dp.ParGlo(1).ParInteger(3))
         Assert.Contains("font-size: 10pt; }", Relazione())
@@ -234,13 +217,11 @@ Public Class SuperFondStrumentiTest
     <Fact>
     Public Sub SchedaRelazioneDisattivaIPannelli()
         Apri()
-        f.c_tabcad.SelectedTab = f.c_tabcad_rel
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_rel)
         Assert.False(f.c_tabctr.Enabled)
         Assert.False(f.c_menu_mod.Enabled)
         Assert.True(f.c_web.AllowNavigation)
-        f.c_tabcad.SelectedTab = f.c_tabcad_cad
-        Evento(f.c_tabcad, "OnClick", EventArgs.Empty)
+        Scheda(f.c_tabcad_cad)
         Assert.True(f.c_tabctr.Enabled)
     End Sub
 
