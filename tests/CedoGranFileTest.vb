@@ -159,10 +159,7 @@ Public Class CedoGranFileTest
         For Each r In {New String() {"CosaFare=PlintoSingolo", "nomenodo_nod=12"}, New String() {"CosaFare=TraveSingola", "id_elemento=5"},
                        New String() {"CosaFare=Platea", "id_elemento=7"}, New String() {"CosaFare=Gusci", "id_elemento=72"}}
             Dim titoli As New List(Of String)
-            Rispondi(Sub(m)
-                         titoli.Add(m.Text)
-                         Premi("OK")(m)
-                     End Sub)
+            Rispondi(Annota(titoli))
             Assert.True(Dol3d(dp, Nothing, r))
             Assert.Equal({"Errore"}, titoli)
         Next

@@ -72,10 +72,7 @@ Public Class CedoGranStrumentiTest
     Public Sub ManualeInformazioniEFilePerAssistenza()
         Apri()
         Dim titoli As New List(Of String)
-        Dim ok As Action(Of Form) = Sub(m)
-                                        titoli.Add(m.Text)
-                                        Premi("OK")(m)
-                                    End Sub
+        Dim ok As Action(Of Form) = Annota(titoli)
         Rispondi(ok)
         f.c_menu_info_manu.PerformClick()
         Rispondi(ok)

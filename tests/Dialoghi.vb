@@ -43,6 +43,16 @@ Friend Module Dialoghi
     End Function
 
     ''' <summary>
+    ''' Notes the title of the box in titoli, and clicks OK.
+    ''' </summary>
+    Friend Function Annota(titoli As List(Of String)) As Action(Of Form)
+        Return Sub(m)
+                   titoli.Add(m.Text)
+                   Premi("OK")(m)
+               End Sub
+    End Function
+
+    ''' <summary>
     ''' Types the file name in a file dialog and confirms it.
     ''' </summary>
     Friend Function ScegliFile(fn As String) As Action(Of Form)
