@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports ISSpintaMuro
 Imports OmniaIS
 Imports OmniaIS.Est
@@ -61,6 +62,37 @@ Public Class SpintaMuroFileTest
         Assert.True(RigaDiComando(dp))
         dp.DatiCmd = ""
         Assert.False(RigaDiComando(dp))
+    End Sub
+
+    ''' <summary>
+    ''' A file given at start, before the window reads any options, computes with the saved ones:
+    ''' the water of 10 kN/m³ set in Opzioni gives ½·10·2.5² = 31.25 kN/m on the default wall.
+    ''' </summary>
+    <Fact>
+    Public Sub FileDaRigaDiComandoConLeOpzioniSalvate()
+        Apri()
+        Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"))
+        f.c_menu_imp_opzioni.PerformClick()
+        Chiudi()
+        ' A new run: no options have been read yet.
+        CType(GetType(ModOpzioni).GetField("s_ultimi", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), IDictionary).Clear()
+        Dim dp As EstDatiProgramma = DatiSpintaMuro()
+        Dim nome As String = "opzioni_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".spm"
+        Dim db As New DBSpintaMuro
+        db.Modello.Dati.FaldaAttiva = True
+        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
+        dp.DatiCmd = "fileinp=" & nome
+        Dim acqua As Double
+        Try
+            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(RigaDiComando(dp)),
+                                              Sub(w)
+                                                  f = w
+                                                  acqua = Cella(Relazione(), "Spinta dell'acqua a monte")
+                                              End Sub, Premi("No"))
+        Finally
+            File.Delete(Path.Combine(dp.DirProgra, nome))
+        End Try
+        Assert.Equal(31.25, acqua)
     End Sub
 
     ''' <summary>

@@ -131,6 +131,13 @@ Namespace OmniaIS
             End Get
         End Property
 
+        ''' <summary>
+        ''' The category whose parameters are named nome, or Nothing.
+        ''' </summary>
+        Friend Function ParGloDi(ByVal nome As String) As PrmParametri
+            Return m_parglo.FirstOrDefault(Function(p) p.Nome = nome)
+        End Function
+
         Private Function FileParametri(ByVal categoria As String) As String
             Return Path.Combine(m_dirparametri, categoria & ".xml")
         End Function

@@ -48,7 +48,8 @@ Namespace OmniaIS
 
     ''' <summary>
     ''' The options of a model, read from its category of global parameters. A new options object
-    ''' starts from the values read last, so a new model keeps the options the user set.
+    ''' starts from the program's parameters of that category, so a new model, or one read from a
+    ''' file before the window exists, keeps the options the user set.
     ''' </summary>
     <Serializable>
     Public MustInherit Class ModOpzioni
@@ -70,11 +71,13 @@ Namespace OmniaIS
         Protected MustOverride Sub Leggi(ByVal p As PrmParametri)
 
         ''' <summary>
-        ''' The parameters read last by options of type t, or def when none were.
+        ''' The running program's category named as def, else the parameters read last by options
+        ''' of type t, else def.
         ''' </summary>
         Protected Shared Function Ultimi(ByVal t As Type, ByVal def As PrmParametri) As PrmParametri
-            Dim p As PrmParametri = Nothing
-            Return If(s_ultimi.TryGetValue(t, p), p, def)
+            Dim p As PrmParametri = EstDatiProgramma.Corrente?.ParGloDi(def.Nome)
+            If p Is Nothing Then s_ultimi.TryGetValue(t, p)
+            Return If(p, def)
         End Function
 
     End Class
