@@ -38,22 +38,15 @@ Public Class CedoEdoFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = DatiCedoEdo()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".cde"
         Dim db As New DBCedoEdo
         db.Modello.Dati.CarRettLatoX = 3.5
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim base As Double
-        Try
-            AvviaProgramma(Of CedoEdoForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                           Sub(w)
-                                               titolo = w.Text
-                                               base = w.c_car_bx.NumValore
-                                           End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "cde", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           base = w.c_car_bx.NumValore
+                                       End Sub)
         Assert.Equal("IS CedoEdo - " & nome, titolo)
         Assert.Equal(3.5, base)
 

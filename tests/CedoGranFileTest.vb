@@ -95,22 +95,15 @@ Public Class CedoGranFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = Avvia()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".cgr"
         Dim db As New DBCedoGran
         db.Modello.Dati.FonRetBase = 3.5
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim b As Double
-        Try
-            AvviaProgramma(Of CedoGranForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                            Sub(w)
-                                                titolo = w.Text
-                                                b = w.c_fon_bx.NumValore
-                                            End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "cgr", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           b = w.c_fon_bx.NumValore
+                                       End Sub)
         Assert.Equal("IS CedoGran - " & nome, titolo)
         Assert.Equal(3.5, b)
         dp.DatiCmd = "fileinp=manca.cgr"

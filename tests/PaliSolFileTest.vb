@@ -27,22 +27,15 @@ Public Class PaliSolFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = DatiPaliSol()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".pso"
         Dim db As New DBPaliSol
         db.Modello.Dati.PalAggiungi()
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim pali As Integer
-        Try
-            AvviaProgramma(Of PaliSolForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                           Sub(w)
-                                               titolo = w.Text
-                                               pali = w.c_pal.GriNumRig
-                                           End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "pso", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           pali = w.c_pal.GriNumRig
+                                       End Sub)
         Assert.Equal("IS PaliSol - " & nome, titolo)
         Assert.Equal(5, pali)
 

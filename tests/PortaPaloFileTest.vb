@@ -56,22 +56,15 @@ Public Class PortaPaloFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = Avvia()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".pop"
         Dim db As New DBPortaPal
         db.Modello.Dati.PalLunghezza = 12.5
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim lun As Double
-        Try
-            AvviaProgramma(Of PortaPaloForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                             Sub(w)
-                                                 titolo = w.Text
-                                                 lun = w.c_pal_lun.NumValore
-                                             End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "pop", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           lun = w.c_pal_lun.NumValore
+                                       End Sub)
         Assert.Equal("IS PortaPalo - " & nome, titolo)
         Assert.Equal(12.5, lun)
         dp.DatiCmd = "fileinp=manca.pop"

@@ -49,6 +49,24 @@ Public MustInherit Class ProgrammaBase(Of TForm As {Form, New}, TDb)
         Return CBool(Chiama(programma, "ProcessaRigaComando", dp))
     End Function
 
+    ''' <summary>
+    ''' Saves a file of the program in its folder with salva, starts the program on it as
+    ''' fileinp= at start does, gives the window to finestra and closes it answering No; the
+    ''' file's name.
+    ''' </summary>
+    Protected Function AvviaFile(dp As EstDatiProgramma, estensione As String, salva As Action(Of String), finestra As Action(Of TForm)) As String
+        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & "." & estensione
+        Dim fn As String = Path.Combine(dp.DirProgra, nome)
+        salva(fn)
+        dp.DatiCmd = "fileinp=" & nome
+        Try
+            AvviaProgramma(Of TForm)(Sub() Assert.True(RigaDiComando(dp)), finestra, Premi("No"))
+        Finally
+            File.Delete(fn)
+        End Try
+        Return nome
+    End Function
+
     Protected Function Apri(Optional livello As LivelloProtezione = LivelloProtezione.Nessuna) As TForm
         Avvia(livello)
         f = New TForm

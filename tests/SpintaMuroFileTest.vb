@@ -38,22 +38,15 @@ Public Class SpintaMuroFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = DatiSpintaMuro()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".spm"
         Dim db As New DBSpintaMuro
         db.Modello.Dati.MurAltezza = 6
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim altezza As Double
-        Try
-            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                              Sub(w)
-                                                  titolo = w.Text
-                                                  altezza = w.c_mur_alt.NumValore
-                                              End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "spm", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           altezza = w.c_mur_alt.NumValore
+                                       End Sub)
         Assert.Equal("IS SpintaMuro - " & nome, titolo)
         Assert.Equal(6.0, altezza)
 
@@ -77,21 +70,13 @@ Public Class SpintaMuroFileTest
         ' A new run: no options have been read yet.
         CType(GetType(ModOpzioni).GetField("s_ultimi", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), IDictionary).Clear()
         Dim dp As EstDatiProgramma = DatiSpintaMuro()
-        Dim nome As String = "opzioni_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".spm"
         Dim db As New DBSpintaMuro
         db.Modello.Dati.FaldaAttiva = True
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim acqua As Double
-        Try
-            AvviaProgramma(Of SpintaMuroForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                              Sub(w)
-                                                  f = w
-                                                  acqua = Cella(Relazione(), "Spinta dell'acqua a monte")
-                                              End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        AvviaFile(dp, "spm", Sub(fn) db.SalvaFile(fn, dp), Sub(w)
+                                                            f = w
+                                                            acqua = Cella(Relazione(), "Spinta dell'acqua a monte")
+                                                        End Sub)
         Assert.Equal(31.25, acqua)
     End Sub
 

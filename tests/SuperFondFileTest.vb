@@ -39,22 +39,15 @@ Public Class SuperFondFileTest
     <Fact>
     Public Sub FileDaRigaDiComando()
         Dim dp As EstDatiProgramma = DatiSuperFond()
-        Dim nome As String = "riga_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".sfd"
         Dim db As New DBSuperFond
         db.Modello.Dati.FonBase = 3.5
-        db.SalvaFile(Path.Combine(dp.DirProgra, nome), dp)
-        dp.DatiCmd = "fileinp=" & nome
         Dim titolo As String = Nothing
         Dim base As Double
-        Try
-            AvviaProgramma(Of SuperFondForm)(Sub() Assert.True(RigaDiComando(dp)),
-                                             Sub(w)
-                                                 titolo = w.Text
-                                                 base = w.FonBxNumber.NumValore
-                                             End Sub, Premi("No"))
-        Finally
-            File.Delete(Path.Combine(dp.DirProgra, nome))
-        End Try
+        Dim nome As String = AvviaFile(dp, "sfd", Sub(fn) db.SalvaFile(fn, dp),
+                                       Sub(w)
+                                           titolo = w.Text
+                                           base = w.FonBxNumber.NumValore
+                                       End Sub)
         Assert.Equal("IS SuperFond - " & nome, titolo)
         Assert.Equal(3.5, base)
 
