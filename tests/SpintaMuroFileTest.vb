@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports ISSpintaMuro
 Imports OmniaIS
 Imports OmniaIS.Est
@@ -67,8 +66,6 @@ Public Class SpintaMuroFileTest
         Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "10"))
         f.c_menu_imp_opzioni.PerformClick()
         Chiudi()
-        ' A new run: no options have been read yet.
-        CType(GetType(ModOpzioni).GetField("s_ultimi", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), IDictionary).Clear()
         Dim dp As EstDatiProgramma = DatiSpintaMuro()
         Dim db As New DBSpintaMuro
         db.Modello.Dati.FaldaAttiva = True

@@ -54,15 +54,12 @@ Namespace OmniaIS
     <Serializable>
     Public MustInherit Class ModOpzioni
 
-        Private Shared ReadOnly s_ultimi As New Dictionary(Of Type, PrmParametri)
-
         ''' <summary>
         ''' Reads the options; an error goes to err, or is thrown when err is Nothing.
         ''' </summary>
         Public Sub LeggiValori(ByVal p As PrmParametri, ByVal err As IErrAscoltatore)
             Try
                 Leggi(p)
-                s_ultimi(Me.GetType()) = p
             Catch ex As Exception When err IsNot Nothing
                 err.Errore(ex.Message, OmniaIS.Err.LivelloErrore.Errore)
             End Try
@@ -71,13 +68,11 @@ Namespace OmniaIS
         Protected MustOverride Sub Leggi(ByVal p As PrmParametri)
 
         ''' <summary>
-        ''' The running program's category named as def, else the parameters read last by options
-        ''' of type t, else def.
+        ''' The running program's category named as def, with the values the user saved; def when
+        ''' no program holds it.
         ''' </summary>
-        Protected Shared Function Ultimi(ByVal t As Type, ByVal def As PrmParametri) As PrmParametri
-            Dim p As PrmParametri = EstDatiProgramma.Corrente?.ParGloDi(def.Nome)
-            If p Is Nothing Then s_ultimi.TryGetValue(t, p)
-            Return If(p, def)
+        Protected Shared Function Salvati(ByVal def As PrmParametri) As PrmParametri
+            Return If(EstDatiProgramma.Corrente?.ParGloDi(def.Nome), def)
         End Function
 
     End Class

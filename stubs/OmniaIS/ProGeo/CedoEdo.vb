@@ -621,7 +621,7 @@ Namespace OmniaIS.ProGeo
         Friend ProfonditaMassima As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModCedoEdoOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

@@ -562,7 +562,7 @@ Namespace OmniaIS.ProGeo
         Friend RapportoEnergia, Poisson As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModCedoGranOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

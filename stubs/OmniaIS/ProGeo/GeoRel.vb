@@ -285,7 +285,7 @@ Namespace OmniaIS.ProGeo
         Friend Pa As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModCarTerOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

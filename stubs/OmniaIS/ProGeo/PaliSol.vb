@@ -782,7 +782,7 @@ Namespace OmniaIS.ProGeo
         Friend NumeroElementi As Integer
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModPaliSolOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

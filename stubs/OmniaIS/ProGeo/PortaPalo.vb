@@ -433,7 +433,7 @@ Namespace OmniaIS.ProGeo
         Friend PesoPalo, ModuloElastico, Passo As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModPortaPalOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

@@ -1480,7 +1480,7 @@ Namespace OmniaIS.ProGeo
         Friend SogliaPermeabilita As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModSpintaMuroOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri

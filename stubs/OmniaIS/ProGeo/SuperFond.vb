@@ -1312,7 +1312,7 @@ Namespace OmniaIS.ProGeo
         Friend EsponenteIg As Double
 
         Friend Sub New()
-            Leggi(Ultimi(GetType(ModSuperFondOpzioni), CreaParametriDefault()))
+            Leggi(Salvati(CreaParametriDefault()))
         End Sub
 
         Public Shared Function CreaParametriDefault() As PrmParametri
