@@ -259,8 +259,9 @@ Partial Public Class SpintaMuroForm
 
     Private Sub CtrlOpzioniRelazione()
         Try
-            Dim fo As New DlgOpzioniRelazione
-            fo.ShowDialog(Me)
+            Using fo As New DlgOpzioniRelazione
+                fo.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -309,13 +310,12 @@ Partial Public Class SpintaMuroForm
     Friend Sub CtrlAggiornaMenuCad()
         ' ---- griglia
         c_cmcad_gri.Checked = c_cad.CadTrappolaAttiva AndAlso c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
-        ' N2 uses the current culture's group separator, for example 1234.5 becomes "1,234.50".
-        ' Double.Parse in the same culture accepts this form, so the menu text reads back
-        ' correctly.
-        c_cmcad_grix.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.y)
+        ' R uses the current culture and keeps every digit, so Double.Parse in the same culture
+        ' reads the menu text back to the same value.
+        c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
     End Sub
     Private Sub CtrAttivaPannelli(ByVal att As Boolean)
         c_menu_imp.Enabled = att
@@ -399,29 +399,32 @@ Partial Public Class SpintaMuroForm
         Dim vnum As Double
         Select Case e.ICol
             Case 0
-                ' A value the model rejects is dropped without a message. ConsentiModifica is not
-                ' set anywhere in this handler.
+                ' A value the model rejects is dropped without a message and the edit is refused.
                 Try
                     m_db.Modello.Dati.StrNome(e.IRig) = e.ValoreStringaNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 1
                 Try
                     vnum = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrQuota(e.IRig) = vnum
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 2
                 Try
                     vnum = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrGd(e.IRig) = vnum
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
                     vnum = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrGt(e.IRig) = vnum
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 4
                 ' In demo mode the friction angle column cannot be edited.
@@ -434,12 +437,14 @@ Partial Public Class SpintaMuroForm
                     vnum = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrFi(e.IRig) = vnum
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
                     vnum = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrKid(e.IRig) = vnum
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
