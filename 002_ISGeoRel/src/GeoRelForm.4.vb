@@ -145,6 +145,7 @@ Partial Public Class GeoRelForm
         Else
             ' With no test selected, the instrument data and readings are cleared so values from a
             ' previous project or a removed test do not stay on screen.
+            c_sptl_nome.Text = String.Empty
             c_spt_ds.SptDatiStrumento = Nothing
             TemplateGrid.GriNumRig = 0
         End If
@@ -181,6 +182,7 @@ Partial Public Class GeoRelForm
                 c_cpt.GriValoreNumero(i, 1) = m_db.Modello.Dati.CptQc(ip, i)
             Next
         Else
+            c_cptl_nome.Text = String.Empty
             c_cpt_ds.CptDatiStrumento = Nothing
             c_cpt.GriNumRig = 0
         End If
@@ -356,8 +358,9 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlOpzioniRelazione()
         Try
-            Dim d As New DlgOpzioniRelazione
-            d.ShowDialog(Me)
+            Using d As New DlgOpzioniRelazione
+                d.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             ' Errors are shown and not rethrown, and the refresh below runs either way.
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
@@ -383,9 +386,8 @@ Partial Public Class GeoRelForm
         Dim att As Boolean
         Try
             att = c_cmcad_gri.Checked
-            ' Double.Parse reads with the current culture and accepts group separators, so the N2
-            ' text written by CtrlAggiornaMenuCad parses back, but only to two decimals: a step of
-            ' 0.125 shows as "0.13" and comes back as 0.13.
+            ' Double.Parse reads with the current culture, so the round-trip text written by
+            ' CtrlAggiornaMenuCad parses back to the same value.
             px = Double.Parse(c_cmcad_grix.Text)
             py = Double.Parse(c_cmcad_griy.Text)
             ox = Double.Parse(c_cmcad_grix0.Text)
@@ -437,12 +439,12 @@ Partial Public Class GeoRelForm
         ' but the master flag off, the item shows unticked.
         c_cmcad_gri.Checked = (CadControl.CadTrappolaAttiva = True AndAlso _
                                CadControl.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia) = True)
-        ' N2 uses the current culture, with group separators and two decimals.
+        ' R uses the current culture and keeps every digit needed to read the value back.
         ' CtrlAttivaTrappolaDaMenu parses this text back.
-        c_cmcad_grix.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_grix.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.y)
     End Sub
 
 #End Region
@@ -454,13 +456,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniSptDr(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorSptDr
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntSptDr
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorSptDr
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntSptDr
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -473,13 +476,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniSptFi(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorSptFi
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntSptFi
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorSptFi
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntSptFi
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -492,13 +496,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniSptSu(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorSptSu
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntSptSu
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorSptSu
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntSptSu
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -511,13 +516,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniSptVs(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorSptVs
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntSptVs
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorSptVs
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntSptVs
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -544,13 +550,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniCptDr(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorCptDr
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntCptDr
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorCptDr
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntCptDr
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -563,13 +570,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniCptFi(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorCptFi
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntCptFi
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorCptFi
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntCptFi
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -582,13 +590,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniCptSu(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorCptSu
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntCptSu
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorCptSu
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntCptSu
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
@@ -601,13 +610,14 @@ Partial Public Class GeoRelForm
     '------------------------------------------------------------
     Private Sub CtrlModificaCorrelazioniCptVs(ByVal istr As Integer)
         Try
-            Dim d As New DlgCorCptVs
-            Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
-            d.IntCorrelazioni = mi.IntCptVs
-            ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
-            If d.ShowDialog(Me) = DialogResult.OK Then
-                m_db.Modello.Dati.IntCopiaDati(istr, mi)
-            End If
+            Using d As New DlgCorCptVs
+                Dim mi As GeoIntInsMetodi = m_db.Modello.Dati.IntCopiaDati(istr)
+                d.IntCorrelazioni = mi.IntCptVs
+                ' mi is written back to the layer only on OK. Cancel leaves the model unwritten.
+                If d.ShowDialog(Me) = DialogResult.OK Then
+                    m_db.Modello.Dati.IntCopiaDati(istr, mi)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                             MessageBoxButtons.OK, _
