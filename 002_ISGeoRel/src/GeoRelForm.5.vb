@@ -113,8 +113,8 @@ Partial Public Class GeoRelForm
     'SPT Text Changing
     Private Sub c_metspt_ISGriTextChanging(ByVal sender As System.Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_metspt.ISGriTextChanging
         ' Odd columns 1, 3, 5 and 7 are the active flags for Calcolato, Qmax, Mean and Operativo.
-        ' A value the model rejects is discarded with no message, so the model keeps its previous
-        ' flag.
+        ' A value the model rejects is refused with no message, so the model and the grid keep their
+        ' previous flag.
         If m_evoff Then Exit Sub
 
         Select Case e.ICol
@@ -122,21 +122,25 @@ Partial Public Class GeoRelForm
                 Try
                     m_db.Modello.Dati.IntSptAttivo(e.IRig, Parametro.Calcolato) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
                     m_db.Modello.Dati.IntSptAttivo(e.IRig, Parametro.Qmax) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
                     m_db.Modello.Dati.IntSptAttivo(e.IRig, Parametro.Mean) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
                     m_db.Modello.Dati.IntSptAttivo(e.IRig, Parametro.Operativo) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -243,21 +247,25 @@ Partial Public Class GeoRelForm
                 Try
                     m_db.Modello.Dati.IntCptAttivo(e.IRig, Parametro.Calcolato) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
                     m_db.Modello.Dati.IntCptAttivo(e.IRig, Parametro.Qmax) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
                     m_db.Modello.Dati.IntCptAttivo(e.IRig, Parametro.Mean) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
                     m_db.Modello.Dati.IntCptAttivo(e.IRig, Parametro.Operativo) = e.ValoreBooleanoNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -388,12 +396,13 @@ Partial Public Class GeoRelForm
         If m_evoff Then Exit Sub
 
         ' Column 1 is missing here because the soil type is edited through a dialog, not as text.
-        ' A value the model rejects is dropped with no message.
+        ' A value the model rejects is refused with no message.
         Select Case e.ICol
             Case 0
                 Try
                     m_db.Modello.Dati.StrNome(e.IRig) = e.ValoreStringaNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 2
                 Try
@@ -402,41 +411,48 @@ Partial Public Class GeoRelForm
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrZ0(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrZ1(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 4
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrGd(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrGt(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 6
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrOCR(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.StrD50(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 8
                 Try
                     m_db.Modello.Dati.StrDescrizione(e.IRig) = e.ValoreStringaNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -458,17 +474,18 @@ Partial Public Class GeoRelForm
         Select Case e.ICol
             Case 1
                 Try
-                    Dim d As New DlgTipoTerreno
-                    d.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
-                    d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
-                    d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
-                    ' The type and both classes are written back only on OK; on Cancel the layer
-                    ' is left unchanged.
-                    If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                        m_db.Modello.Dati.StrTipo(e.IRig) = d.TerTipo
-                        m_db.Modello.Dati.StrClasseTerreno(e.IRig) = d.TerClasseTerreno
-                        m_db.Modello.Dati.StrClasseRoccia(e.IRig) = d.TerClasseRoccia
-                    End If
+                    Using d As New DlgTipoTerreno
+                        d.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
+                        d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
+                        d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
+                        ' The type and both classes are written back only on OK; on Cancel the layer
+                        ' is left unchanged.
+                        If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                            m_db.Modello.Dati.StrTipo(e.IRig) = d.TerTipo
+                            m_db.Modello.Dati.StrClasseTerreno(e.IRig) = d.TerClasseTerreno
+                            m_db.Modello.Dati.StrClasseRoccia(e.IRig) = d.TerClasseRoccia
+                        End If
+                    End Using
                 Catch ex As Exception
                     System.Windows.Forms.MessageBox.Show(ex.Message, g_dp.TitoloProg, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 End Try
@@ -487,15 +504,16 @@ Partial Public Class GeoRelForm
         Select Case e.ICol
             Case 1
                 Try
-                    Dim d As New DlgTipoTerreno
-                    d.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
-                    d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
-                    d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
-                    If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                        m_db.Modello.Dati.StrTipo(e.IRig) = d.TerTipo
-                        m_db.Modello.Dati.StrClasseTerreno(e.IRig) = d.TerClasseTerreno
-                        m_db.Modello.Dati.StrClasseRoccia(e.IRig) = d.TerClasseRoccia
-                    End If
+                    Using d As New DlgTipoTerreno
+                        d.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
+                        d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
+                        d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
+                        If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                            m_db.Modello.Dati.StrTipo(e.IRig) = d.TerTipo
+                            m_db.Modello.Dati.StrClasseTerreno(e.IRig) = d.TerClasseTerreno
+                            m_db.Modello.Dati.StrClasseRoccia(e.IRig) = d.TerClasseRoccia
+                        End If
+                    End Using
                 Catch ex As Exception
                     System.Windows.Forms.MessageBox.Show(ex.Message, g_dp.TitoloProg, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                 End Try
@@ -546,25 +564,37 @@ Partial Public Class GeoRelForm
         End If
 
         ' Per-value checking is turned off while rows are written one field at a time, and turned
-        ' back on after the loop.
+        ' back on when writing ends or fails.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
-        ' The layer count is set first so rows 0 to NumRig - 1 exist before they are filled; any
-        ' layers beyond the pasted rows are dropped. Column 1, the soil type, is not pasted and is
-        ' set only through the type dialog.
-        m_db.Modello.Dati.StrNumero = e.NumRig
-        For r As Integer = 0 To e.NumRig - 1
-            m_db.Modello.Dati.StrNome(r) = e.Matrice(r, 0)
-            ' Double.Parse uses the current culture, so pasted numbers must use the decimal
-            ' separator of the Windows settings.
-            m_db.Modello.Dati.StrZ0(r) = Double.Parse(e.Matrice(r, 2))
-            m_db.Modello.Dati.StrZ1(r) = Double.Parse(e.Matrice(r, 3))
-            m_db.Modello.Dati.StrGd(r) = Double.Parse(e.Matrice(r, 4))
-            m_db.Modello.Dati.StrGt(r) = Double.Parse(e.Matrice(r, 5))
-            m_db.Modello.Dati.StrOCR(r) = Double.Parse(e.Matrice(r, 6))
-            m_db.Modello.Dati.StrD50(r) = Double.Parse(e.Matrice(r, 7))
-            m_db.Modello.Dati.StrDescrizione(r) = e.Matrice(r, 8)
-        Next
-        m_db.Modello.Dati.ControllaOgniDatoInserito = True
+        Try
+            ' Every number is read before anything changes, so a cell that is not a number leaves the
+            ' table as it was.
+            For r As Integer = 0 To e.NumRig - 1
+                For c As Integer = 2 To 7
+                    Double.Parse(e.Matrice(r, c))
+                Next
+            Next
+            ' The layer count is set first so rows 0 to NumRig - 1 exist before they are filled; any
+            ' layers beyond the pasted rows are dropped. Column 1, the soil type, is not pasted and is
+            ' set only through the type dialog.
+            m_db.Modello.Dati.StrNumero = e.NumRig
+            For r As Integer = 0 To e.NumRig - 1
+                m_db.Modello.Dati.StrNome(r) = e.Matrice(r, 0)
+                ' Double.Parse uses the current culture, so pasted numbers must use the decimal
+                ' separator of the Windows settings.
+                m_db.Modello.Dati.StrZ0(r) = Double.Parse(e.Matrice(r, 2))
+                m_db.Modello.Dati.StrZ1(r) = Double.Parse(e.Matrice(r, 3))
+                m_db.Modello.Dati.StrGd(r) = Double.Parse(e.Matrice(r, 4))
+                m_db.Modello.Dati.StrGt(r) = Double.Parse(e.Matrice(r, 5))
+                m_db.Modello.Dati.StrOCR(r) = Double.Parse(e.Matrice(r, 6))
+                m_db.Modello.Dati.StrD50(r) = Double.Parse(e.Matrice(r, 7))
+                m_db.Modello.Dati.StrDescrizione(r) = e.Matrice(r, 8)
+            Next
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, g_dp.TitoloProg, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+        Finally
+            m_db.Modello.Dati.ControllaOgniDatoInserito = True
+        End Try
 
         m_evoff = True
 
