@@ -331,42 +331,43 @@ Partial Public Class SuperFondForm
     Private Sub CtrlImportaDolmenTrv()
 
         'Inizializza il dialogo
-        Dim dlg As New DlgImportaDol3d
+        Using dlg As New DlgImportaDol3d
 
-        'Visualizza il dialogo
-        If (dlg.ShowDialog() <> Windows.Forms.DialogResult.OK) Then Exit Sub
+            'Visualizza il dialogo
+            If (dlg.ShowDialog() <> Windows.Forms.DialogResult.OK) Then Exit Sub
 
-        Dim tc As String = String.Empty
-        Select Case dlg.DolTipoCaso
-            ' Case type 0 maps to "slu" and 1 maps to "slu_geo".
-            Case 0 : tc = "slu"
-            Case 1 : tc = "slu_geo"
-        End Select
+            Dim tc As String = String.Empty
+            Select Case dlg.DolTipoCaso
+                ' Case type 0 maps to "slu" and 1 maps to "slu_geo".
+                Case 0 : tc = "slu"
+                Case 1 : tc = "slu_geo"
+            End Select
 
-        Dim err As String
-        err = String.Empty
-        ' The beam is identified by name when DolTipoIdTrave is 0, and by index when it is 1. The
-        ' second argument tells the import which form is passed.
-        Select Case dlg.DolTipoIdTrave
-            Case 0 : err = _database.ImportaDaDolmenTravata(dlg.DolNomeTrave, 1, _
-                                                        tc, dlg.DolImportaStratigrafia, g_dp)
-            Case 1 : err = _database.ImportaDaDolmenTravata(dlg.DolIndiceTrave, 0, tc, dlg.DolImportaStratigrafia, g_dp)
-        End Select
+            Dim err As String
+            err = String.Empty
+            ' The beam is identified by name when DolTipoIdTrave is 0, and by index when it is 1. The
+            ' second argument tells the import which form is passed.
+            Select Case dlg.DolTipoIdTrave
+                Case 0 : err = _database.ImportaDaDolmenTravata(dlg.DolNomeTrave, 1, _
+                                                            tc, dlg.DolImportaStratigrafia, g_dp)
+                Case 1 : err = _database.ImportaDaDolmenTravata(dlg.DolIndiceTrave, 0, tc, dlg.DolImportaStratigrafia, g_dp)
+            End Select
 
-        ' A null or empty error string means success. The controls are refreshed in either case,
-        ' since the import may have changed the model.
-        If (Not String.IsNullOrEmpty(err)) Then
-            MessageBox.Show(err, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Else
-            MessageBox.Show("Importazione riuscita", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            ' A null or empty error string means success. The controls are refreshed in either case,
+            ' since the import may have changed the model.
+            If (Not String.IsNullOrEmpty(err)) Then
+                MessageBox.Show(err, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                MessageBox.Show("Importazione riuscita", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
-        'Attiva gestione eventi manualmente
-        m_evoff = True
-        CtrlAggiorna()
-        DisAggiorna(True)
-        m_evoff = False
+            'Attiva gestione eventi manualmente
+            m_evoff = True
+            CtrlAggiorna()
+            DisAggiorna(True)
+            m_evoff = False
 
+        End Using
     End Sub
 
     '******************************************************************************
@@ -402,8 +403,9 @@ Partial Public Class SuperFondForm
         ' Any exception raised by the report options dialog is shown, and the refresh below still
         ' runs.
         Try
-            Dim dlg As New DlgOpzioniRelazione
-            dlg.ShowDialog(Me)
+            Using dlg As New DlgOpzioniRelazione
+                dlg.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -423,7 +425,7 @@ Partial Public Class SuperFondForm
         Dim px, py, ox, oy As Double
         Try
             att = c_cmcad_gri.Checked
-            ' These fields hold values written by CtrlAggiornaMenuCad with "N2" in the current
+            ' These fields hold values written by CtrlAggiornaMenuCad with "R" in the current
             ' culture. Any text that fails to parse leaves the snapping settings unchanged, and no
             ' message is shown.
             px = Double.Parse(c_cmcad_grix.Text)
@@ -467,12 +469,10 @@ Partial Public Class SuperFondForm
         ' The menu shows as checked only if snapping is on and the grid is among the active types.
         c_cmcad_gri.Checked = CadControl.CadTrappolaAttiva AndAlso _
                               CadControl.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
-        c_cmcad_grix.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaPassoY)
-        ' "N2" rounds to two decimals, so an origin of 0.126 comes back as 0.13 when the menu
-        ' values are applied again.
-        c_cmcad_grix0.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:N2}", CadControl.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_grix.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.y)
 
     End Sub
 
