@@ -284,31 +284,31 @@ Partial Public Class SuperFondForm
     ' iv holds the numeric cell value before it is assigned to the model.
     Dim iv As Double
     If m_evoff Then Exit Sub
-    ' Only the numeric columns catch setter errors. A failing name write in column 0 propagates to
-    ' the grid. This handler never sets ConsentiModifica.
+    ' Only the numeric columns catch setter errors, and refuse the edit. A failing name write in
+    ' column 0 propagates to the grid.
     Select Case e.ICol
       Case 0
         _database.Modello.Dati.SolNome(e.IRig) = e.ValoreStringaNuovo
       Case 1
         Try
-          ' A value rejected by the model is dropped silently.
+          ' A value rejected by the model is refused silently.
           _database.Modello.Dati.SolN(e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
-
+          e.ConsentiModifica = False
         End Try
       Case 2
         Try
           iv = e.ValoreNumeroNuovo
           _database.Modello.Dati.SolT(e.IRig) = iv
         Catch ex As Exception
-
+          e.ConsentiModifica = False
         End Try
       Case 3
         Try
           iv = e.ValoreNumeroNuovo
           _database.Modello.Dati.SolM(e.IRig) = iv
         Catch ex As Exception
-
+          e.ConsentiModifica = False
         End Try
     End Select
   End Sub
@@ -345,16 +345,28 @@ Partial Public Class SuperFondForm
     ' The row count is set before the loop so that rows 0 to NumRig-1 exist for the indexed
     ' writes. For example, pasting 3 rows writes rows 0, 1 and 2, and a paste of 0 rows leaves the
     ' list empty.
-    _database.Modello.Dati.SolNumero = e.NumRig
-    For i = 0 To 0 + e.NumRig - 1
-      _database.Modello.Dati.SolNome(i) = e.Matrice(i, 0)
-      ' Matrix columns map to the grid columns: 0 is the name, and 1, 2 and 3 are N, T and M. CDbl
-      ' throws on text that is not numeric.
-      _database.Modello.Dati.SolN(i) = CDbl(e.Matrice(i, 1))
-      _database.Modello.Dati.SolT(i) = CDbl(e.Matrice(i, 2))
-      _database.Modello.Dati.SolM(i) = CDbl(e.Matrice(i, 3))
-    Next i
-    CType(_database.Modello.Dati, ModDati).ControllaOgniDatoInserito = True
+    Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        For c As Integer = 1 To 3
+          Dim v As Double = CDbl(e.Matrice(r, c))
+        Next
+      Next
+      _database.Modello.Dati.SolNumero = e.NumRig
+      For i = 0 To 0 + e.NumRig - 1
+        _database.Modello.Dati.SolNome(i) = e.Matrice(i, 0)
+        ' Matrix columns map to the grid columns: 0 is the name, and 1, 2 and 3 are N, T and M. CDbl
+        ' throws on text that is not numeric.
+        _database.Modello.Dati.SolN(i) = CDbl(e.Matrice(i, 1))
+        _database.Modello.Dati.SolT(i) = CDbl(e.Matrice(i, 2))
+        _database.Modello.Dati.SolM(i) = CDbl(e.Matrice(i, 3))
+      Next i
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      CType(_database.Modello.Dati, ModDati).ControllaOgniDatoInserito = True
+    End Try
     ' The grid is refilled from the model with model writes suppressed, so the refill does not go
     ' back through the per-cell handlers.
     m_evoff = True
@@ -535,6 +547,7 @@ Partial Public Class SuperFondForm
 
       End Try
     End If
+    d.Dispose()
     ' The refresh runs with model writes suppressed, so the new coefficients reach the controls
     ' without going back through their changing handlers.
     m_evoff = True
