@@ -179,6 +179,7 @@ Partial Public Class SuperFondForm
             Catch ex As Exception
             End Try
         End If
+        dc.Dispose()
         ' This refresh runs whether the dialog returned OK or Cancel, and also after a swallowed
         ' exception. With m_evoff True, the values CtrlAggiorna loads into the inputs are not
         ' echoed back into the model through their Changing handlers.
