@@ -84,7 +84,7 @@ Friend Class CmdAggiungiPaliSeg
   End Property
   ''' <summary>
   ''' Returning False rejects the input. This happens for text that is not an integer and for counts
-  ''' of zero or less.
+  ''' of one or less, since both ends of the segment get a pile.
   ''' </summary>
   Protected Overrides Function VerificaTesto(ByVal txtint As String, ByVal txtsep() As String, ByVal info As IAppInfoComandi) As Boolean
     Try
@@ -92,7 +92,7 @@ Friend Class CmdAggiungiPaliSeg
     Catch ex As Exception
       Return False
     End Try
-    If m_nc <= 0 Then Return False
+    If m_nc <= 1 Then Return False
     Return True
   End Function
   Protected Overrides Function OnEsegui() As String
