@@ -144,8 +144,9 @@ Partial Public Class PaliSolForm
     End Sub
     Private Sub CtrlOpzioniRelazione()
         Try
-            Dim d As New DlgOpzioniRelazione
-            d.ShowDialog(Me)
+            Using d As New DlgOpzioniRelazione
+                d.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -163,8 +164,6 @@ Partial Public Class PaliSolForm
         Try
             att = c_cmcad_gri.Checked
             ' If any text box fails to parse, the snap is left unchanged and no message is shown.
-            ' The boxes are filled with the N2 format, which rounds to two decimals: a step of
-            ' 0.125 shows as "0.13" and is read back as 0.13.
             px = Double.Parse(c_cmcad_grix.Text)
             py = Double.Parse(c_cmcad_griy.Text)
             ox = Double.Parse(c_cmcad_grix0.Text)
@@ -196,10 +195,10 @@ Partial Public Class PaliSolForm
         ' active.
         c_cmcad_gri.Checked = (c_cad.CadTrappolaAttiva AndAlso _
                                 c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.GRIGLIA))
-        c_cmcad_grix.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
     End Sub
 #End Region
 #Region "Esportazione"
@@ -299,22 +298,25 @@ Partial Public Class PaliSolForm
     Private Sub c_pal_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_pal.ISGriTextChanging
         If m_evoff Then Exit Sub
         ' The case numbers follow the column order loaded in CtrlAggiorna, so the two must change
-        ' together. A value the model refuses is dropped without a message.
+        ' together. A value the model rejects is refused in the grid too, without a message.
         Select Case e.ICol
             Case 0
                 Try
                     m_db.Modello.Dati.PalX0(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 1
                 Try
                     m_db.Modello.Dati.PalY0(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 2
                 Try
                     m_db.Modello.Dati.PalZ0(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 ' In demo mode the diameter and length cannot be edited. The edit is refused and
@@ -328,6 +330,7 @@ Partial Public Class PaliSolForm
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalDiametro(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 4
                 If g_dp.DemoAttiva Then
@@ -339,30 +342,35 @@ Partial Public Class PaliSolForm
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalLunghezza(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalBeta(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 6
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalTeta(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalModEl(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 8
                 Try
                     Dim v As Double = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.PalCoeffPoisson(e.IRig) = v
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 9
                 Try
@@ -373,6 +381,7 @@ Partial Public Class PaliSolForm
                         m_db.Modello.Dati.PalIncernierato(e.IRig) = False
                     End If
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -393,6 +402,20 @@ Partial Public Class PaliSolForm
     End Sub
     Private Sub c_pal_ISGriPaste(ByVal sender As System.Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_pal.ISGriPaste
         If m_evoff Then Exit Sub
+        Dim vv As Double
+        Dim bb As Boolean
+        For i = 0 To e.NumRig - 1
+            For j = 0 To 8
+                If Not Double.TryParse(e.Matrice(i, j), vv) Then
+                    MessageBox.Show("Dati incollati non validi", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+            Next j
+            If Not Boolean.TryParse(e.Matrice(i, 9), bb) Then
+                MessageBox.Show("Dati incollati non validi", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Next i
         ' Per-value checking of the model is switched off only for this bulk load, and switched
         ' back on before the refresh.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
