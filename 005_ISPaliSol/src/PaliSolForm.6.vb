@@ -41,11 +41,12 @@ Partial Public Class PaliSolForm
                 m_db.Modello.Dati.SolNome(p.IRig) = e.ValoreStringaNuovo
             Case 1
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
-                ' Any exception from reading the number or from the model setter is caught and
-                ' dropped here, so the handler carries on.
+                ' Any exception from reading the number or from the model setter is caught here and
+                ' refuses the edit, so the handler carries on.
                 Try
                     m_db.Modello.Dati.SolNz(p.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 2
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
@@ -53,6 +54,7 @@ Partial Public Class PaliSolForm
                     valore = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.SolTx(p.IRig) = valore
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 3
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
@@ -60,12 +62,14 @@ Partial Public Class PaliSolForm
                     valore = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.SolTy(p.IRig) = valore
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 4
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
                     m_db.Modello.Dati.SolMx(p.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 5
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
@@ -73,6 +77,7 @@ Partial Public Class PaliSolForm
                     valore = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.SolMy(p.IRig) = valore
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
             Case 6
                 Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
@@ -80,6 +85,7 @@ Partial Public Class PaliSolForm
                     valore = e.ValoreNumeroNuovo
                     m_db.Modello.Dati.SolMz(p.IRig) = valore
                 Catch ex As Exception
+                    e.ConsentiModifica = False
                 End Try
         End Select
 
@@ -111,18 +117,29 @@ Partial Public Class PaliSolForm
         ' afterwards.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
         ' The count is set before the loop, so indices 0 to NumRig-1 exist when they are assigned.
-        m_db.Modello.Dati.SolNumero = e.NumRig
-        For i As Integer = 0 To e.NumRig - 1
-            m_db.Modello.Dati.SolNome(i) = e.Matrice(i, 0)
-            ' Double.Parse uses the current culture, so a decimal written as "1,5" is read
-            ' differently under an Italian culture than under an English one.
-            m_db.Modello.Dati.SolNz(i) = Double.Parse(e.Matrice(i, 1))
-            m_db.Modello.Dati.SolTx(i) = Double.Parse(e.Matrice(i, 2))
-            m_db.Modello.Dati.SolTy(i) = Double.Parse(e.Matrice(i, 3))
-            m_db.Modello.Dati.SolMx(i) = Double.Parse(e.Matrice(i, 4))
-            m_db.Modello.Dati.SolMy(i) = Double.Parse(e.Matrice(i, 5))
-            m_db.Modello.Dati.SolMz(i) = Double.Parse(e.Matrice(i, 6))
-        Next
+        Try
+            ' Every number is read before anything changes, so a cell that is not a number leaves the
+            ' table as it was.
+            For r As Integer = 0 To e.NumRig - 1
+                For c As Integer = 1 To 6
+                    Double.Parse(e.Matrice(r, c))
+                Next
+            Next
+            m_db.Modello.Dati.SolNumero = e.NumRig
+            For i As Integer = 0 To e.NumRig - 1
+                m_db.Modello.Dati.SolNome(i) = e.Matrice(i, 0)
+                ' Double.Parse uses the current culture, so a decimal written as "1,5" is read
+                ' differently under an Italian culture than under an English one.
+                m_db.Modello.Dati.SolNz(i) = Double.Parse(e.Matrice(i, 1))
+                m_db.Modello.Dati.SolTx(i) = Double.Parse(e.Matrice(i, 2))
+                m_db.Modello.Dati.SolTy(i) = Double.Parse(e.Matrice(i, 3))
+                m_db.Modello.Dati.SolMx(i) = Double.Parse(e.Matrice(i, 4))
+                m_db.Modello.Dati.SolMy(i) = Double.Parse(e.Matrice(i, 5))
+                m_db.Modello.Dati.SolMz(i) = Double.Parse(e.Matrice(i, 6))
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         m_db.Modello.Dati.ControllaOgniDatoInserito = True
         ' The grid is refilled from the model with events off, so the refill does not come back
         ' into the handlers above.
