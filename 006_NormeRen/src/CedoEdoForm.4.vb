@@ -118,8 +118,9 @@ Partial Public Class CedoEdoForm
    Private Sub CtrlOpzioniRelazione()
       ' apre la gestione delle opzioni della relazione
       Try
-         Dim f As New DlgOpzioniRelazione()
-         f.ShowDialog(Me)
+         Using f As New DlgOpzioniRelazione()
+            f.ShowDialog(Me)
+         End Using
       Catch ex As Exception
          MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try
@@ -181,10 +182,10 @@ Partial Public Class CedoEdoForm
       ' aggiorna lo stato della trappola di selezione
       c_cmcad_gri.Checked = c_cad.CadTrappolaAttiva AndAlso c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
       ' aggiorna i parametri della trappola di selezione
-      c_cmcad_grix.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoX)
-      c_cmcad_griy.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoY)
-      c_cmcad_grix0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.x)
-      c_cmcad_griy0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.y)
+      c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+      c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+      c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+      c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
    End Sub
 
    ''' <summary>
@@ -337,11 +338,12 @@ Partial Public Class CedoEdoForm
          Case 0
             ' descrizione -----------------------------------------------------------------------
             Try
-               ' If the model setter throws, the exception is swallowed and the stored value stays
-               ' as it was.
+               ' If the model setter throws, the edit is refused and the stored value stays as it
+               ' was.
                m_db.Modello.Dati.StrNome(e.IRig) = e.ValoreStringaNuovo
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 1
             ' quota
@@ -350,6 +352,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrQuota(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 2
             ' gd
@@ -358,6 +361,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrGd(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 3
             ' gt
@@ -366,6 +370,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrGt(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 4
             ' ocr
@@ -374,6 +379,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrOCR(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 5
             ' e
@@ -382,6 +388,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrE(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 6
             ' mv0
@@ -395,6 +402,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrMv0Mv(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 7
             ' mv1 rr
@@ -408,6 +416,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrMv1RR(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 8
             ' mv1 cr
@@ -421,6 +430,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrMv1CR(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 9
             ' mv2 cr
@@ -434,6 +444,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrMv2cr(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 10
             ' mv2 cc
@@ -447,6 +458,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.StrMv2cc(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
       End Select
    End Sub
@@ -468,6 +480,16 @@ Partial Public Class CedoEdoForm
          MessageBox.Show("Operazione non consentita in modalità DEMO", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
          Exit Sub
       End If
+      ' controlla i valori numerici prima di modificare il modello
+      Dim tmp As Double
+      For i As Integer = 0 To e.NumRig - 1
+         For j As Integer = 1 To 10
+            If Not Double.TryParse(e.Matrice(i, j), tmp) Then
+               MessageBox.Show("Valore numerico non valido: " & e.Matrice(i, j), g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+               Exit Sub
+            End If
+         Next
+      Next
       ' cambiati i dati
       m_db.Modello.Dati.ControllaOgniDatoInserito = False
       ' The row count is set before the loop so that indices 0 to NumRig - 1 exist when the
@@ -478,7 +500,7 @@ Partial Public Class CedoEdoForm
       For i As Integer = 0 To e.NumRig - 1
          m_db.Modello.Dati.StrNome(i) = e.Matrice(i, 0)
          ' Double.Parse uses the current culture, so pasted numbers must use the local decimal
-         ' separator; a value that does not parse throws out of the handler.
+         ' separator; every value is checked before the model is changed.
          m_db.Modello.Dati.StrQuota(i) = Double.Parse(e.Matrice(i, 1))
          m_db.Modello.Dati.StrGd(i) = Double.Parse(e.Matrice(i, 2))
          m_db.Modello.Dati.StrGt(i) = Double.Parse(e.Matrice(i, 3))
@@ -614,6 +636,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.CarNome(e.IRig) = e.ValoreStringaNuovo
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
          Case 1
             ' valore
@@ -622,6 +645,7 @@ Partial Public Class CedoEdoForm
                m_db.Modello.Dati.CarValore(e.IRig) = val
             Catch ex As Exception
                ' niente modifica ai dati
+               e.ConsentiModifica = False
             End Try
       End Select
    End Sub
@@ -649,6 +673,14 @@ Partial Public Class CedoEdoForm
 
    Private Sub c_car_ISGriPaste(sender As Object, e As CtrGriStringhe.ISGriClipboardEventArgs) Handles c_car.ISGriPaste
       If m_evoff Then Exit Sub
+      ' controlla i valori numerici prima di modificare il modello
+      Dim tmp As Double
+      For i As Integer = 0 To e.NumRig - 1
+         If Not Double.TryParse(e.Matrice(i, 1), tmp) Then
+            MessageBox.Show("Valore numerico non valido: " & e.Matrice(i, 1), g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+         End If
+      Next
       ' cambiati i dati
       m_db.Modello.Dati.ControllaOgniDatoInserito = False
       ' Same bulk write as the layer paste: count first, then name in column 0 and value in column
