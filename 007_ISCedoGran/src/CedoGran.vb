@@ -236,12 +236,16 @@ Module CedoGran
         Linea = sr.ReadLine
         If Not VersioneFileDati(Linea, Tipo, Versione) Then
             eer.Errore("Riga di intestazione non corretta.", LivelloErrore.BloccoComando)
+            sr.Close()
+            sr.Dispose()
             Return True
         End If
 
         Linea = sr.ReadLine
         If Not RecordFileDati(Linea, "CosaFare", Tipo, NumParametri) Then
             eer.Errore("Riga di selezione procedura mancante.", LivelloErrore.BloccoComando)
+            sr.Close()
+            sr.Dispose()
             Return True
         End If
         If String.Compare(Tipo, "PlintoSingolo", True) = 0 Then
