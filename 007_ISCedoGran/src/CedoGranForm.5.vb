@@ -23,18 +23,21 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
       Try
         m_db.Modello.Dati.StrNome(e.IRig) = e.ValoreStringaNuovo
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 2 ' Z0
       Try
         valtmp = e.ValoreNumeroNuovo
         m_db.Modello.Dati.StrZ0(e.IRig) = valtmp
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 3 ' Z1
       Try
         valtmp = e.ValoreNumeroNuovo
         m_db.Modello.Dati.StrZ1(e.IRig) = valtmp
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 4 ' Gd
       ' In demo mode unit weights and OCR cannot be edited, while name and depths still can.
@@ -48,6 +51,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         valtmp = e.ValoreNumeroNuovo
         m_db.Modello.Dati.StrGd(e.IRig) = valtmp
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 5 ' Gt
       If CedoGran.g_dp.DemoAttiva Then
@@ -59,6 +63,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         valtmp = e.ValoreNumeroNuovo
         m_db.Modello.Dati.StrGt(e.IRig) = valtmp
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 6 ' OCR
       If CedoGran.g_dp.DemoAttiva Then
@@ -70,6 +75,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         valtmp = e.ValoreNumeroNuovo
         m_db.Modello.Dati.StrOCR(e.IRig) = valtmp
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
   End Select
 End Sub
@@ -90,15 +96,16 @@ Private Sub c_stra_ISGriMouseClick(sender As Object, e As CtrGriStringhe.ISGriMo
       Try
         ' Column 1 is edited through this dialog, not by typing. The three values are copied
         ' back only on OK, so a cancelled dialog leaves the layer unchanged.
-        Dim dlg As New DlgTipoTerreno
-        dlg.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
-        dlg.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
-        dlg.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
-        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-          m_db.Modello.Dati.StrTipo(e.IRig) = dlg.TerTipo
-          m_db.Modello.Dati.StrClasseTerreno(e.IRig) = dlg.TerClasseTerreno
-          m_db.Modello.Dati.StrClasseRoccia(e.IRig) = dlg.TerClasseRoccia
-        End If
+        Using dlg As New DlgTipoTerreno
+          dlg.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
+          dlg.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
+          dlg.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
+          If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            m_db.Modello.Dati.StrTipo(e.IRig) = dlg.TerTipo
+            m_db.Modello.Dati.StrClasseTerreno(e.IRig) = dlg.TerClasseTerreno
+            m_db.Modello.Dati.StrClasseRoccia(e.IRig) = dlg.TerClasseRoccia
+          End If
+        End Using
       Catch ex As Exception
         MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
       End Try
@@ -116,15 +123,16 @@ Private Sub c_stra_ISGriMouseDoubleClick(sender As Object, e As CtrGriStringhe.I
   Select Case e.ICol
     Case 1
       Try
-        Dim dlg As New DlgTipoTerreno
-        dlg.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
-        dlg.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
-        dlg.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
-        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-          m_db.Modello.Dati.StrTipo(e.IRig) = dlg.TerTipo
-          m_db.Modello.Dati.StrClasseTerreno(e.IRig) = dlg.TerClasseTerreno
-          m_db.Modello.Dati.StrClasseRoccia(e.IRig) = dlg.TerClasseRoccia
-        End If
+        Using dlg As New DlgTipoTerreno
+          dlg.TerTipo = m_db.Modello.Dati.StrTipo(e.IRig)
+          dlg.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(e.IRig)
+          dlg.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(e.IRig)
+          If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            m_db.Modello.Dati.StrTipo(e.IRig) = dlg.TerTipo
+            m_db.Modello.Dati.StrClasseTerreno(e.IRig) = dlg.TerClasseTerreno
+            m_db.Modello.Dati.StrClasseRoccia(e.IRig) = dlg.TerClasseRoccia
+          End If
+        End Using
       Catch ex As Exception
         MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
       End Try
@@ -163,20 +171,31 @@ Private Sub c_stra_ISGriPaste(sender As Object, e As CtrGriStringhe.ISGriClipboa
     Exit Sub
   End If
   ' Per-value checking is off while the whole table is rewritten, so rows can be filled one
-  ' column at a time. It is turned back on once every pasted row is written.
+  ' column at a time. It is turned back on once the pasted rows are written, or a row fails.
   m_db.Modello.Dati.ControllaOgniDatoInserito = False
   ' The row count comes from the clipboard first, so indexes 0 to NumRig - 1 exist before the
   ' loop writes them. Column 1 (the layer type) is not read from the clipboard.
-  m_db.Modello.Dati.StrNumero = e.NumRig
-  Dim i As Integer
-  For i = 0 To e.NumRig - 1
-    m_db.Modello.Dati.StrNome(i) = e.Matrice(i, 0)
-    m_db.Modello.Dati.StrZ0(i) = Double.Parse(e.Matrice(i, 2))
-    m_db.Modello.Dati.StrZ1(i) = Double.Parse(e.Matrice(i, 3))
-    m_db.Modello.Dati.StrGd(i) = Double.Parse(e.Matrice(i, 4))
-    m_db.Modello.Dati.StrGt(i) = Double.Parse(e.Matrice(i, 5))
-    m_db.Modello.Dati.StrOCR(i) = Double.Parse(e.Matrice(i, 6))
-  Next i
+  Try
+    ' Every number is read before anything changes, so a cell that is not a number leaves the
+    ' table as it was.
+    For r As Integer = 0 To e.NumRig - 1
+      For c As Integer = 2 To 6
+        Double.Parse(e.Matrice(r, c))
+      Next
+    Next
+    m_db.Modello.Dati.StrNumero = e.NumRig
+    Dim i As Integer
+    For i = 0 To e.NumRig - 1
+      m_db.Modello.Dati.StrNome(i) = e.Matrice(i, 0)
+      m_db.Modello.Dati.StrZ0(i) = Double.Parse(e.Matrice(i, 2))
+      m_db.Modello.Dati.StrZ1(i) = Double.Parse(e.Matrice(i, 3))
+      m_db.Modello.Dati.StrGd(i) = Double.Parse(e.Matrice(i, 4))
+      m_db.Modello.Dati.StrGt(i) = Double.Parse(e.Matrice(i, 5))
+      m_db.Modello.Dati.StrOCR(i) = Double.Parse(e.Matrice(i, 6))
+    Next i
+  Catch ex As Exception
+    MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+  End Try
   m_db.Modello.Dati.ControllaOgniDatoInserito = True
   m_evoff = True
   CtrlAggiorna()
@@ -303,26 +322,38 @@ Private Sub c_fald_ISGriPaste(sender As Object, e As CtrGriStringhe.ISGriClipboa
   End If
   ' Same order as the strata paste: checking off, row count set, rows written, checking on.
   m_db.Modello.Dati.ControllaOgniDatoInserito = False
-  m_db.Modello.Dati.FalNumero = e.NumRig
-  Dim i As Integer
-  For i = 0 To e.NumRig - 1
-    m_db.Modello.Dati.FalZ0(i) = Double.Parse(e.Matrice(i, 0))
-    m_db.Modello.Dati.FalZ1(i) = Double.Parse(e.Matrice(i, 1))
-    m_db.Modello.Dati.FalGw(i) = Double.Parse(e.Matrice(i, 2))
-    ' The match on "Si" ignores case, so "si" or "SI" turn the flag on and any other text
-    ' turns it off.
-    If String.Compare(e.Matrice(i, 3), "Si", True) = 0 Then
-      m_db.Modello.Dati.FalAttiva(i) = True
-    Else
-      m_db.Modello.Dati.FalAttiva(i) = False
-    End If
-    If String.Compare(e.Matrice(i, 4), "Si", True) = 0 Then
-      m_db.Modello.Dati.FalUsaZp(i) = True
-    Else
-      m_db.Modello.Dati.FalUsaZp(i) = False
-    End If
-    m_db.Modello.Dati.FalZp(i) = Double.Parse(e.Matrice(i, 5))
-  Next i
+  Try
+    ' Every number is read before anything changes, so a cell that is not a number leaves the
+    ' table as it was.
+    For r As Integer = 0 To e.NumRig - 1
+      Double.Parse(e.Matrice(r, 0))
+      Double.Parse(e.Matrice(r, 1))
+      Double.Parse(e.Matrice(r, 2))
+      Double.Parse(e.Matrice(r, 5))
+    Next
+    m_db.Modello.Dati.FalNumero = e.NumRig
+    Dim i As Integer
+    For i = 0 To e.NumRig - 1
+      m_db.Modello.Dati.FalZ0(i) = Double.Parse(e.Matrice(i, 0))
+      m_db.Modello.Dati.FalZ1(i) = Double.Parse(e.Matrice(i, 1))
+      m_db.Modello.Dati.FalGw(i) = Double.Parse(e.Matrice(i, 2))
+      ' The match on "Si" ignores case, so "si" or "SI" turn the flag on and any other text
+      ' turns it off.
+      If String.Compare(e.Matrice(i, 3), "Si", True) = 0 Then
+        m_db.Modello.Dati.FalAttiva(i) = True
+      Else
+        m_db.Modello.Dati.FalAttiva(i) = False
+      End If
+      If String.Compare(e.Matrice(i, 4), "Si", True) = 0 Then
+        m_db.Modello.Dati.FalUsaZp(i) = True
+      Else
+        m_db.Modello.Dati.FalUsaZp(i) = False
+      End If
+      m_db.Modello.Dati.FalZp(i) = Double.Parse(e.Matrice(i, 5))
+    Next i
+  Catch ex As Exception
+    MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+  End Try
   m_db.Modello.Dati.ControllaOgniDatoInserito = True
   m_evoff = True
   CtrlAggiorna()
@@ -412,6 +443,7 @@ Private Sub c_spt_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGriT
       Try
         m_db.Modello.Dati.SptZ(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
     Case 1 ' N
       ' In demo mode only the blow count is locked. Depth stays editable.
@@ -425,6 +457,7 @@ Private Sub c_spt_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGriT
         ' -1. CInt alone would round half to even, giving 12 for 12.5 and 14 for 13.5.
         m_db.Modello.Dati.SptN(e.IRig) = CInt(Math.Floor(e.ValoreNumeroNuovo))
       Catch ex As Exception
+        e.ConsentiModifica = False
       End Try
   End Select
 End Sub
@@ -444,12 +477,22 @@ End Sub
 Private Sub c_spt_ISGriPaste(sender As Object, e As CtrGriStringhe.ISGriClipboardEventArgs) Handles c_spt.ISGriPaste
   If m_evoff Then Return
   m_db.Modello.Dati.ControllaOgniDatoInserito = False
-  m_db.Modello.Dati.SptNum = e.NumRig
-  Dim i As Integer
-  For i = 0 To e.NumRig - 1
-    m_db.Modello.Dati.SptZ(i) = Double.Parse(e.Matrice(i, 0))
-    m_db.Modello.Dati.SptN(i) = Integer.Parse(e.Matrice(i, 1))
-  Next i
+  Try
+    ' Every number is read before anything changes, so a cell that is not a number leaves the
+    ' table as it was.
+    For r As Integer = 0 To e.NumRig - 1
+      Double.Parse(e.Matrice(r, 0))
+      Integer.Parse(e.Matrice(r, 1))
+    Next
+    m_db.Modello.Dati.SptNum = e.NumRig
+    Dim i As Integer
+    For i = 0 To e.NumRig - 1
+      m_db.Modello.Dati.SptZ(i) = Double.Parse(e.Matrice(i, 0))
+      m_db.Modello.Dati.SptN(i) = Integer.Parse(e.Matrice(i, 1))
+    Next i
+  Catch ex As Exception
+    MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+  End Try
   m_db.Modello.Dati.ControllaOgniDatoInserito = True
 
   m_evoff = True
