@@ -11,7 +11,7 @@ Partial Public Class CedoGranForm
 
     ''' <summary>
     ''' Handles an edit in the CPT grid: column 0 writes the depth z, column 1 writes Qc, other
-    ''' columns are ignored. The model setter checks the value, and a value it rejects is dropped
+    ''' columns are ignored. The model setter checks the value, and a value it rejects is refused
     ''' without a message.
     ''' </summary>
     Private Sub c_cpt_ISGriTextChanging(ByVal sender As Object, ByVal e As ISGriTextChangingEventArgs) Handles c_cpt.ISGriTextChanging
@@ -24,6 +24,7 @@ Partial Public Class CedoGranForm
                     m_db.Modello.Dati.CptZ(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     ' gestione errori
+                    e.ConsentiModifica = False
                 End Try
             Case 1  'Qc
                 ' In demo mode only Qc edits are blocked, and ConsentiModifica = False makes the
@@ -37,6 +38,7 @@ Partial Public Class CedoGranForm
                     m_db.Modello.Dati.CptQc(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     ' gestione errori
+                    e.ConsentiModifica = False
                 End Try
 
         End Select
@@ -75,6 +77,14 @@ Partial Public Class CedoGranForm
     ''' </summary>
     Private Sub c_cpt_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_cpt.ISGriPaste
         If m_evoff Then Exit Sub
+        Dim j As Integer
+        Dim v As Double
+        For j = 0 To e.NumRig - 1
+            If Not Double.TryParse(e.Matrice(j, 0), v) OrElse Not Double.TryParse(e.Matrice(j, 1), v) Then
+                MessageBox.Show("Dati incollati non validi", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Next
         ' Per-value checking is turned off during the bulk load, so rows are not checked one by
         ' one while the table is incomplete. It is turned back on before the refresh.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
@@ -360,6 +370,7 @@ Partial Public Class CedoGranForm
                     m_db.Modello.Dati.SolNome(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreStringaNuovo
                 Catch ex As Exception
                     ' gestione errori
+                    e.ConsentiModifica = False
                 End Try
             Case 1  'N
                 Try
@@ -367,6 +378,7 @@ Partial Public Class CedoGranForm
                     m_db.Modello.Dati.SolN(CType(e, ISGriIndexEventArgs).IRig) = n
                 Catch ex As Exception
                     ' gestione errori
+                    e.ConsentiModifica = False
                 End Try
             Case 2  'Durata
                 Try
@@ -381,6 +393,7 @@ Partial Public Class CedoGranForm
                     End If
                 Catch ex As Exception
                     ' gestione errori
+                    e.ConsentiModifica = False
                 End Try
         End Select
 
@@ -409,6 +422,15 @@ Partial Public Class CedoGranForm
     ''' </summary>
     Private Sub c_sol_ISGriPaste(ByVal sender As Object, ByVal e As CtrGriStringhe.ISGriClipboardEventArgs) Handles c_sol.ISGriPaste
         If m_evoff Then Exit Sub
+        Dim j As Integer
+        Dim v As Double
+        Dim d As Integer
+        For j = 0 To e.NumRig - 1
+            If Not Double.TryParse(e.Matrice(j, 1), v) OrElse Not Int32.TryParse(e.Matrice(j, 2), d) Then
+                MessageBox.Show("Dati incollati non validi", g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Next
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
         Dim i As Integer
 
