@@ -135,6 +135,8 @@ Module PortaPalo
     riga = sr.ReadLine()
     If Not OmniaIS03.FunzioniBanali.VersioneFileDati(riga, valore, sottover) Then
       eer.Errore("Riga di intestazione non corretta.", Err.LivelloErrore.Errore)
+      sr.Close()
+      sr.Dispose()
       Return True
     End If
 
@@ -143,6 +145,8 @@ Module PortaPalo
     riga = sr.ReadLine()
     If Not OmniaIS03.FunzioniBanali.RecordFileDati(riga, "CosaFare", valore, aiu) Then
       eer.Errore("Riga di selezione procedura mancante.", Err.LivelloErrore.Errore)
+      sr.Close()
+      sr.Dispose()
       Return True
     End If
 
