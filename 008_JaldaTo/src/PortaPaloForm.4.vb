@@ -312,8 +312,13 @@ Partial Public Class PortaPaloForm
             c_tencas2.PanTitolo = "Selezionare un Caso - Coefficienti di sicurezza"
             c_tencas2.Enabled = False
             c_cas_sol_pp.Checked = False
+            c_cas_azi_usa.Checked = False
             c_cas_azi_gg1fav.Value = 0
             c_cas_azi_gg1sfa.Value = 0
+            c_cas_azi_gg2fav.Value = 0
+            c_cas_azi_gg2sfa.Value = 0
+            c_cas_azi_gqifav.Value = 0
+            c_cas_azi_gqisfa.Value = 0
             c_cas_sol_cedamm_val.NumValore = 0
             c_cas_sol_cappor.Checked = False
             c_cas_sol_cedamm.Checked = False
@@ -499,8 +504,9 @@ Partial Public Class PortaPaloForm
         ' Any exception from the dialog is shown to the user, and the controls are refreshed
         ' anyway.
         Try
-            Dim [fOr] As New DlgOpzioniRelazione
-            [fOr].ShowDialog(Me)
+            Using [fOr] As New DlgOpzioniRelazione
+                [fOr].ShowDialog(Me)
+            End Using
         Catch errOpzioniRelazione As Exception
             MessageBox.Show(errOpzioniRelazione.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
