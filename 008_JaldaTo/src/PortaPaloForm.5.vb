@@ -18,13 +18,13 @@ Partial Public Class PortaPaloForm
 
   Friend Sub CtrlAggiornaMenuCad()
     ' The grid menu item is checked only when snapping is active and its grid type is enabled.
-    ' The step and origin values are shown with two decimals in the current culture.
+    ' The step and origin values are shown with every digit in the current culture.
     c_cmcad_gri.Checked = (c_cad.CadTrappolaAttiva AndAlso
                          c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia))
-    c_cmcad_grix.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoX)
-    c_cmcad_griy.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoY)
-    c_cmcad_grix0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.x)
-    c_cmcad_griy0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.y)
+    c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+    c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+    c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+    c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
   End Sub
 
 #End Region
@@ -370,15 +370,16 @@ Partial Public Class PortaPaloForm
   ''' </summary>
   Private Sub CtrlModificaTipoStrato(ByVal istr As Integer)
     Try
-      Dim d As New DlgTipoTerreno
-      d.TerTipo = m_db.Modello.Dati.StrTipo(istr)
-      d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(istr)
-      d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(istr)
-      If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-        m_db.Modello.Dati.StrTipo(istr) = d.TerTipo
-        m_db.Modello.Dati.StrClasseTerreno(istr) = d.TerClasseTerreno
-        m_db.Modello.Dati.StrClasseRoccia(istr) = d.TerClasseRoccia
-      End If
+      Using d As New DlgTipoTerreno
+        d.TerTipo = m_db.Modello.Dati.StrTipo(istr)
+        d.TerClasseTerreno = m_db.Modello.Dati.StrClasseTerreno(istr)
+        d.TerClasseRoccia = m_db.Modello.Dati.StrClasseRoccia(istr)
+        If d.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+          m_db.Modello.Dati.StrTipo(istr) = d.TerTipo
+          m_db.Modello.Dati.StrClasseTerreno(istr) = d.TerClasseTerreno
+          m_db.Modello.Dati.StrClasseRoccia(istr) = d.TerClasseRoccia
+        End If
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                      MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -432,6 +433,13 @@ Partial Public Class PortaPaloForm
     End If
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
     Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        For c As Integer = 2 To 9
+          Double.Parse(e.Matrice(r, c))
+        Next
+      Next
       m_db.Modello.Dati.StrNumero = e.NumRig
       For r As Integer = 0 To e.NumRig - 1
         m_db.Modello.Dati.StrNome(r) = e.Matrice(r, 0)
@@ -444,6 +452,8 @@ Partial Public Class PortaPaloForm
         m_db.Modello.Dati.StrSu(r) = Double.Parse(e.Matrice(r, 8))
         m_db.Modello.Dati.StrQu(r) = Double.Parse(e.Matrice(r, 9))
       Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       m_db.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
@@ -530,6 +540,14 @@ Partial Public Class PortaPaloForm
     End If
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
     Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        Double.Parse(e.Matrice(r, 0))
+        Double.Parse(e.Matrice(r, 1))
+        Double.Parse(e.Matrice(r, 2))
+        Double.Parse(e.Matrice(r, 5))
+      Next
       m_db.Modello.Dati.FalNumero = e.NumRig
       For r As Integer = 0 To e.NumRig - 1
         m_db.Modello.Dati.FalZ0(r) = Double.Parse(e.Matrice(r, 0))
@@ -539,6 +557,8 @@ Partial Public Class PortaPaloForm
         m_db.Modello.Dati.FalUsaZp(r) = (String.Compare(e.Matrice(r, 4), "Si", True) = 0)
         m_db.Modello.Dati.FalZp(r) = Double.Parse(e.Matrice(r, 5))
       Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       m_db.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
@@ -694,11 +714,19 @@ Partial Public Class PortaPaloForm
     End If
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
     Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        Double.Parse(e.Matrice(r, 0))
+        Int32.Parse(e.Matrice(r, 1))
+      Next
       m_db.Modello.Dati.SptNumeroDati(t) = e.NumRig
       For r As Integer = 0 To e.NumRig - 1
         m_db.Modello.Dati.SptZ(t, r) = Double.Parse(e.Matrice(r, 0))
         m_db.Modello.Dati.SptN(t, r) = Int32.Parse(e.Matrice(r, 1))
       Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       m_db.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
@@ -878,11 +906,20 @@ Partial Public Class PortaPaloForm
     End If
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
     Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        For c As Integer = 0 To 1
+          Double.Parse(e.Matrice(r, c))
+        Next
+      Next
       m_db.Modello.Dati.CptNumeroDati(t) = e.NumRig
       For r As Integer = 0 To e.NumRig - 1
         m_db.Modello.Dati.CptZ(t, r) = Double.Parse(e.Matrice(r, 0))
         m_db.Modello.Dati.CptQc(t, r) = Double.Parse(e.Matrice(r, 1))
       Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       m_db.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
@@ -968,30 +1005,31 @@ Partial Public Class PortaPaloForm
 
   Private Sub CtrlWizardCasi()
     Try
-      Dim dlg As New DlgProponiCasi
-      If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-      ' Existing cases are deleted at most once, by the first set that gets generated. Each
-      ' later set is then appended to it instead of wiping it out.
-      Dim ision As Boolean = dlg.CasEliminaEsistenti
-      If dlg.CasGeneraDM88 Then
-        m_db.Modello.Dati.CasAggiungiDM88(ision)
-        ision = False
-      End If
+      Using dlg As New DlgProponiCasi
+        If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' Existing cases are deleted at most once, by the first set that gets generated. Each
+        ' later set is then appended to it instead of wiping it out.
+        Dim ision As Boolean = dlg.CasEliminaEsistenti
+        If dlg.CasGeneraDM88 Then
+          m_db.Modello.Dati.CasAggiungiDM88(ision)
+          ision = False
+        End If
 
-      If dlg.CasGeneraNTC08Approccio1 Then
-        m_db.Modello.Dati.CasAggiungiNTC08Approccio1(ision, False)
-        ision = False
-      End If
+        If dlg.CasGeneraNTC08Approccio1 Then
+          m_db.Modello.Dati.CasAggiungiNTC08Approccio1(ision, False)
+          ision = False
+        End If
 
-      If dlg.CasGeneraNTC08Approccio2 Then
-        m_db.Modello.Dati.CasAggiungiNTC08Approccio2(ision, False)
-        ision = False
-      End If
+        If dlg.CasGeneraNTC08Approccio2 Then
+          m_db.Modello.Dati.CasAggiungiNTC08Approccio2(ision, False)
+          ision = False
+        End If
 
-      If dlg.CasGeneraNTC18Approccio2 Then
-        m_db.Modello.Dati.CasAggiungiNTC18Approccio2(ision, False)
-        ision = False
-      End If
+        If dlg.CasGeneraNTC18Approccio2 Then
+          m_db.Modello.Dati.CasAggiungiNTC18Approccio2(ision, False)
+          ision = False
+        End If
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                      MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1005,27 +1043,28 @@ Partial Public Class PortaPaloForm
 
   Private Sub CtrlWizardLunPal()
     Try
-      Dim dlg As New DlgProponiPalLun
-      dlg.PalModello = m_db.Modello
-      dlg.PalIndiceCaso = c_cas.GriSelRig
-      ' The candidate lengths run from 1 m to twice the current length, in steps of 5 cm. For a
-      ' length of 15 m this gives 1 to 30 m, which is 581 values.
-      dlg.PalLunghezzaMin = 1
-      dlg.PalLunghezzaMax = 2 * m_db.Modello.Dati.PalLunghezza
-      dlg.PalLunghezzaPasso = 0.05
-      If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-      ' If the dialog leaves a negative case index, the overload without a case index is called.
-      ' Otherwise the proposal uses the chosen case.
-      If dlg.PalIndiceCaso < 0 Then
-        m_db.Modello.ProponiLunghezza(dlg.PalLunghezzaMin, _
-                                      dlg.PalLunghezzaMax, _
-                                      dlg.PalLunghezzaPasso)
-      Else
-        m_db.Modello.ProponiLunghezza(dlg.PalIndiceCaso, _
-                                      dlg.PalLunghezzaMin, _
-                                      dlg.PalLunghezzaMax, _
-                                      dlg.PalLunghezzaPasso)
-      End If
+      Using dlg As New DlgProponiPalLun
+        dlg.PalModello = m_db.Modello
+        dlg.PalIndiceCaso = c_cas.GriSelRig
+        ' The candidate lengths run from 1 m to twice the current length, in steps of 5 cm. For a
+        ' length of 15 m this gives 1 to 30 m, which is 581 values.
+        dlg.PalLunghezzaMin = 1
+        dlg.PalLunghezzaMax = 2 * m_db.Modello.Dati.PalLunghezza
+        dlg.PalLunghezzaPasso = 0.05
+        If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' If the dialog leaves a negative case index, the overload without a case index is called.
+        ' Otherwise the proposal uses the chosen case.
+        If dlg.PalIndiceCaso < 0 Then
+          m_db.Modello.ProponiLunghezza(dlg.PalLunghezzaMin, _
+                                        dlg.PalLunghezzaMax, _
+                                        dlg.PalLunghezzaPasso)
+        Else
+          m_db.Modello.ProponiLunghezza(dlg.PalIndiceCaso, _
+                                        dlg.PalLunghezzaMin, _
+                                        dlg.PalLunghezzaMax, _
+                                        dlg.PalLunghezzaPasso)
+        End If
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                      MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1038,25 +1077,26 @@ Partial Public Class PortaPaloForm
 
   Private Sub CtrlWizardDiaPal()
     Try
-      Dim dlg As New DlgProponiPalDia
-      dlg.PalModello = m_db.Modello
-      dlg.PalIndiceCaso = c_cas.GriSelRig
-      ' The candidate diameters run from 10 cm to twice the current diameter, in steps of 1 cm.
-      ' For a diameter of 60 cm this gives 10 to 120 cm, which is 111 values.
-      dlg.PalDiametroMin = 0.1
-      dlg.PalDiametroMax = 2 * m_db.Modello.Dati.PalDiametro
-      dlg.PalDiametroPasso = 0.01
-      If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-      If dlg.PalIndiceCaso < 0 Then
-        m_db.Modello.ProponiDiametro(dlg.PalDiametroMin, _
-                                     dlg.PalDiametroMax, _
-                                     dlg.PalDiametroPasso)
-      Else
-        m_db.Modello.ProponiDiametro(dlg.PalIndiceCaso, _
-                                     dlg.PalDiametroMin, _
-                                     dlg.PalDiametroMax, _
-                                     dlg.PalDiametroPasso)
-      End If
+      Using dlg As New DlgProponiPalDia
+        dlg.PalModello = m_db.Modello
+        dlg.PalIndiceCaso = c_cas.GriSelRig
+        ' The candidate diameters run from 10 cm to twice the current diameter, in steps of 1 cm.
+        ' For a diameter of 60 cm this gives 10 to 120 cm, which is 111 values.
+        dlg.PalDiametroMin = 0.1
+        dlg.PalDiametroMax = 2 * m_db.Modello.Dati.PalDiametro
+        dlg.PalDiametroPasso = 0.01
+        If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If dlg.PalIndiceCaso < 0 Then
+          m_db.Modello.ProponiDiametro(dlg.PalDiametroMin, _
+                                       dlg.PalDiametroMax, _
+                                       dlg.PalDiametroPasso)
+        Else
+          m_db.Modello.ProponiDiametro(dlg.PalIndiceCaso, _
+                                       dlg.PalDiametroMin, _
+                                       dlg.PalDiametroMax, _
+                                       dlg.PalDiametroPasso)
+        End If
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                      MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1072,45 +1112,46 @@ Partial Public Class PortaPaloForm
 #Region "Importa sollecitazioni da Dolmen"
 
   Private Sub CtrlImportaDolmen()
-    Dim dlg As New DlgImportaDol3d
-    dlg.Origine = m_db.Dati.Origine
-    dlg.OriDWNodoNome = m_db.Dati.OriDWNodoNome
+    Using dlg As New DlgImportaDol3d
+      dlg.Origine = m_db.Dati.Origine
+      dlg.OriDWNodoNome = m_db.Dati.OriDWNodoNome
 
-    ' Importing SPT data, stratigraphy and calculation methods is preselected only when the data
-    ' come from DolmenSca. A length proposal is always left off.
-    If m_db.Dati.Origine = DatiPortaPal.OrigineDati.DolmenSca Then
-      dlg.OriDWImportaProvaSpt = True
-      dlg.OriDWImportaStratigrafia = True
-      dlg.OriDWImpostaMetCal = True
-    Else
-      dlg.OriDWImportaProvaSpt = False
-      dlg.OriDWImportaStratigrafia = False
-      dlg.OriDWImpostaMetCal = False
-    End If
-    dlg.OriDWProponiLunPal = False
-    If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+      ' Importing SPT data, stratigraphy and calculation methods is preselected only when the data
+      ' come from DolmenSca. A length proposal is always left off.
+      If m_db.Dati.Origine = DatiPortaPal.OrigineDati.DolmenSca Then
+        dlg.OriDWImportaProvaSpt = True
+        dlg.OriDWImportaStratigrafia = True
+        dlg.OriDWImpostaMetCal = True
+      Else
+        dlg.OriDWImportaProvaSpt = False
+        dlg.OriDWImportaStratigrafia = False
+        dlg.OriDWImpostaMetCal = False
+      End If
+      dlg.OriDWProponiLunPal = False
+      If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-    Dim inok As Boolean = False
-    Dim err As New AppMsgMessageBox
-    ' Only the DolmenNod origin performs an import. If any other origin is chosen in the dialog,
-    ' nothing is imported and nothing is refreshed.
-    Select Case dlg.Origine
-      Case DatiPortaPal.OrigineDati.DolmenNod
-        inok = m_db.ImportaDaDolmenNodo(dlg.OriDWNodoNome, _
-                                        dlg.OriDWImportaProvaSpt, _
-                                        dlg.OriDWImportaStratigrafia, _
-                                        dlg.OriDWImpostaMetCal, _
-                                        dlg.OriDWProponiLunPal, _
-                                        g_dp, err)
-        If inok Then
-          MessageBox.Show("Importazione riuscita", g_dp.TitoloProg, _
-                    MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
-        m_evoff = True
-        CtrlAggiorna()
-        DisAggiorna(True)
-        m_evoff = False
-    End Select
+      Dim inok As Boolean = False
+      Dim err As New AppMsgMessageBox
+      ' Only the DolmenNod origin performs an import. If any other origin is chosen in the dialog,
+      ' nothing is imported and nothing is refreshed.
+      Select Case dlg.Origine
+        Case DatiPortaPal.OrigineDati.DolmenNod
+          inok = m_db.ImportaDaDolmenNodo(dlg.OriDWNodoNome, _
+                                          dlg.OriDWImportaProvaSpt, _
+                                          dlg.OriDWImportaStratigrafia, _
+                                          dlg.OriDWImpostaMetCal, _
+                                          dlg.OriDWProponiLunPal, _
+                                          g_dp, err)
+          If inok Then
+            MessageBox.Show("Importazione riuscita", g_dp.TitoloProg, _
+                      MessageBoxButtons.OK, MessageBoxIcon.Information)
+          End If
+          m_evoff = True
+          CtrlAggiorna()
+          DisAggiorna(True)
+          m_evoff = False
+      End Select
+    End Using
   End Sub
 
   Private Sub CtrlAggiornaDolmen()
@@ -1159,17 +1200,18 @@ Partial Public Class PortaPaloForm
 
       End If
 
-      Dim dlg As New DlgMetQb
-      ' The pile data are copied after the head has moved, so the dialog sees the shifted tip
-      ' and not the saved one.
-      dlg.QbDatiPalo = m_db.Modello.Dati.DatiPaloCopia()
-      dlg.QbMetodi = m_db.Modello.Dati.QbCopiaDati(istr)
-      Dim opz As New OpzCalcolo
-      m_db.Modello.Opzioni.DatiImpostaOpzioni(opz)
-      dlg.QbOpzioniCalcolo = opz
-      If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-        m_db.Modello.Dati.QbCopiaDati(istr, dlg.QbMetodi)
-      End If
+      Using dlg As New DlgMetQb
+        ' The pile data are copied after the head has moved, so the dialog sees the shifted tip
+        ' and not the saved one.
+        dlg.QbDatiPalo = m_db.Modello.Dati.DatiPaloCopia()
+        dlg.QbMetodi = m_db.Modello.Dati.QbCopiaDati(istr)
+        Dim opz As New OpzCalcolo
+        m_db.Modello.Opzioni.DatiImpostaOpzioni(opz)
+        dlg.QbOpzioniCalcolo = opz
+        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+          m_db.Modello.Dati.QbCopiaDati(istr, dlg.QbMetodi)
+        End If
+      End Using
       ' Puts back the original head elevation whether the dialog ended with OK or not. Only the
       ' method data are kept from the dialog.
       m_db.Modello.Dati.PalP0 = New G2dPunto(m_db.Modello.Dati.PalP0.x, sz_old_pal)
@@ -1181,16 +1223,17 @@ Partial Public Class PortaPaloForm
 
   Private Sub CtrlModificaMetodiQs(ByVal istr As Int32)
     Try
-      Dim dlg As New DlgMetQs
-      dlg.QsDatiPalo = m_db.Modello.Dati.DatiPaloCopia()
-      dlg.QsMetodi = m_db.Modello.Dati.QsCopiaDati(istr)
-      dlg.QsIndiceStrato = istr
-      Dim opz As New OpzCalcolo
-      m_db.Modello.Opzioni.DatiImpostaOpzioni(opz)
-      dlg.QsOpzioniCalcolo = opz
-      If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-        m_db.Modello.Dati.QsCopiaDati(istr, dlg.QsMetodi)
-      End If
+      Using dlg As New DlgMetQs
+        dlg.QsDatiPalo = m_db.Modello.Dati.DatiPaloCopia()
+        dlg.QsMetodi = m_db.Modello.Dati.QsCopiaDati(istr)
+        dlg.QsIndiceStrato = istr
+        Dim opz As New OpzCalcolo
+        m_db.Modello.Opzioni.DatiImpostaOpzioni(opz)
+        dlg.QsOpzioniCalcolo = opz
+        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+          m_db.Modello.Dati.QsCopiaDati(istr, dlg.QsMetodi)
+        End If
+      End Using
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, _
                      MessageBoxButtons.OK, MessageBoxIcon.Error)
