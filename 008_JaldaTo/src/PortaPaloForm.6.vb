@@ -154,18 +154,21 @@ Partial Public Class PortaPaloForm
           v = e.ValoreNumeroNuovo
           m_db.Modello.Dati.CasFsProN(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
         Catch ex As Exception
+          e.ConsentiModifica = False
         End Try
       Case 1
         Try
           v = e.ValoreNumeroNuovo
           m_db.Modello.Dati.CasFsProCsiMin(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
         Catch ex As Exception
+          e.ConsentiModifica = False
         End Try
       Case 2
         Try
           v = e.ValoreNumeroNuovo
           m_db.Modello.Dati.CasFsProCsiMed(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
         Catch ex As Exception
+          e.ConsentiModifica = False
         End Try
     End Select
   End Sub
@@ -191,21 +194,31 @@ Partial Public Class PortaPaloForm
       Exit Sub
     End If
     ' Per-value checking is off while the table is rebuilt, so that rows are not validated one at
-    ' a time against a partly written table. It is switched back on once every row is in.
+    ' a time against a partly written table. It is switched back on once the writing ends.
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
-    ' The pair count is set first so that rows 0 to NumRig-1 exist before the indexed writes
-    ' below. Pasting fewer rows than before shortens the table to the pasted size.
-    m_db.Modello.Dati.CasFsProNumeroCoppie(c_cas.GriSelRig) = e.NumRig
+    Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        Integer.Parse(e.Matrice(r, 0))
+        Double.Parse(e.Matrice(r, 1))
+        Double.Parse(e.Matrice(r, 2))
+      Next
+      ' The pair count is set first so that rows 0 to NumRig-1 exist before the indexed writes
+      ' below. Pasting fewer rows than before shortens the table to the pasted size.
+      m_db.Modello.Dati.CasFsProNumeroCoppie(c_cas.GriSelRig) = e.NumRig
 
-    For riga As Integer = 0 To e.NumRig - 1
-      ' Column 0 must parse as an integer and columns 1 and 2 as doubles. A cell that does not
-      ' parse throws out of this handler.
-      m_db.Modello.Dati.CasFsProN(c_cas.GriSelRig, riga) = Integer.Parse(e.Matrice(riga, 0))
-      m_db.Modello.Dati.CasFsProCsiMin(c_cas.GriSelRig, riga) = Double.Parse(e.Matrice(riga, 1))
-      m_db.Modello.Dati.CasFsProCsiMed(c_cas.GriSelRig, riga) = Double.Parse(e.Matrice(riga, 2))
-    Next
-
-    m_db.Modello.Dati.ControllaOgniDatoInserito = True
+      For riga As Integer = 0 To e.NumRig - 1
+        ' Column 0 must parse as an integer and columns 1 and 2 as doubles.
+        m_db.Modello.Dati.CasFsProN(c_cas.GriSelRig, riga) = Integer.Parse(e.Matrice(riga, 0))
+        m_db.Modello.Dati.CasFsProCsiMin(c_cas.GriSelRig, riga) = Double.Parse(e.Matrice(riga, 1))
+        m_db.Modello.Dati.CasFsProCsiMed(c_cas.GriSelRig, riga) = Double.Parse(e.Matrice(riga, 2))
+      Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      m_db.Modello.Dati.ControllaOgniDatoInserito = True
+    End Try
 
     ' Controls are refreshed with events suppressed, so that reloading the grid and fields does
     ' not fire the change handlers and write the same values back into the model.
@@ -528,11 +541,18 @@ Partial Public Class PortaPaloForm
     End If
     m_db.Modello.Dati.ControllaOgniDatoInserito = False
     Try
+      ' Every number is read before anything changes, so a cell that is not a number leaves the
+      ' table as it was.
+      For r As Integer = 0 To e.NumRig - 1
+        Double.Parse(e.Matrice(r, 1))
+      Next
       m_db.Modello.Dati.CasSolNumero(ic) = e.NumRig
       For r As Integer = 0 To e.NumRig - 1
         m_db.Modello.Dati.CasSolNome(ic, r) = e.Matrice(r, 0)
         m_db.Modello.Dati.CasSolNor(ic, r) = Double.Parse(e.Matrice(r, 1))
       Next
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       m_db.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
@@ -837,16 +857,17 @@ Partial Public Class PortaPaloForm
       g.DrawEllipse(Pens.Black, r1)
 
       r1 = New RectangleF(r.X + 1.2F * r.Height, r.Y, r.Width - 1.2F * r.Height, r.Height)
-      Dim sf As New StringFormat(StringFormatFlags.NoWrap)
-      sf.Alignment = StringAlignment.Near
-      sf.LineAlignment = StringAlignment.Center
-      sf.Trimming = StringTrimming.EllipsisCharacter
+      Using sf As New StringFormat(StringFormatFlags.NoWrap)
+        sf.Alignment = StringAlignment.Near
+        sf.LineAlignment = StringAlignment.Center
+        sf.Trimming = StringTrimming.EllipsisCharacter
 
-      If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-        g.DrawString("Tutti i casi", e.Font, SystemBrushes.HighlightText, r1, sf)
-      Else
-        g.DrawString("Tutti i casi", e.Font, SystemBrushes.WindowText, r1, sf)
-      End If
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
+          g.DrawString("Tutti i casi", e.Font, SystemBrushes.HighlightText, r1, sf)
+        Else
+          g.DrawString("Tutti i casi", e.Font, SystemBrushes.WindowText, r1, sf)
+        End If
+      End Using
     Else
       Dim r1 As New RectangleF(r.X + 1, r.Y + 1, r.Height - 2, r.Height - 2)
       If m_db.Modello.Risultati.VerCapPorTutteSuperate(ic.Caso) AndAlso m_db.Modello.Risultati.VerCedAmmTutteSuperate(ic.Caso) Then
@@ -864,19 +885,20 @@ Partial Public Class PortaPaloForm
       ' "12.5 [mm]" separated by tabs.
       Dim st As String = String.Format("Caso {0}{3}{1:N2}{3}{2:N1} [mm]", ic.Caso + 1, fs, ced * 1000, vbTab)
 
-      Dim sf As New StringFormat(StringFormatFlags.NoWrap)
-      sf.Alignment = StringAlignment.Near
-      sf.LineAlignment = StringAlignment.Center
-      sf.Trimming = StringTrimming.EllipsisCharacter
-      ' Tab stops are 4 item heights from the start and then a further 3.5 heights. With r.Height
-      ' 16 the columns start at 64 px and 120 px.
-      sf.SetTabStops(0, {4.0F * r.Height, 3.5F * r.Height})
+      Using sf As New StringFormat(StringFormatFlags.NoWrap)
+        sf.Alignment = StringAlignment.Near
+        sf.LineAlignment = StringAlignment.Center
+        sf.Trimming = StringTrimming.EllipsisCharacter
+        ' Tab stops are 4 item heights from the start and then a further 3.5 heights. With r.Height
+        ' 16 the columns start at 64 px and 120 px.
+        sf.SetTabStops(0, {4.0F * r.Height, 3.5F * r.Height})
 
-      If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-        g.DrawString(st, e.Font, SystemBrushes.HighlightText, r1, sf)
-      Else
-        g.DrawString(st, e.Font, SystemBrushes.WindowText, r1, sf)
-      End If
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
+          g.DrawString(st, e.Font, SystemBrushes.HighlightText, r1, sf)
+        Else
+          g.DrawString(st, e.Font, SystemBrushes.WindowText, r1, sf)
+        End If
+      End Using
     End If
   End Sub
 
