@@ -135,27 +135,39 @@ Partial Public Class GeoRelForm
         ' Checks on each stored value are off while the whole block is written and come back on
         ' afterwards.
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
-        m_db.Modello.Dati.FalNumero = e.NumRig
-        For i As Int32 = 0 To e.NumRig - 1
-            ' Double.Parse uses the current culture, so the decimal separator of the pasted text
-            ' must match the system settings.
-            m_db.Modello.Dati.FalZ0(i) = Double.Parse(e.Matrice(i, 0))
-            m_db.Modello.Dati.FalZ1(i) = Double.Parse(e.Matrice(i, 1))
-            m_db.Modello.Dati.FalGw(i) = Double.Parse(e.Matrice(i, 2))
-            ' Case-insensitive match, so "si", "SI" and "Si" all give True. Any other text,
-            ' including empty, gives False.
-            If String.Compare(e.Matrice(i, 3), "Si", True) = 0 Then
-                m_db.Modello.Dati.FalAttiva(i) = True
-            Else
-                m_db.Modello.Dati.FalAttiva(i) = False
-            End If
-            If String.Compare(e.Matrice(i, 4), "Si", True) = 0 Then
-                m_db.Modello.Dati.FalUsaZp(i) = True
-            Else
-                m_db.Modello.Dati.FalUsaZp(i) = False
-            End If
-            m_db.Modello.Dati.FalZp(i) = Double.Parse(e.Matrice(i, 5))
-        Next
+        Try
+            ' Every number is read before anything changes, so a cell that is not a number leaves the
+            ' table as it was.
+            For r As Integer = 0 To e.NumRig - 1
+                Double.Parse(e.Matrice(r, 0))
+                Double.Parse(e.Matrice(r, 1))
+                Double.Parse(e.Matrice(r, 2))
+                Double.Parse(e.Matrice(r, 5))
+            Next
+            m_db.Modello.Dati.FalNumero = e.NumRig
+            For i As Int32 = 0 To e.NumRig - 1
+                ' Double.Parse uses the current culture, so the decimal separator of the pasted text
+                ' must match the system settings.
+                m_db.Modello.Dati.FalZ0(i) = Double.Parse(e.Matrice(i, 0))
+                m_db.Modello.Dati.FalZ1(i) = Double.Parse(e.Matrice(i, 1))
+                m_db.Modello.Dati.FalGw(i) = Double.Parse(e.Matrice(i, 2))
+                ' Case-insensitive match, so "si", "SI" and "Si" all give True. Any other text,
+                ' including empty, gives False.
+                If String.Compare(e.Matrice(i, 3), "Si", True) = 0 Then
+                    m_db.Modello.Dati.FalAttiva(i) = True
+                Else
+                    m_db.Modello.Dati.FalAttiva(i) = False
+                End If
+                If String.Compare(e.Matrice(i, 4), "Si", True) = 0 Then
+                    m_db.Modello.Dati.FalUsaZp(i) = True
+                Else
+                    m_db.Modello.Dati.FalUsaZp(i) = False
+                End If
+                m_db.Modello.Dati.FalZp(i) = Double.Parse(e.Matrice(i, 5))
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         m_db.Modello.Dati.ControllaOgniDatoInserito = True
         m_evoff = True
         CtrlAggiorna()
@@ -294,7 +306,7 @@ Partial Public Class GeoRelForm
     End Sub
 
     ''' <summary>
-    ''' Failures from the model are ignored here and ConsentiModifica is not changed.
+    ''' A value the model rejects is refused through ConsentiModifica, with no message.
     ''' </summary>
     Private Sub c_spt_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles TemplateGrid.ISGriTextChanging
         If m_evoff = True Then Exit Sub
@@ -305,7 +317,7 @@ Partial Public Class GeoRelForm
                 Try
                     m_db.Modello.Dati.SptZ(indice, e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
-
+                    e.ConsentiModifica = False
                 End Try
             Case 1
                 ' In demo mode only the reading column (N) is locked. Depth stays editable.
@@ -319,7 +331,7 @@ Partial Public Class GeoRelForm
                     ' becomes -1.
                     m_db.Modello.Dati.SptN(indice, e.IRig) = CInt(Math.Floor(e.ValoreNumeroNuovo))
                 Catch ex As Exception
-
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -349,15 +361,25 @@ Partial Public Class GeoRelForm
         Dim indice As Int32 = TemplateListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
-        ' The reading count is set before the loop so rows 0 to NumRig - 1 exist when they are
-        ' written.
-        m_db.Modello.Dati.SptNumeroDati(indice) = e.NumRig
-        For i As Int32 = 0 To e.NumRig - 1
-            m_db.Modello.Dati.SptZ(indice, i) = Double.Parse(e.Matrice(i, 0))
-            ' Int32.Parse accepts only whole numbers here, so pasted text such as "12.5" throws,
-            ' while typing 12.5 into the cell rounds it down.
-            m_db.Modello.Dati.SptN(indice, i) = Int32.Parse(e.Matrice(i, 1))
-        Next
+        Try
+            ' Every number is read before anything changes, so a cell that is not a number leaves the
+            ' table as it was.
+            For r As Integer = 0 To e.NumRig - 1
+                Double.Parse(e.Matrice(r, 0))
+                Int32.Parse(e.Matrice(r, 1))
+            Next
+            ' The reading count is set before the loop so rows 0 to NumRig - 1 exist when they are
+            ' written.
+            m_db.Modello.Dati.SptNumeroDati(indice) = e.NumRig
+            For i As Int32 = 0 To e.NumRig - 1
+                m_db.Modello.Dati.SptZ(indice, i) = Double.Parse(e.Matrice(i, 0))
+                ' Int32.Parse accepts only whole numbers here, so pasted text such as "12.5" throws,
+                ' while typing 12.5 into the cell rounds it down.
+                m_db.Modello.Dati.SptN(indice, i) = Int32.Parse(e.Matrice(i, 1))
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         m_db.Modello.Dati.ControllaOgniDatoInserito = True
         m_evoff = True
         CtrlAggiorna()
@@ -536,7 +558,7 @@ Partial Public Class GeoRelForm
                 Try
                     m_db.Modello.Dati.CptZ(indice, e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
-
+                    e.ConsentiModifica = False
                 End Try
             Case 1
                 ' In demo mode only the qc column is locked. Depth stays editable.
@@ -548,7 +570,7 @@ Partial Public Class GeoRelForm
                 Try
                     m_db.Modello.Dati.CptQc(indice, e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
-
+                    e.ConsentiModifica = False
                 End Try
         End Select
     End Sub
@@ -574,13 +596,24 @@ Partial Public Class GeoRelForm
         Dim indice As Int32 = ConfigListComboBox.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then Exit Sub
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
-        ' The reading count is set before the loop so rows 0 to NumRig - 1 exist when they are
-        ' written.
-        m_db.Modello.Dati.CptNumeroDati(indice) = e.NumRig
-        For i As Int32 = 0 To e.NumRig - 1
-            m_db.Modello.Dati.CptZ(indice, i) = Double.Parse(e.Matrice(i, 0))
-            m_db.Modello.Dati.CptQc(indice, i) = Double.Parse(e.Matrice(i, 1))
-        Next
+        Try
+            ' Every number is read before anything changes, so a cell that is not a number leaves the
+            ' table as it was.
+            For r As Integer = 0 To e.NumRig - 1
+                For c As Integer = 0 To 1
+                    Double.Parse(e.Matrice(r, c))
+                Next
+            Next
+            ' The reading count is set before the loop so rows 0 to NumRig - 1 exist when they are
+            ' written.
+            m_db.Modello.Dati.CptNumeroDati(indice) = e.NumRig
+            For i As Int32 = 0 To e.NumRig - 1
+                m_db.Modello.Dati.CptZ(indice, i) = Double.Parse(e.Matrice(i, 0))
+                m_db.Modello.Dati.CptQc(indice, i) = Double.Parse(e.Matrice(i, 1))
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         m_db.Modello.Dati.ControllaOgniDatoInserito = True
         m_evoff = True
         CtrlAggiorna()
