@@ -310,8 +310,9 @@ Partial Public Class CedoGranForm
         Try
             ' The form is refreshed even if the dialog throws, so the controls never stay out of
             ' step with the model.
-            Dim dlg As New DlgOpzioniRelazione()
-            dlg.ShowDialog(Me)
+            Using dlg As New DlgOpzioniRelazione()
+                dlg.ShowDialog(Me)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -348,9 +349,8 @@ Partial Public Class CedoGranForm
 
         Try
             att = c_cmcad_gri.Checked
-            ' The menu texts are written with the N2 format, which uses current-culture group
-            ' separators. Double.Parse with default styles accepts them, so a step of 1234.5 shown
-            ' as "1,234.50" parses back to 1234.5. Text that does not parse leaves the grid
+            ' The menu texts are written with the R format of the current culture, which
+            ' Double.Parse reads back to the same value. Text that does not parse leaves the grid
             ' settings unchanged.
             px = Double.Parse(c_cmcad_grix.Text)
             py = Double.Parse(c_cmcad_griy.Text)
@@ -390,58 +390,59 @@ Partial Public Class CedoGranForm
     Friend Sub CtrlAggiornaMenuCad()
         '====================================================================================
         c_cmcad_gri.Checked = c_cad.CadTrappolaAttiva AndAlso c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
-        c_cmcad_grix.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:N2}", c_cad.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
     End Sub
 
     '========================================================================================
     Private Sub CtrlImportaDolmen()
         '====================================================================================
-        Dim dlg As New DlgImportaDol3d
-        ' The dialog starts from the current data origin and identifiers, so a repeat import
-        ' offers the same source.
-        dlg.Origine = m_db.Dati.Origine
-        dlg.OriDWNodoNome = m_db.Dati.OriDWNodoNome
-        dlg.OriDWTravataId = m_db.Dati.OriDWTravataId
-        dlg.OriDWMacroguscioId = m_db.Dati.OriDWMacroguscioId
-        dlg.OriDWGusciId = m_db.Dati.OriDWGusciId
+        Using dlg As New DlgImportaDol3d
+            ' The dialog starts from the current data origin and identifiers, so a repeat import
+            ' offers the same source.
+            dlg.Origine = m_db.Dati.Origine
+            dlg.OriDWNodoNome = m_db.Dati.OriDWNodoNome
+            dlg.OriDWTravataId = m_db.Dati.OriDWTravataId
+            dlg.OriDWMacroguscioId = m_db.Dati.OriDWMacroguscioId
+            dlg.OriDWGusciId = m_db.Dati.OriDWGusciId
 
-        If dlg.ShowDialog <> DialogResult.OK Then Exit Sub
+            If dlg.ShowDialog <> DialogResult.OK Then Exit Sub
 
-        Dim opz As DBCedoGran.OpzioniDolmen = CedoGran.CreaOpzioniImportazioniDolmen
-        Dim dati_importati As Boolean = False
-        Dim AP As New AppMsgMessageBox
+            Dim opz As DBCedoGran.OpzioniDolmen = CedoGran.CreaOpzioniImportazioniDolmen
+            Dim dati_importati As Boolean = False
+            Dim AP As New AppMsgMessageBox
 
-        Select Case dlg.Origine
-            Case DatiCedoGran.OrigineDati.DWNodo
-                dati_importati = m_db.ImportaDaDolmenNodo(dlg.OriDWNodoNome, False, False, False,
-                                                          CedoGran.g_dp, opz, AP)
-            Case DatiCedoGran.OrigineDati.DWTravata
-                dati_importati = m_db.ImportaDaDolmenTravata(dlg.OriDWTravataId, False, False, False,
-                                                          CedoGran.g_dp, opz, AP)
-            Case DatiCedoGran.OrigineDati.DWMacroguscio
-                dati_importati = m_db.ImportaDaDolmenMacroguscio(dlg.OriDWMacroguscioId, False, False, False,
-                                                          CedoGran.g_dp, opz, AP)
-            Case DatiCedoGran.OrigineDati.DWGusci
-                dati_importati = m_db.ImportaDaDolmenGusci(dlg.OriDWGusciId, False, False, False,
-                                                          CedoGran.g_dp, opz, AP)
-            ' An unknown origin exits without a refresh, because nothing was imported.
-            Case Else
-                Exit Sub
-        End Select
+            Select Case dlg.Origine
+                Case DatiCedoGran.OrigineDati.DWNodo
+                    dati_importati = m_db.ImportaDaDolmenNodo(dlg.OriDWNodoNome, False, False, False,
+                                                              CedoGran.g_dp, opz, AP)
+                Case DatiCedoGran.OrigineDati.DWTravata
+                    dati_importati = m_db.ImportaDaDolmenTravata(dlg.OriDWTravataId, False, False, False,
+                                                              CedoGran.g_dp, opz, AP)
+                Case DatiCedoGran.OrigineDati.DWMacroguscio
+                    dati_importati = m_db.ImportaDaDolmenMacroguscio(dlg.OriDWMacroguscioId, False, False, False,
+                                                              CedoGran.g_dp, opz, AP)
+                Case DatiCedoGran.OrigineDati.DWGusci
+                    dati_importati = m_db.ImportaDaDolmenGusci(dlg.OriDWGusciId, False, False, False,
+                                                              CedoGran.g_dp, opz, AP)
+                ' An unknown origin exits without a refresh, because nothing was imported.
+                Case Else
+                    Exit Sub
+            End Select
 
-        If dati_importati Then
-            MessageBox.Show("Importazione riuscita", CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            If dati_importati Then
+                MessageBox.Show("Importazione riuscita", CedoGran.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
-        ' The refresh runs whether or not the import succeeded. Only success shows the
-        ' confirmation.
-        m_evoff = True
-        CtrlAggiorna()
-        DisAggiorna(True)
-        m_evoff = False
+            ' The refresh runs whether or not the import succeeded. Only success shows the
+            ' confirmation.
+            m_evoff = True
+            CtrlAggiorna()
+            DisAggiorna(True)
+            m_evoff = False
+        End Using
     End Sub
 
     '========================================================================================
