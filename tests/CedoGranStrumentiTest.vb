@@ -145,7 +145,7 @@ Public Class CedoGranStrumentiTest
         Apri()
         Evento(f.c_cmcad, "OnOpening", New System.ComponentModel.CancelEventArgs())
         Assert.False(f.c_cmcad_gri.Checked)
-        Assert.Equal(String.Format("{0:N2}", 50.0), f.c_cmcad_grix.Text)
+        Assert.Equal(String.Format("{0:R}", 50.0), f.c_cmcad_grix.Text)
         f.c_cmcad_grix.Text = "2"
         f.c_cmcad_griy.Text = "1"
         f.c_cmcad_gri.Checked = True

@@ -76,7 +76,7 @@ Public Class PaliSolStrumentiTest
     Public Sub GrigliaDalMenuEPuntatoreNellaBarra()
         Apri()
         f.c_cmcad.Show(f.c_cad, Point.Empty)
-        Assert.Equal(String.Format("{0:N2}", 50.0), f.c_cmcad_grix.Text)
+        Assert.Equal(String.Format("{0:R}", 50.0), f.c_cmcad_grix.Text)
         f.c_cmcad_grix.Text = "0.5"
         f.c_cmcad_griy.Text = "0.5"
         f.c_cmcad_grix0.Text = "0.2"

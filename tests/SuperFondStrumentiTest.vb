@@ -143,7 +143,7 @@ Public Class SuperFondStrumentiTest
     Public Sub GrigliaDalMenuEPuntatoreNellaBarra()
         Apri()
         f.c_cmcad.Show(f.CadControl, Point.Empty)
-        Assert.Equal(String.Format("{0:N2}", 50), f.c_cmcad_grix.Text)
+        Assert.Equal(String.Format("{0:R}", 50.0), f.c_cmcad_grix.Text)
         f.c_cmcad_grix.Text = "2"
         f.c_cmcad_griy.Text = "2"
         f.c_cmcad_grix0.Text = T(0.5)
