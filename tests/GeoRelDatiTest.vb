@@ -110,6 +110,13 @@ Public Class GeoRelDatiTest
         Assert.Equal(3, f.c_fald.GriNumRig)
         Clic(f.FallbackSaveButton)
         Assert.Equal(0, d.FalNumero)
+        ' A cell that is not a number refuses the block with a message, and the layers stay.
+        Dim titoli As New List(Of String)
+        Rispondi(Annota(titoli))
+        Incolla(f.c_stra, "C;;x;-5;17;19;1;0.0001;")
+        Assert.Single(titoli)
+        Assert.Equal({"A", "B"}, {d.StrNome(0), d.StrNome(1)})
+        Assert.True(d.ControllaOgniDatoInserito)
     End Sub
 
     <Fact>

@@ -160,6 +160,13 @@ Public Class GeoRelStrumentiTest
         Evento(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.False(f.c_cmcad_gri.Checked)
         Assert.False(f.CadControl.CadTrappolaAttiva)
+        ' A step of 1 mm comes back from the menu as it was, so the snap still turns off.
+        f.c_cmcad_grix.Text = "0.001"
+        f.c_cmcad_gri.Checked = True
+        Evento(f.c_cmcad, "OnOpening", New System.ComponentModel.CancelEventArgs())
+        f.c_cmcad_gri.Checked = False
+        Assert.False(f.CadControl.CadTrappolaAttiva)
+        Assert.Equal(0.001, f.CadControl.CadTrappolaGrigliaPassoX)
     End Sub
 
     <Fact>

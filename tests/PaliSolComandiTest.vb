@@ -26,6 +26,9 @@ Public Class PaliSolComandiTest
         Assert.Equal("Inserire il numero di pali.", f.c_tool_inp_lab.Text)
         Digita("0")
         Assert.Equal("Dato non valido. Inserire il numero di pali.", f.c_tool_inp_lab.Text)
+        ' Both ends of the strip get a pile, so one pile is refused too.
+        Digita("1")
+        Assert.Equal("Dato non valido. Inserire il numero di pali.", f.c_tool_inp_lab.Text)
         Digita("3")
         Assert.Equal("Primo punto del segmento:", f.c_tool_inp_lab.Text)
         Digita("0;-5")

@@ -52,8 +52,9 @@ Public Class SpintaMuroDatiTest
         Scrivi(f.c_stra, 1, 3, "19")
         Scrivi(f.c_stra, 1, 4, "33")
         Scrivi(f.c_stra, 1, 5, "0.001")
-        ' Refused by the model: an elevation above the layer over it.
+        ' Refused by the model: an elevation above the layer over it; the cell keeps its value.
         Scrivi(f.c_stra, 1, 1, "1")
+        Assert.Equal(-2.0, f.c_stra.GriValoreNumero(1, 1))
         Scrivi(f.c_i, "10")
         Scrivi(f.c_d, "0.5")
         Dim d As DatiSpintaMuro = Dati()
