@@ -23,8 +23,8 @@ Public Class GeoRelCalcoloTest
     Public Sub AngoloDaSptConCorrezionePerIlSovraccarico()
         Apri()
         Scrivi(f.c_stra, 0, 4, "20")
-        Clic(f.TemplateListAddButton)
-        Incolla(f.TemplateGrid, "-1.25" & vbTab & "10", "-5" & vbTab & "20", "-9" & vbTab & "18")
+        Clic(f.c_sptl_agg)
+        Incolla(f.c_spt, "-1.25" & vbTab & "10", "-5" & vbTab & "20", "-9" & vbTab & "18")
         f.c_opzspt.c_aste.Checked = False
         f.c_opzsta.c_metodo.SelectedIndex = 0
         Rispondi(Correlazioni("Hatanaka e Uchida (1996)"))
@@ -49,10 +49,10 @@ Public Class GeoRelCalcoloTest
     <Fact>
     Public Sub CorrezioniDelloStrumentoSpt()
         Apri()
-        Clic(f.TemplateListAddButton)
-        Clic(f.TemplateAddButton)
-        Scrivi(f.TemplateGrid, 0, 0, "-5")
-        Scrivi(f.TemplateGrid, 0, 1, "20")
+        Clic(f.c_sptl_agg)
+        Clic(f.c_spt_agg)
+        Scrivi(f.c_spt, 0, 0, "-5")
+        Scrivi(f.c_spt, 0, 1, "20")
         Scrivi(f.c_spt_ds.c_er, "72")
         Scrivi(f.c_spt_ds.c_foro, "150")
         f.c_spt_ds.c_astuccio.Checked = False
@@ -77,10 +77,10 @@ Public Class GeoRelCalcoloTest
     Public Sub ScelteTraCorrelazioniETraProve()
         Apri()
         Scrivi(f.c_stra, 0, 4, "20")
-        Clic(f.TemplateListAddButton)
-        Incolla(f.TemplateGrid, "-5" & vbTab & "20")
+        Clic(f.c_sptl_agg)
+        Incolla(f.c_spt, "-5" & vbTab & "20")
         f.c_opzspt.c_aste.Checked = False
-        Clic(f.ConfigListAddButton)
+        Clic(f.c_cptl_agg)
         Incolla(f.c_cpt, "-5" & vbTab & "10000")
         Assert.Equal("Peck, Hanson e Thornburn (1974), Hatanaka e Uchida (1996)", Dati().IntNomiSpt(0, Geo.Parametro.Fi))
         Assert.Equal("Robertson e Campanella (1983)", Dati().IntNomiCpt(0, Geo.Parametro.Fi))
@@ -109,9 +109,9 @@ Public Class GeoRelCalcoloTest
     Public Sub CorrezioniDelCono()
         Apri()
         Scrivi(f.c_stra, 0, 4, "20")
-        Clic(f.FallbackAddButton)
+        Clic(f.c_fal_agg)
         Scrivi(f.c_fald, 0, 2, "10")
-        Clic(f.ConfigListAddButton)
+        Clic(f.c_cptl_agg)
         Incolla(f.c_cpt, "-5" & vbTab & "10000")
         f.c_cpt_ds.c_punta.SelectedIndex = 1
         Assert.True(Dati().CptCopiaDatiStrumento(0).Elettrica)

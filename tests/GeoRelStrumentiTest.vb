@@ -35,8 +35,8 @@ Public Class GeoRelStrumentiTest
     <Fact>
     Public Sub OpzioniEOpzioniRelazione()
         Apri()
-        Clic(f.TemplateListAddButton)
-        Incolla(f.TemplateGrid, "-5" & vbTab & "20")
+        Clic(f.c_sptl_agg)
+        Incolla(f.c_spt, "-5" & vbTab & "20")
         Rispondi(Opzioni(Sub(dlg) Tutti(dlg.c_valori).OfType(Of TextBox)().First().Text = "90"))
         f.c_menu_imp_opzioni.PerformClick()
         Assert.Equal(90.0, GeoRel.g_dp.ParGlo(0).ParDouble(0))
@@ -76,7 +76,7 @@ Public Class GeoRelStrumentiTest
     Public Sub ZoomPanPromptEInterruzioni()
         Apri()
         f.c_cmcad_ott.PerformClick()
-        Dim origine As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
+        Dim origine As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         f.c_cmcad_zoomin.PerformClick()
         Assert.True(f.c_tool_inp_lab.Available)
         Assert.Equal("Primo angolo della finestra:", f.c_tool_inp_lab.Text)
@@ -85,9 +85,9 @@ Public Class GeoRelStrumentiTest
         Digita("2;-5")
         Assert.False(f.c_tool_inp_lab.Available)
         ' The middle of the window is now the middle of the view.
-        Dim c As PointF = f.CadControl.ASchermo(New G2dPunto(1, -3))
-        Assert.InRange(c.X - f.CadControl.ClientSize.Width / 2, -3, 3)
-        Assert.InRange(c.Y - f.CadControl.ClientSize.Height / 2, -3, 3)
+        Dim c As PointF = f.c_cad.ASchermo(New G2dPunto(1, -3))
+        Assert.InRange(c.X - f.c_cad.ClientSize.Width / 2, -3, 3)
+        Assert.InRange(c.Y - f.c_cad.ClientSize.Height / 2, -3, 3)
         f.c_cmcad_tra.PerformClick()
         f.c_menu_imp.ShowDropDown()
         Assert.True(f.c_menu_imp_cmdannult.Enabled)
@@ -106,21 +106,21 @@ Public Class GeoRelStrumentiTest
         f.c_cmcad_tra.PerformClick()
         Mouse(0, 0)
         Mouse(1, 0)
-        Assert.True(f.CadControl.ASchermo(New G2dPunto(0, 0)).X > f.CadControl.ASchermo(New G2dPunto(-1, 0)).X)
+        Assert.True(f.c_cad.ASchermo(New G2dPunto(0, 0)).X > f.c_cad.ASchermo(New G2dPunto(-1, 0)).X)
         f.c_cmcad_ott.PerformClick()
-        Assert.Equal(origine, f.CadControl.ASchermo(New G2dPunto(0, 0)))
+        Assert.Equal(origine, f.c_cad.ASchermo(New G2dPunto(0, 0)))
         ' A change of window state fits the view again.
         f.c_cmcad_zoomin.PerformClick()
         Mouse(0, -1)
         Mouse(1, -3)
-        Dim zoom As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
+        Dim zoom As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
         ' Xvfb has no window manager to maximise the window: the state it had is set, as when
         ' the window was maximised, and the window is resized back to Normal.
         StatoPrecedente(FormWindowState.Maximized)
-        Dim dopo As PointF = f.CadControl.ASchermo(New G2dPunto(0, 0))
-        f.CadControl.CadVistaOttimizza()
+        Dim dopo As PointF = f.c_cad.ASchermo(New G2dPunto(0, 0))
+        f.c_cad.CadVistaOttimizza()
         Assert.NotEqual(zoom, dopo)
-        Assert.Equal(f.CadControl.ASchermo(New G2dPunto(0, 0)), dopo)
+        Assert.Equal(f.c_cad.ASchermo(New G2dPunto(0, 0)), dopo)
     End Sub
 
     ''' <summary>
@@ -130,14 +130,14 @@ Public Class GeoRelStrumentiTest
     <Fact>
     Public Sub DisegnoDelModello()
         Apri()
-        Clic(f.TemplateListAddButton)
+        Clic(f.c_sptl_agg)
         f.c_sptl_nome.Text = "S1"
-        Incolla(f.TemplateGrid, "-5" & vbTab & "20")
+        Incolla(f.c_spt, "-5" & vbTab & "20")
         Assert.Contains("S1", Testi())
         Assert.Contains(Testi(), Function(t) t.StartsWith("Dr = ") AndAlso t.Contains("φ' = "))
-        Dim n As Integer = f.CadControl.CadLivelli.Livello("Disegno").Entita.Count
-        Clic(f.FallbackAddButton)
-        Assert.True(f.CadControl.CadLivelli.Livello("Disegno").Entita.Count > n)
+        Dim n As Integer = f.c_cad.CadLivelli.Livello("Disegno").Entita.Count
+        Clic(f.c_fal_agg)
+        Assert.True(f.c_cad.CadLivelli.Livello("Disegno").Entita.Count > n)
         Dati().StrNome(0) = "Rinominato"
         f.c_cmcad_rid.PerformClick()
         Assert.Contains(" Rinominato - Sabbia", Testi())
@@ -151,22 +151,22 @@ Public Class GeoRelStrumentiTest
         f.c_cmcad_grix.Text = "2"
         f.c_cmcad_griy.Text = "1"
         f.c_cmcad_gri.Checked = True
-        Assert.True(f.CadControl.CadTrappolaAttiva)
-        Assert.Equal(2.0, f.CadControl.CadTrappolaGrigliaPassoX)
+        Assert.True(f.c_cad.CadTrappolaAttiva)
+        Assert.Equal(2.0, f.c_cad.CadTrappolaGrigliaPassoX)
         f.c_cmcad_griy0.Text = "0.5"
-        Assert.Equal(0.5, f.CadControl.CadTrappolaGrigliaOrigine.y)
+        Assert.Equal(0.5, f.c_cad.CadTrappolaGrigliaOrigine.y)
         Mouse(1.2, -3.3, False)
         Assert.Equal(String.Format("{0:N2};{1:N2}", 2.0, -3.5), f.c_status_mouse.Text)
         Evento(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.False(f.c_cmcad_gri.Checked)
-        Assert.False(f.CadControl.CadTrappolaAttiva)
+        Assert.False(f.c_cad.CadTrappolaAttiva)
         ' A step of 1 mm comes back from the menu as it was, so the snap still turns off.
         f.c_cmcad_grix.Text = "0.001"
         f.c_cmcad_gri.Checked = True
         Evento(f.c_cmcad, "OnOpening", New System.ComponentModel.CancelEventArgs())
         f.c_cmcad_gri.Checked = False
-        Assert.False(f.CadControl.CadTrappolaAttiva)
-        Assert.Equal(0.001, f.CadControl.CadTrappolaGrigliaPassoX)
+        Assert.False(f.c_cad.CadTrappolaAttiva)
+        Assert.Equal(0.001, f.c_cad.CadTrappolaGrigliaPassoX)
     End Sub
 
     <Fact>

@@ -8,7 +8,7 @@ Partial Class GeoRelForm
     Friend WithEvents c_splcont As System.Windows.Forms.SplitContainer
     Friend WithEvents c_tabcad As System.Windows.Forms.TabControl
     Friend WithEvents c_tabcad_cad As System.Windows.Forms.TabPage
-    Friend WithEvents CadControl As OmniaIS.CtrMiniCad
+    Friend WithEvents c_cad As OmniaIS.CtrMiniCad
     Friend WithEvents c_tabcad_rel As System.Windows.Forms.TabPage
     Friend WithEvents c_web As System.Windows.Forms.WebBrowser
     Friend WithEvents c_tabctr As System.Windows.Forms.TabControl

@@ -97,9 +97,9 @@ Partial Public Class GeoRelForm
     '
     iDis.UMConvenzioni = g_dp.UnitaMisura
     '
-    CadControl.CadLivelli.Attiva("Disegno")
+    c_cad.CadLivelli.Attiva("Disegno")
     '
-    AppMod.ModelDisegna(m_db.Modello, CadControl, iDis, rv)
+    AppMod.ModelDisegna(m_db.Modello, c_cad, iDis, rv)
     '
   End Sub
 #End Region
@@ -178,7 +178,7 @@ Partial Public Class GeoRelForm
   Private Sub AppuntiCopia()
     '
     AppMod.ModelAppuntiCopia(GetType(ModCarTer), m_db.Modello)
-    CadControl.CadAppuntiCopiaTutto()
+    c_cad.CadAppuntiCopiaTutto()
     '
   End Sub
 #End Region

@@ -21,34 +21,34 @@ Partial Class GeoRelForm
     Friend WithEvents c_str_eli As System.Windows.Forms.Button
     Friend WithEvents c_tenstr1 As OmniaIS.CtrPanTendina
     Friend WithEvents c_panstr1 As System.Windows.Forms.Panel
-    Friend WithEvents FallbackSaveButton As System.Windows.Forms.Button
-    Friend WithEvents FallbackAddButton As System.Windows.Forms.Button
-    Friend WithEvents FallbackDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents c_fal_svu As System.Windows.Forms.Button
+    Friend WithEvents c_fal_agg As System.Windows.Forms.Button
+    Friend WithEvents c_fal_eli As System.Windows.Forms.Button
     Friend WithEvents c_fald As OmniaIS.CtrGriStringhe
     Friend WithEvents c_colpro As OmniaIS.CtrPanColonna
     Friend WithEvents c_tenpro0 As OmniaIS.CtrPanTendina
     Friend WithEvents c_panpro0 As System.Windows.Forms.Panel
-    Friend WithEvents TemplateListExportButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateListImportButton As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_esp As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_imp As System.Windows.Forms.Button
     Friend WithEvents c_sptl_nome As System.Windows.Forms.TextBox
-    Friend WithEvents TemplateListComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents TemplateListSaveButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateSaveButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateListAddButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateListDeleteButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateGrid As OmniaIS.CtrGriStringhe
-    Friend WithEvents TemplateAddButton As System.Windows.Forms.Button
-    Friend WithEvents TemplateDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents c_sptl As System.Windows.Forms.ComboBox
+    Friend WithEvents c_sptl_svu As System.Windows.Forms.Button
+    Friend WithEvents c_spt_svu As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_agg As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_eli As System.Windows.Forms.Button
+    Friend WithEvents c_spt As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_spt_agg As System.Windows.Forms.Button
+    Friend WithEvents c_spt_eli As System.Windows.Forms.Button
     Friend WithEvents c_tenpro1 As OmniaIS.CtrPanTendina
     Friend WithEvents c_panpro1 As System.Windows.Forms.Panel
-    Friend WithEvents ConfigListExportButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigListImportButton As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_esp As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_imp As System.Windows.Forms.Button
     Friend WithEvents c_cptl_nome As System.Windows.Forms.TextBox
-    Friend WithEvents ConfigListComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents ConfigListSaveButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigSaveButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigListAddButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigListDeleteButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigAddButton As System.Windows.Forms.Button
-    Friend WithEvents ConfigDeleteButton As System.Windows.Forms.Button
+    Friend WithEvents c_cptl As System.Windows.Forms.ComboBox
+    Friend WithEvents c_cptl_svu As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_svu As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_agg As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_eli As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_agg As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_eli As System.Windows.Forms.Button
 End Class

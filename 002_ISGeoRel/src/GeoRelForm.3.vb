@@ -19,14 +19,14 @@ Partial Public Class GeoRelForm
 
     ' The "Modello" layer is created and its three state flags are set while CadSospendiDisegno is
     ' True. CadSospendiDisegno is set back to False before CtrlAttivaTrappola is called.
-    CadControl.CadSospendiDisegno = True
+    c_cad.CadSospendiDisegno = True
     ' "Modello" is the key for the layer in all four calls. Renaming it in one place makes the
     ' other calls address a different layer.
-    CadControl.CadLivelli.Crea("Modello", False)
-    CadControl.CadLivelli.StatoIntrappolabile("Modello") = False
-    CadControl.CadLivelli.StatoSelezionabile("Modello") = False
-    CadControl.CadLivelli.StatoLeggibile("Modello") = False
-    CadControl.CadSospendiDisegno = False
+    c_cad.CadLivelli.Crea("Modello", False)
+    c_cad.CadLivelli.StatoIntrappolabile("Modello") = False
+    c_cad.CadLivelli.StatoSelezionabile("Modello") = False
+    c_cad.CadLivelli.StatoLeggibile("Modello") = False
+    c_cad.CadSospendiDisegno = False
     CtrlAttivaTrappola(False, 50, 50, 0, 0)
 
     '*** spt 
@@ -265,28 +265,28 @@ Partial Public Class GeoRelForm
     c_fald.GriTitoloColonne(5).TipoDatoOpzioniNumero.OrdineBase = -2
 
     '*** spt 
-    TemplateGrid.GriTitoloRigAlt = 18
-    TemplateGrid.GriTitoloColLar = 20
-    TemplateGrid.GriImposta(0, 2, False)
-    TemplateGrid.GriTitoloColonne(0).Titolo = "Quota"
-    TemplateGrid.GriTitoloColonne(0).Descrizione = "Quota sondaggio"
-    TemplateGrid.GriTitoloColonne(0).Larghezza = 80
-    TemplateGrid.GriTitoloColonne(0).TipoDato = TabTipoDato.Numero
-    TemplateGrid.GriTitoloColonne(0).TipoDatoGrandezza = Lunghezza
-    TemplateGrid.GriTitoloColonne(0).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-    TemplateGrid.GriTitoloColonne(0).TipoDatoOpzioniNumero.Arrotondamento = UMis.OpzTestoNumero.MetodoArrotondamento.Significativo
+    c_spt.GriTitoloRigAlt = 18
+    c_spt.GriTitoloColLar = 20
+    c_spt.GriImposta(0, 2, False)
+    c_spt.GriTitoloColonne(0).Titolo = "Quota"
+    c_spt.GriTitoloColonne(0).Descrizione = "Quota sondaggio"
+    c_spt.GriTitoloColonne(0).Larghezza = 80
+    c_spt.GriTitoloColonne(0).TipoDato = TabTipoDato.Numero
+    c_spt.GriTitoloColonne(0).TipoDatoGrandezza = Lunghezza
+    c_spt.GriTitoloColonne(0).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+    c_spt.GriTitoloColonne(0).TipoDatoOpzioniNumero.Arrotondamento = UMis.OpzTestoNumero.MetodoArrotondamento.Significativo
     ' The depth column repeats the length unit and rounding used for layer depths. Readings and
     ' layers are then shown in the same unit.
-    TemplateGrid.GriTitoloColonne(0).TipoDatoOpzioniNumero.OrdineBase = -2
-    TemplateGrid.GriTitoloColonne(1).Titolo = "Nspt"
-    TemplateGrid.GriTitoloColonne(1).Descrizione = "Numero di colpi (N2+N3)"
-    TemplateGrid.GriTitoloColonne(1).Larghezza = 80
-    TemplateGrid.GriTitoloColonne(1).TipoDato = TabTipoDato.Numero
-    TemplateGrid.GriTitoloColonne(1).TipoDatoGrandezza = Nessuna
+    c_spt.GriTitoloColonne(0).TipoDatoOpzioniNumero.OrdineBase = -2
+    c_spt.GriTitoloColonne(1).Titolo = "Nspt"
+    c_spt.GriTitoloColonne(1).Descrizione = "Numero di colpi (N2+N3)"
+    c_spt.GriTitoloColonne(1).Larghezza = 80
+    c_spt.GriTitoloColonne(1).TipoDato = TabTipoDato.Numero
+    c_spt.GriTitoloColonne(1).TipoDatoGrandezza = Nessuna
     ' The blow count is the sum N2+N3 of whole blows. It is therefore shown with a fixed zero
     ' decimals, not with significant-figure rounding.
-    TemplateGrid.GriTitoloColonne(1).TipoDatoOpzioniNumero.Arrotondamento = UMis.OpzTestoNumero.MetodoArrotondamento.Decimali
-    TemplateGrid.GriTitoloColonne(1).TipoDatoOpzioniNumero.Decimali = 0
+    c_spt.GriTitoloColonne(1).TipoDatoOpzioniNumero.Arrotondamento = UMis.OpzTestoNumero.MetodoArrotondamento.Decimali
+    c_spt.GriTitoloColonne(1).TipoDatoOpzioniNumero.Decimali = 0
 
     '*** cpt 
     c_cpt.GriTitoloRigAlt = 18

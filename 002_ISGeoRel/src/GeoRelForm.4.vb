@@ -103,73 +103,73 @@ Partial Public Class GeoRelForm
         Next
 
         'Dati Sperimentali
-        Dim il As Integer = TemplateListComboBox.SelectedIndex
+        Dim il As Integer = c_sptl.SelectedIndex
         ' The list is rebuilt only when the number of tests changes. Entries are numbered labels,
         ' not test names, so a list with the same count keeps its items and selection.
-        If TemplateListComboBox.Items.Count <> m_db.Modello.Dati.SptNumero Then
-            TemplateListComboBox.BeginUpdate()
-            TemplateListComboBox.Items.Clear()
+        If c_sptl.Items.Count <> m_db.Modello.Dati.SptNumero Then
+            c_sptl.BeginUpdate()
+            c_sptl.Items.Clear()
             For i As Integer = 0 To m_db.Modello.Dati.SptNumero - 1
-                TemplateListComboBox.Items.Add(String.Format("Prova {0}", i + 1))
+                c_sptl.Items.Add(String.Format("Prova {0}", i + 1))
             Next
             ' The previous selection survives a rebuild if it is still in range. Otherwise the
             ' first test is selected, or none when the list is empty. Example: with test 3
             ' selected and the tests reduced to 2, test 1 is shown.
-            If il >= 0 AndAlso il < TemplateListComboBox.Items.Count Then
+            If il >= 0 AndAlso il < c_sptl.Items.Count Then
                 ' Assigning SelectedIndex raises SelectedIndexChanged while this method is still
                 ' running.
-                TemplateListComboBox.SelectedIndex = il
+                c_sptl.SelectedIndex = il
             Else
-                If TemplateListComboBox.Items.Count > 0 Then
-                    TemplateListComboBox.SelectedIndex = 0
+                If c_sptl.Items.Count > 0 Then
+                    c_sptl.SelectedIndex = 0
                     il = 0
                 Else
-                    TemplateListComboBox.SelectedIndex = -1
+                    c_sptl.SelectedIndex = -1
                     il = -1
                 End If
             End If
-            TemplateListComboBox.EndUpdate()
+            c_sptl.EndUpdate()
         End If
         ' il was read before any rebuild, so it is checked again against the model count. A value
         ' of -1 (no selection) falls into the clearing branch.
         If il >= 0 AndAlso il < m_db.Modello.Dati.SptNumero Then
             c_sptl_nome.Text = m_db.Modello.Dati.SptNome(il)
             c_spt_ds.SptDatiStrumento = m_db.Modello.Dati.SptCopiaDatiStrumento(il)
-            TemplateGrid.GriNumRig = m_db.Modello.Dati.SptNumeroDati(il)
+            c_spt.GriNumRig = m_db.Modello.Dati.SptNumeroDati(il)
             For i As Integer = 0 To m_db.Modello.Dati.SptNumeroDati(il) - 1
-                TemplateGrid.GriTitoloRighe(i).Titolo = CStr(i + 1)
-                TemplateGrid.GriTitoloRighe(i).Descrizione = "Sondaggio " & CStr(i + 1)
-                TemplateGrid.GriValoreNumero(i, 0) = m_db.Modello.Dati.SptZ(il, i)
-                TemplateGrid.GriValoreNumero(i, 1) = m_db.Modello.Dati.SptN(il, i)
+                c_spt.GriTitoloRighe(i).Titolo = CStr(i + 1)
+                c_spt.GriTitoloRighe(i).Descrizione = "Sondaggio " & CStr(i + 1)
+                c_spt.GriValoreNumero(i, 0) = m_db.Modello.Dati.SptZ(il, i)
+                c_spt.GriValoreNumero(i, 1) = m_db.Modello.Dati.SptN(il, i)
             Next
         Else
             ' With no test selected, the instrument data and readings are cleared so values from a
             ' previous project or a removed test do not stay on screen.
             c_sptl_nome.Text = String.Empty
             c_spt_ds.SptDatiStrumento = Nothing
-            TemplateGrid.GriNumRig = 0
+            c_spt.GriNumRig = 0
         End If
 
-        Dim ip As Integer = ConfigListComboBox.SelectedIndex
+        Dim ip As Integer = c_cptl.SelectedIndex
         ' The same rebuild and selection rules as the SPT list above apply.
-        If ConfigListComboBox.Items.Count <> m_db.Modello.Dati.CptNumero Then
-            ConfigListComboBox.BeginUpdate()
-            ConfigListComboBox.Items.Clear()
+        If c_cptl.Items.Count <> m_db.Modello.Dati.CptNumero Then
+            c_cptl.BeginUpdate()
+            c_cptl.Items.Clear()
             For i As Integer = 0 To m_db.Modello.Dati.CptNumero - 1
-                ConfigListComboBox.Items.Add(String.Format("Prova {0}", i + 1))
+                c_cptl.Items.Add(String.Format("Prova {0}", i + 1))
             Next
-            If ip >= 0 AndAlso ip < ConfigListComboBox.Items.Count Then
-                ConfigListComboBox.SelectedIndex = ip
+            If ip >= 0 AndAlso ip < c_cptl.Items.Count Then
+                c_cptl.SelectedIndex = ip
             Else
-                If ConfigListComboBox.Items.Count > 0 Then
-                    ConfigListComboBox.SelectedIndex = 0
+                If c_cptl.Items.Count > 0 Then
+                    c_cptl.SelectedIndex = 0
                     ip = 0
                 Else
-                    ConfigListComboBox.SelectedIndex = -1
+                    c_cptl.SelectedIndex = -1
                     ip = -1
                 End If
             End If
-            ConfigListComboBox.EndUpdate()
+            c_cptl.EndUpdate()
         End If
         If ip >= 0 AndAlso ip < m_db.Modello.Dati.CptNumero Then
             c_cptl_nome.Text = m_db.Modello.Dati.CptNome(ip)
@@ -413,20 +413,20 @@ Partial Public Class GeoRelForm
         If px <= 0 OrElse py <= 0 Then Exit Sub
 
         'Attiva
-        CadControl.CadTrappolaGrigliaPassoX = px
-        CadControl.CadTrappolaGrigliaPassoY = py
-        CadControl.CadTrappolaGrigliaOrigine = New G2dPunto(ox, oy)
+        c_cad.CadTrappolaGrigliaPassoX = px
+        c_cad.CadTrappolaGrigliaPassoY = py
+        c_cad.CadTrappolaGrigliaOrigine = New G2dPunto(ox, oy)
 
         If att = True Then
             ' All other snap types are switched off first, so grid snapping becomes the only
             ' active type.
-            CadControl.CadTrappolaAttivaTutti(False)
-            CadControl.CadTrappolaAttivaTipo(CadTipoTrappola.Griglia, True)
-            CadControl.CadTrappolaAttiva = True
+            c_cad.CadTrappolaAttivaTutti(False)
+            c_cad.CadTrappolaAttivaTipo(CadTipoTrappola.Griglia, True)
+            c_cad.CadTrappolaAttiva = True
         Else
             ' Only the master flag is cleared and the grid type stays enabled. The steps and
             ' origin stored above are kept for the next activation.
-            CadControl.CadTrappolaAttiva = False
+            c_cad.CadTrappolaAttiva = False
         End If
 
     End Sub
@@ -437,14 +437,14 @@ Partial Public Class GeoRelForm
     Friend Sub CtrlAggiornaMenuCad()
         ' Ticked only when snapping is on and the grid type is active. With the grid type enabled
         ' but the master flag off, the item shows unticked.
-        c_cmcad_gri.Checked = (CadControl.CadTrappolaAttiva = True AndAlso _
-                               CadControl.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia) = True)
+        c_cmcad_gri.Checked = (c_cad.CadTrappolaAttiva = True AndAlso _
+                               c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia) = True)
         ' R uses the current culture and keeps every digit needed to read the value back.
         ' CtrlAttivaTrappolaDaMenu parses this text back.
-        c_cmcad_grix.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
     End Sub
 
 #End Region
@@ -678,7 +678,7 @@ Partial Public Class GeoRelForm
         ' The view is re-fitted only when the window state changes, on minimise, maximise or
         ' restore, and not on every resize.
         If WindowState <> m_wsold Then
-            CadControl.CadVistaOttimizza()
+            c_cad.CadVistaOttimizza()
             m_wsold = WindowState
         End If
     End Sub

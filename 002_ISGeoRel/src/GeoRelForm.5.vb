@@ -14,7 +14,7 @@ Partial Public Class GeoRelForm
     End Sub
 
     'MOUSE CLICK SU CAD
-    Private Sub c_cad_ISCadMouseClick(sender As System.Object, e As OmniaIS.CtrMiniCad.ISCadMouseEventArgs) Handles CadControl.ISCadMouseClick
+    Private Sub c_cad_ISCadMouseClick(sender As System.Object, e As OmniaIS.CtrMiniCad.ISCadMouseEventArgs) Handles c_cad.ISCadMouseClick
         If m_evoff Then Exit Sub
 
         ' Clicks reach the command queue only while it holds at least one command; otherwise they
@@ -23,7 +23,7 @@ Partial Public Class GeoRelForm
     End Sub
 
     'MOUSE MOVE SU CAD
-    Private Sub c_cad_ISCadMouseMove(sender As System.Object, e As OmniaIS.CtrMiniCad.ISCadMouseEventArgs) Handles CadControl.ISCadMouseMove
+    Private Sub c_cad_ISCadMouseMove(sender As System.Object, e As OmniaIS.CtrMiniCad.ISCadMouseEventArgs) Handles c_cad.ISCadMouseMove
         ' The coordinates are written before the m_evoff check so the status bar keeps tracking
         ' the cursor even while events are suppressed.
         c_status_mouse.Text = String.Format("{0:N2}", e.TrappolaPuntoReale.x) & ";" & String.Format("{0:N2}", e.TrappolaPuntoReale.y)

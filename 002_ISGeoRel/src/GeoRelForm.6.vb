@@ -8,7 +8,7 @@ Partial Public Class GeoRelForm
 
 #Region "Eventi di FalAgg"
 #Region "Falde"
-    Private Sub c_fal_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackAddButton.Click
+    Private Sub c_fal_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_agg.Click
         Try
             m_db.Modello.Dati.FalAggiungi()
         Catch ex As Exception
@@ -22,7 +22,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_fal_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackDeleteButton.Click
+    Private Sub c_fal_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_eli.Click
         ' With no valid grid selection the last water table is removed. When there are no water
         ' tables the index ends at -1 and nothing happens.
         Dim indice As Int32 = c_fald.GriSelRig
@@ -42,7 +42,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_fal_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FallbackSaveButton.Click
+    Private Sub c_fal_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_fal_svu.Click
         Try
             m_db.Modello.Dati.FalSvuota()
         Catch ex As Exception
@@ -181,7 +181,7 @@ Partial Public Class GeoRelForm
     ''' Switching the selected test reloads its name, instrument data and readings into the
     ''' controls.
     ''' </summary>
-    Private Sub c_sptl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TemplateListComboBox.SelectedIndexChanged
+    Private Sub c_sptl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_sptl.SelectedIndexChanged
         If m_evoff = True Then Exit Sub
         m_evoff = True
         CtrlAggiorna()
@@ -195,7 +195,7 @@ Partial Public Class GeoRelForm
     ''' </summary>
     Private Sub c_sptl_nome_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_sptl_nome.TextChanged
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice >= 0 AndAlso indice < m_db.Modello.Dati.SptNumero Then
             m_db.Modello.Dati.SptNome(indice) = c_sptl_nome.Text
             m_evoff = True
@@ -205,7 +205,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_sptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListAddButton.Click
+    Private Sub c_sptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_agg.Click
         Try
             m_db.Modello.Dati.SptAggiungi()
         Catch ex As Exception
@@ -218,15 +218,15 @@ Partial Public Class GeoRelForm
         ' Set after m_evoff is cleared on purpose, so c_sptl_SelectedIndexChanged runs and
         ' refreshes the screen for the last entry. An empty list gives -1, which clears the
         ' selection.
-        TemplateListComboBox.SelectedIndex = TemplateListComboBox.Items.Count - 1
+        c_sptl.SelectedIndex = c_sptl.Items.Count - 1
     End Sub
 
     ''' <summary>
     ''' Same fallback as for water tables: with no valid selection the last test is deleted, and
     ''' with an empty list nothing is deleted.
     ''' </summary>
-    Private Sub c_sptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListDeleteButton.Click
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+    Private Sub c_sptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_eli.Click
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then
             indice = m_db.Modello.Dati.SptNumero - 1
         End If
@@ -243,7 +243,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_sptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListSaveButton.Click
+    Private Sub c_sptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_svu.Click
         Try
             m_db.Modello.Dati.SptSvuota()
         Catch ex As Exception
@@ -255,7 +255,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_sptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListImportButton.Click
+    Private Sub c_sptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_imp.Click
         Try
             ' A one-element array, because SptCopiaDatiCtl takes an array of tests.
             Dim cdp(0) As CtlProvaSpt
@@ -272,17 +272,17 @@ Partial Public Class GeoRelForm
         DisAggiorna(False)
         m_evoff = False
         ' Selects the last entry in the list after the import.
-        TemplateListComboBox.SelectedIndex = TemplateListComboBox.Items.Count - 1
+        c_sptl.SelectedIndex = c_sptl.Items.Count - 1
     End Sub
 
-    Private Sub c_sptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateListExportButton.Click
-        If TemplateListComboBox.SelectedIndex < 0 Then Exit Sub
+    Private Sub c_sptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_sptl_esp.Click
+        If c_sptl.SelectedIndex < 0 Then Exit Sub
         Try
             Dim spt() As CtlProvaSpt
             spt = m_db.Modello.Dati.SptCopiaDatiCtl()
             ' The list index is used to index the model's array, so the list entries must stay in
             ' the same order as the model's tests.
-            GeoRel.g_dp.CtlProvaSptAggiungiLocale(spt(TemplateListComboBox.SelectedIndex))
+            GeoRel.g_dp.CtlProvaSptAggiungiLocale(spt(c_sptl.SelectedIndex))
         Catch ex As Exception
             MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -293,9 +293,9 @@ Partial Public Class GeoRelForm
     ''' selection the change is not stored.
     ''' </summary>
     Private Sub c_spt_ds_ISDatoCambiato(ByVal sender As Object, ByVal e As EventArgs) Handles c_spt_ds.ISDatoCambiato
-        If TemplateListComboBox.SelectedIndex < 0 Then Exit Sub
+        If c_sptl.SelectedIndex < 0 Then Exit Sub
         Try
-            m_db.Modello.Dati.SptCopiaDatiStrumento(TemplateListComboBox.SelectedIndex, c_spt_ds.SptDatiStrumento)
+            m_db.Modello.Dati.SptCopiaDatiStrumento(c_sptl.SelectedIndex, c_spt_ds.SptDatiStrumento)
         Catch ex As Exception
             MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -308,9 +308,9 @@ Partial Public Class GeoRelForm
     ''' <summary>
     ''' A value the model rejects is refused through ConsentiModifica, with no message.
     ''' </summary>
-    Private Sub c_spt_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles TemplateGrid.ISGriTextChanging
+    Private Sub c_spt_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_spt.ISGriTextChanging
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         Select Case e.ICol
             Case 0
@@ -336,11 +336,11 @@ Partial Public Class GeoRelForm
         End Select
     End Sub
 
-    Private Sub c_spt_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles TemplateGrid.ISGriTextChanged
+    Private Sub c_spt_ISGriTextChanged(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles c_spt.ISGriTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_spt_ISGriSelectedIndexChanged(sender As Object, e As CtrGriStringhe.ISGriSelectedIndexChangedEventArgs) Handles TemplateGrid.ISGriSelectedIndexChanged
+    Private Sub c_spt_ISGriSelectedIndexChanged(sender As Object, e As CtrGriStringhe.ISGriSelectedIndexChangedEventArgs) Handles c_spt.ISGriSelectedIndexChanged
         If m_evoff = True Then Exit Sub
         m_evoff = True
         CtrlAggiorna()
@@ -348,7 +348,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_spt_ISGriRegionPasted(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles TemplateGrid.ISGriRegionPasted
+    Private Sub c_spt_ISGriRegionPasted(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles c_spt.ISGriRegionPasted
         DisAggiorna(False)
     End Sub
 
@@ -356,9 +356,9 @@ Partial Public Class GeoRelForm
     ''' Replaces all readings of the selected test with the pasted rows. Nothing is done when no
     ''' test is selected.
     ''' </summary>
-    Private Sub c_spt_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles TemplateGrid.ISGriPaste
+    Private Sub c_spt_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_spt.ISGriPaste
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
         Try
@@ -387,8 +387,8 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_spt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateAddButton.Click
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+    Private Sub c_spt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_agg.Click
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         Try
             m_db.Modello.Dati.SptAggiungiDato(indice)
@@ -401,12 +401,12 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_spt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateDeleteButton.Click
-        Dim ind As Int32 = TemplateListComboBox.SelectedIndex
+    Private Sub c_spt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_eli.Click
+        Dim ind As Int32 = c_sptl.SelectedIndex
         If ind < 0 OrElse ind >= m_db.Modello.Dati.SptNumero Then Exit Sub
         ' With no valid row selection the last reading of the selected test is removed. A test
         ' with no readings is left as it is.
-        Dim indice As Int32 = TemplateGrid.GriSelRig
+        Dim indice As Int32 = c_spt.GriSelRig
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumeroDati(ind) Then
             indice = m_db.Modello.Dati.SptNumeroDati(ind) - 1
         End If
@@ -423,8 +423,8 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_spt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TemplateSaveButton.Click
-        Dim indice As Int32 = TemplateListComboBox.SelectedIndex
+    Private Sub c_spt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_spt_svu.Click
+        Dim indice As Int32 = c_sptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.SptNumero Then Exit Sub
         ' A test with no readings is not cleared and the screen is not refreshed.
         If m_db.Modello.Dati.SptNumeroDati(indice) <= 0 Then Exit Sub
@@ -443,7 +443,7 @@ Partial Public Class GeoRelForm
     ''' <summary>
     ''' Same pattern as the SPT list: switching tests reloads their data into the controls.
     ''' </summary>
-    Private Sub c_cptl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfigListComboBox.SelectedIndexChanged
+    Private Sub c_cptl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cptl.SelectedIndexChanged
         If m_evoff = True Then Exit Sub
         m_evoff = True
         CtrlAggiorna()
@@ -453,7 +453,7 @@ Partial Public Class GeoRelForm
 
     Private Sub c_cptl_nome_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_cptl_nome.TextChanged
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = ConfigListComboBox.SelectedIndex
+        Dim indice As Int32 = c_cptl.SelectedIndex
         If indice >= 0 AndAlso indice < m_db.Modello.Dati.CptNumero Then
             m_db.Modello.Dati.CptNome(indice) = c_cptl_nome.Text
             m_evoff = True
@@ -463,7 +463,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_cptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListAddButton.Click
+    Private Sub c_cptl_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_agg.Click
         Try
             m_db.Modello.Dati.CptAggiungi()
         Catch ex As Exception
@@ -473,11 +473,11 @@ Partial Public Class GeoRelForm
         CtrlAggiorna()
         DisAggiorna(False)
         m_evoff = False
-        ConfigListComboBox.SelectedIndex = ConfigListComboBox.Items.Count - 1
+        c_cptl.SelectedIndex = c_cptl.Items.Count - 1
     End Sub
 
-    Private Sub c_cptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListDeleteButton.Click
-        Dim indice As Int32 = ConfigListComboBox.SelectedIndex
+    Private Sub c_cptl_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_eli.Click
+        Dim indice As Int32 = c_cptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then
             indice = m_db.Modello.Dati.CptNumero - 1
         End If
@@ -494,7 +494,7 @@ Partial Public Class GeoRelForm
         End If
     End Sub
 
-    Private Sub c_cptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListSaveButton.Click
+    Private Sub c_cptl_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_svu.Click
         Try
             m_db.Modello.Dati.CptSvuota()
         Catch ex As Exception
@@ -506,7 +506,7 @@ Partial Public Class GeoRelForm
         m_evoff = False
     End Sub
 
-    Private Sub c_cptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListImportButton.Click
+    Private Sub c_cptl_imp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_imp.Click
         Try
             ' A one-element array, because CptCopiaDatiCtl takes an array of tests.
             Dim cdp(0) As CtlProvaCpt
@@ -520,26 +520,26 @@ Partial Public Class GeoRelForm
         CtrlAggiorna()
         DisAggiorna(False)
         m_evoff = False
-        ConfigListComboBox.SelectedIndex = ConfigListComboBox.Items.Count - 1
+        c_cptl.SelectedIndex = c_cptl.Items.Count - 1
     End Sub
 
-    Private Sub c_cptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigListExportButton.Click
-        If ConfigListComboBox.SelectedIndex < 0 Then Exit Sub
+    Private Sub c_cptl_esp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cptl_esp.Click
+        If c_cptl.SelectedIndex < 0 Then Exit Sub
         Try
             Dim cpt() As CtlProvaCpt
             cpt = m_db.Modello.Dati.CptCopiaDatiCtl()
             ' The list index is used to index the model's array, so the list entries must stay in
             ' the same order as the model's tests.
-            GeoRel.g_dp.CtlProvaCptAggiungiLocale(cpt(ConfigListComboBox.SelectedIndex))
+            GeoRel.g_dp.CtlProvaCptAggiungiLocale(cpt(c_cptl.SelectedIndex))
         Catch ex As Exception
             MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub c_cpt_ds_ISDatoCambiato(ByVal sender As Object, ByVal e As EventArgs) Handles c_cpt_ds.ISDatoCambiato
-        If ConfigListComboBox.SelectedIndex < 0 Then Exit Sub
+        If c_cptl.SelectedIndex < 0 Then Exit Sub
         Try
-            m_db.Modello.Dati.CptCopiaDatiStrumento(ConfigListComboBox.SelectedIndex, c_cpt_ds.CptDatiStrumento)
+            m_db.Modello.Dati.CptCopiaDatiStrumento(c_cptl.SelectedIndex, c_cpt_ds.CptDatiStrumento)
         Catch ex As Exception
             MessageBox.Show(ex.Message, GeoRel.g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -551,7 +551,7 @@ Partial Public Class GeoRelForm
 
     Private Sub c_cpt_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_cpt.ISGriTextChanging
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = ConfigListComboBox.SelectedIndex
+        Dim indice As Int32 = c_cptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then Exit Sub
         Select Case e.ICol
             Case 0
@@ -593,7 +593,7 @@ Partial Public Class GeoRelForm
 
     Private Sub c_cpt_ISGriPaste(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_cpt.ISGriPaste
         If m_evoff = True Then Exit Sub
-        Dim indice As Int32 = ConfigListComboBox.SelectedIndex
+        Dim indice As Int32 = c_cptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then Exit Sub
         m_db.Modello.Dati.ControllaOgniDatoInserito = False
         Try
@@ -624,8 +624,8 @@ Partial Public Class GeoRelForm
     ''' <summary>
     ''' Readings are added only to the selected test. Nothing is done when no test is selected.
     ''' </summary>
-    Private Sub c_cpt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigAddButton.Click
-        Dim indice As Int32 = ConfigListComboBox.SelectedIndex
+    Private Sub c_cpt_agg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_agg.Click
+        Dim indice As Int32 = c_cptl.SelectedIndex
         If indice < 0 OrElse indice >= m_db.Modello.Dati.CptNumero Then Exit Sub
         Try
             m_db.Modello.Dati.CptAggiungiDato(indice)

@@ -6,12 +6,12 @@ Partial Class GeoRelForm
 
 #Region " c_cpt_grp"
 
-    Private Sub c_cpt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigDeleteButton.Click
+    Private Sub c_cpt_eli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_eli.Click
         Dim nritem As Integer
         Dim nrgrezel As Integer
         Dim nrgri As Integer
 
-        nrgri = ConfigListComboBox.SelectedIndex
+        nrgri = c_cptl.SelectedIndex
         ' The combo index doubles as the CPT index in the model, so the combo items must stay in
         ' the model's order.
         If nrgri < 0 OrElse nrgri >= m_db.Modello.Dati.CptNumero Then Exit Sub
@@ -39,10 +39,10 @@ Partial Class GeoRelForm
 
     End Sub
 
-    Private Sub c_cpt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigSaveButton.Click
+    Private Sub c_cpt_svu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cpt_svu.Click
         Dim nrgri As Integer
 
-        nrgri = ConfigListComboBox.SelectedIndex
+        nrgri = c_cptl.SelectedIndex
         If nrgri < 0 OrElse nrgri >= m_db.Modello.Dati.CptNumero Then Exit Sub
 
         ' An empty test is left alone; no delete is attempted and nothing is refreshed.
@@ -304,7 +304,7 @@ Partial Class GeoRelForm
 
 #End Region
 
-#Region " CadControl "
+#Region " c_cad "
 
     Private Sub c_cmcad_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles c_cmcad.Opening
         If m_evoff Then Exit Sub
@@ -322,7 +322,7 @@ Partial Class GeoRelForm
 
         ' Zoom, pan and fit run as queued commands, so Escape or the cancel menu items can end
         ' them.
-        c_cmd_coda.Avvia(New CadOttimizza(CadControl))
+        c_cmd_coda.Avvia(New CadOttimizza(c_cad))
     End Sub
 
     Private Sub c_cmcad_rid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_rid.Click
@@ -336,19 +336,19 @@ Partial Class GeoRelForm
     Private Sub c_cmcad_zoomin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomin.Click
         If m_evoff Then Exit Sub
 
-        c_cmd_coda.Avvia(New CadZoomIn(CadControl))
+        c_cmd_coda.Avvia(New CadZoomIn(c_cad))
     End Sub
 
     Private Sub c_cmcad_zoomout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomout.Click
         If m_evoff Then Exit Sub
 
-        c_cmd_coda.Avvia(New CadZoomOut(CadControl))
+        c_cmd_coda.Avvia(New CadZoomOut(c_cad))
     End Sub
 
     Private Sub c_cmcad_tra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_tra.Click
         If m_evoff Then Exit Sub
 
-        c_cmd_coda.Avvia(New CadPan(CadControl))
+        c_cmd_coda.Avvia(New CadPan(c_cad))
     End Sub
 
     Private Sub c_cmcad_gri_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_gri.CheckedChanged

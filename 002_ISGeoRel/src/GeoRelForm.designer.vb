@@ -15,7 +15,7 @@ Partial Class GeoRelForm
         Me.c_splcont = New System.Windows.Forms.SplitContainer()
         Me.c_tabcad = New System.Windows.Forms.TabControl()
         Me.c_tabcad_cad = New System.Windows.Forms.TabPage()
-        Me.CadControl = New OmniaIS.CtrMiniCad()
+        Me.c_cad = New OmniaIS.CtrMiniCad()
         Me.c_cmcad = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.c_cmcad_ott = New System.Windows.Forms.ToolStripMenuItem()
         Me.c_cmcad_rid = New System.Windows.Forms.ToolStripMenuItem()
@@ -45,39 +45,39 @@ Partial Class GeoRelForm
         Me.c_str_eli = New System.Windows.Forms.Button()
         Me.c_tenstr1 = New OmniaIS.CtrPanTendina()
         Me.c_panstr1 = New System.Windows.Forms.Panel()
-        Me.FallbackSaveButton = New System.Windows.Forms.Button()
-        Me.FallbackAddButton = New System.Windows.Forms.Button()
-        Me.FallbackDeleteButton = New System.Windows.Forms.Button()
+        Me.c_fal_svu = New System.Windows.Forms.Button()
+        Me.c_fal_agg = New System.Windows.Forms.Button()
+        Me.c_fal_eli = New System.Windows.Forms.Button()
         Me.c_fald = New OmniaIS.CtrGriStringhe()
         Me.c_tabctr_pro = New System.Windows.Forms.TabPage()
         Me.c_colpro = New OmniaIS.CtrPanColonna()
         Me.c_tenpro0 = New OmniaIS.CtrPanTendina()
         Me.c_panpro0 = New System.Windows.Forms.Panel()
         Me.c_spt_ds = New OmniaIS.CtrDatiStrumentoSpt()
-        Me.TemplateListExportButton = New System.Windows.Forms.Button()
-        Me.TemplateListImportButton = New System.Windows.Forms.Button()
+        Me.c_sptl_esp = New System.Windows.Forms.Button()
+        Me.c_sptl_imp = New System.Windows.Forms.Button()
         Me.c_sptl_nome = New System.Windows.Forms.TextBox()
-        Me.TemplateListComboBox = New System.Windows.Forms.ComboBox()
-        Me.TemplateListSaveButton = New System.Windows.Forms.Button()
-        Me.TemplateSaveButton = New System.Windows.Forms.Button()
-        Me.TemplateListAddButton = New System.Windows.Forms.Button()
-        Me.TemplateListDeleteButton = New System.Windows.Forms.Button()
-        Me.TemplateGrid = New OmniaIS.CtrGriStringhe()
-        Me.TemplateAddButton = New System.Windows.Forms.Button()
-        Me.TemplateDeleteButton = New System.Windows.Forms.Button()
+        Me.c_sptl = New System.Windows.Forms.ComboBox()
+        Me.c_sptl_svu = New System.Windows.Forms.Button()
+        Me.c_spt_svu = New System.Windows.Forms.Button()
+        Me.c_sptl_agg = New System.Windows.Forms.Button()
+        Me.c_sptl_eli = New System.Windows.Forms.Button()
+        Me.c_spt = New OmniaIS.CtrGriStringhe()
+        Me.c_spt_agg = New System.Windows.Forms.Button()
+        Me.c_spt_eli = New System.Windows.Forms.Button()
         Me.c_tenpro1 = New OmniaIS.CtrPanTendina()
         Me.c_panpro1 = New System.Windows.Forms.Panel()
         Me.c_cpt_ds = New OmniaIS.CtrDatiStrumentoCpt()
-        Me.ConfigListExportButton = New System.Windows.Forms.Button()
-        Me.ConfigListImportButton = New System.Windows.Forms.Button()
+        Me.c_cptl_esp = New System.Windows.Forms.Button()
+        Me.c_cptl_imp = New System.Windows.Forms.Button()
         Me.c_cptl_nome = New System.Windows.Forms.TextBox()
-        Me.ConfigListComboBox = New System.Windows.Forms.ComboBox()
-        Me.ConfigListSaveButton = New System.Windows.Forms.Button()
-        Me.ConfigSaveButton = New System.Windows.Forms.Button()
-        Me.ConfigListAddButton = New System.Windows.Forms.Button()
-        Me.ConfigListDeleteButton = New System.Windows.Forms.Button()
-        Me.ConfigAddButton = New System.Windows.Forms.Button()
-        Me.ConfigDeleteButton = New System.Windows.Forms.Button()
+        Me.c_cptl = New System.Windows.Forms.ComboBox()
+        Me.c_cptl_svu = New System.Windows.Forms.Button()
+        Me.c_cpt_svu = New System.Windows.Forms.Button()
+        Me.c_cptl_agg = New System.Windows.Forms.Button()
+        Me.c_cptl_eli = New System.Windows.Forms.Button()
+        Me.c_cpt_agg = New System.Windows.Forms.Button()
+        Me.c_cpt_eli = New System.Windows.Forms.Button()
         Me.c_cpt = New OmniaIS.CtrGriStringhe()
         Me.c_tabctr_par = New System.Windows.Forms.TabPage()
         Me.c_colpar = New OmniaIS.CtrPanColonna()
@@ -161,7 +161,7 @@ Partial Class GeoRelForm
         Me.c_splcont.SuspendLayout()
         Me.c_tabcad.SuspendLayout()
         Me.c_tabcad_cad.SuspendLayout()
-        CType(Me.CadControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.c_cad, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.c_cmcad.SuspendLayout()
         Me.c_tabcad_rel.SuspendLayout()
         Me.c_tabctr.SuspendLayout()
@@ -271,7 +271,7 @@ Partial Class GeoRelForm
         '
         'c_tabcad_cad
         '
-        Me.c_tabcad_cad.Controls.Add(Me.CadControl)
+        Me.c_tabcad_cad.Controls.Add(Me.c_cad)
         Me.c_tabcad_cad.Location = New System.Drawing.Point(4, 22)
         Me.c_tabcad_cad.Name = "c_tabcad_cad"
         Me.c_tabcad_cad.Padding = New System.Windows.Forms.Padding(3)
@@ -280,16 +280,16 @@ Partial Class GeoRelForm
         Me.c_tabcad_cad.Text = "Modello"
         Me.c_tabcad_cad.UseVisualStyleBackColor = True
         '
-        'CadControl
+        'c_cad
         '
-        Me.CadControl.BackColor = System.Drawing.Color.White
-        Me.CadControl.CadSoloLimitiTZ = False
-        Me.CadControl.ContextMenuStrip = Me.c_cmcad
-        Me.CadControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.CadControl.Location = New System.Drawing.Point(3, 3)
-        Me.CadControl.Name = "c_cad"
-        Me.CadControl.Size = New System.Drawing.Size(634, 649)
-        Me.CadControl.TabIndex = 0
+        Me.c_cad.BackColor = System.Drawing.Color.White
+        Me.c_cad.CadSoloLimitiTZ = False
+        Me.c_cad.ContextMenuStrip = Me.c_cmcad
+        Me.c_cad.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.c_cad.Location = New System.Drawing.Point(3, 3)
+        Me.c_cad.Name = "c_cad"
+        Me.c_cad.Size = New System.Drawing.Size(634, 649)
+        Me.c_cad.TabIndex = 0
         '
         'c_cmcad
         '
@@ -555,9 +555,9 @@ Partial Class GeoRelForm
         '
         'c_panstr1
         '
-        Me.c_panstr1.Controls.Add(Me.FallbackSaveButton)
-        Me.c_panstr1.Controls.Add(Me.FallbackAddButton)
-        Me.c_panstr1.Controls.Add(Me.FallbackDeleteButton)
+        Me.c_panstr1.Controls.Add(Me.c_fal_svu)
+        Me.c_panstr1.Controls.Add(Me.c_fal_agg)
+        Me.c_panstr1.Controls.Add(Me.c_fal_eli)
         Me.c_panstr1.Controls.Add(Me.c_fald)
         Me.c_panstr1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panstr1.Location = New System.Drawing.Point(0, 20)
@@ -565,41 +565,41 @@ Partial Class GeoRelForm
         Me.c_panstr1.Size = New System.Drawing.Size(306, 146)
         Me.c_panstr1.TabIndex = 0
         '
-        'FallbackSaveButton
+        'c_fal_svu
         '
-        Me.FallbackSaveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FallbackSaveButton.Image = CType(resources.GetObject("c_fal_svu.Image"), System.Drawing.Image)
-        Me.FallbackSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.FallbackSaveButton.Location = New System.Drawing.Point(165, 120)
-        Me.FallbackSaveButton.Name = "c_fal_svu"
-        Me.FallbackSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.FallbackSaveButton.TabIndex = 6
-        Me.FallbackSaveButton.Text = "    Svuota"
-        Me.FallbackSaveButton.UseVisualStyleBackColor = True
+        Me.c_fal_svu.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_fal_svu.Image = CType(resources.GetObject("c_fal_svu.Image"), System.Drawing.Image)
+        Me.c_fal_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_fal_svu.Location = New System.Drawing.Point(165, 120)
+        Me.c_fal_svu.Name = "c_fal_svu"
+        Me.c_fal_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_fal_svu.TabIndex = 6
+        Me.c_fal_svu.Text = "    Svuota"
+        Me.c_fal_svu.UseVisualStyleBackColor = True
         '
-        'FallbackAddButton
+        'c_fal_agg
         '
-        Me.FallbackAddButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FallbackAddButton.Image = CType(resources.GetObject("c_fal_agg.Image"), System.Drawing.Image)
-        Me.FallbackAddButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.FallbackAddButton.Location = New System.Drawing.Point(3, 120)
-        Me.FallbackAddButton.Name = "c_fal_agg"
-        Me.FallbackAddButton.Size = New System.Drawing.Size(75, 23)
-        Me.FallbackAddButton.TabIndex = 4
-        Me.FallbackAddButton.Text = "    Aggiungi"
-        Me.FallbackAddButton.UseVisualStyleBackColor = True
+        Me.c_fal_agg.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_fal_agg.Image = CType(resources.GetObject("c_fal_agg.Image"), System.Drawing.Image)
+        Me.c_fal_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_fal_agg.Location = New System.Drawing.Point(3, 120)
+        Me.c_fal_agg.Name = "c_fal_agg"
+        Me.c_fal_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_fal_agg.TabIndex = 4
+        Me.c_fal_agg.Text = "    Aggiungi"
+        Me.c_fal_agg.UseVisualStyleBackColor = True
         '
-        'FallbackDeleteButton
+        'c_fal_eli
         '
-        Me.FallbackDeleteButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FallbackDeleteButton.Image = CType(resources.GetObject("c_fal_eli.Image"), System.Drawing.Image)
-        Me.FallbackDeleteButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.FallbackDeleteButton.Location = New System.Drawing.Point(84, 120)
-        Me.FallbackDeleteButton.Name = "c_fal_eli"
-        Me.FallbackDeleteButton.Size = New System.Drawing.Size(75, 23)
-        Me.FallbackDeleteButton.TabIndex = 5
-        Me.FallbackDeleteButton.Text = "    Elimina"
-        Me.FallbackDeleteButton.UseVisualStyleBackColor = True
+        Me.c_fal_eli.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_fal_eli.Image = CType(resources.GetObject("c_fal_eli.Image"), System.Drawing.Image)
+        Me.c_fal_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_fal_eli.Location = New System.Drawing.Point(84, 120)
+        Me.c_fal_eli.Name = "c_fal_eli"
+        Me.c_fal_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_fal_eli.TabIndex = 5
+        Me.c_fal_eli.Text = "    Elimina"
+        Me.c_fal_eli.UseVisualStyleBackColor = True
         '
         'c_fald
         '
@@ -655,17 +655,17 @@ Partial Class GeoRelForm
         'c_panpro0
         '
         Me.c_panpro0.Controls.Add(Me.c_spt_ds)
-        Me.c_panpro0.Controls.Add(Me.TemplateListExportButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateListImportButton)
+        Me.c_panpro0.Controls.Add(Me.c_sptl_esp)
+        Me.c_panpro0.Controls.Add(Me.c_sptl_imp)
         Me.c_panpro0.Controls.Add(Me.c_sptl_nome)
-        Me.c_panpro0.Controls.Add(Me.TemplateListComboBox)
-        Me.c_panpro0.Controls.Add(Me.TemplateListSaveButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateSaveButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateListAddButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateListDeleteButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateGrid)
-        Me.c_panpro0.Controls.Add(Me.TemplateAddButton)
-        Me.c_panpro0.Controls.Add(Me.TemplateDeleteButton)
+        Me.c_panpro0.Controls.Add(Me.c_sptl)
+        Me.c_panpro0.Controls.Add(Me.c_sptl_svu)
+        Me.c_panpro0.Controls.Add(Me.c_spt_svu)
+        Me.c_panpro0.Controls.Add(Me.c_sptl_agg)
+        Me.c_panpro0.Controls.Add(Me.c_sptl_eli)
+        Me.c_panpro0.Controls.Add(Me.c_spt)
+        Me.c_panpro0.Controls.Add(Me.c_spt_agg)
+        Me.c_panpro0.Controls.Add(Me.c_spt_eli)
         Me.c_panpro0.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panpro0.Location = New System.Drawing.Point(0, 20)
         Me.c_panpro0.Name = "c_panpro0"
@@ -681,27 +681,27 @@ Partial Class GeoRelForm
         Me.c_spt_ds.Size = New System.Drawing.Size(280, 159)
         Me.c_spt_ds.TabIndex = 13
         '
-        'TemplateListExportButton
+        'c_sptl_esp
         '
-        Me.TemplateListExportButton.Image = CType(resources.GetObject("c_sptl_esp.Image"), System.Drawing.Image)
-        Me.TemplateListExportButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateListExportButton.Location = New System.Drawing.Point(84, 59)
-        Me.TemplateListExportButton.Name = "c_sptl_esp"
-        Me.TemplateListExportButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateListExportButton.TabIndex = 12
-        Me.TemplateListExportButton.Text = "    Esporta"
-        Me.TemplateListExportButton.UseVisualStyleBackColor = True
+        Me.c_sptl_esp.Image = CType(resources.GetObject("c_sptl_esp.Image"), System.Drawing.Image)
+        Me.c_sptl_esp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sptl_esp.Location = New System.Drawing.Point(84, 59)
+        Me.c_sptl_esp.Name = "c_sptl_esp"
+        Me.c_sptl_esp.Size = New System.Drawing.Size(75, 23)
+        Me.c_sptl_esp.TabIndex = 12
+        Me.c_sptl_esp.Text = "    Esporta"
+        Me.c_sptl_esp.UseVisualStyleBackColor = True
         '
-        'TemplateListImportButton
+        'c_sptl_imp
         '
-        Me.TemplateListImportButton.Image = CType(resources.GetObject("c_sptl_imp.Image"), System.Drawing.Image)
-        Me.TemplateListImportButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateListImportButton.Location = New System.Drawing.Point(3, 59)
-        Me.TemplateListImportButton.Name = "c_sptl_imp"
-        Me.TemplateListImportButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateListImportButton.TabIndex = 11
-        Me.TemplateListImportButton.Text = "    Importa"
-        Me.TemplateListImportButton.UseVisualStyleBackColor = True
+        Me.c_sptl_imp.Image = CType(resources.GetObject("c_sptl_imp.Image"), System.Drawing.Image)
+        Me.c_sptl_imp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sptl_imp.Location = New System.Drawing.Point(3, 59)
+        Me.c_sptl_imp.Name = "c_sptl_imp"
+        Me.c_sptl_imp.Size = New System.Drawing.Size(75, 23)
+        Me.c_sptl_imp.TabIndex = 11
+        Me.c_sptl_imp.Text = "    Importa"
+        Me.c_sptl_imp.UseVisualStyleBackColor = True
         '
         'c_sptl_nome
         '
@@ -712,100 +712,100 @@ Partial Class GeoRelForm
         Me.c_sptl_nome.Size = New System.Drawing.Size(147, 20)
         Me.c_sptl_nome.TabIndex = 10
         '
-        'TemplateListComboBox
+        'c_sptl
         '
-        Me.TemplateListComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.TemplateListComboBox.FormattingEnabled = True
-        Me.TemplateListComboBox.Location = New System.Drawing.Point(3, 3)
-        Me.TemplateListComboBox.Name = "c_sptl"
-        Me.TemplateListComboBox.Size = New System.Drawing.Size(127, 21)
-        Me.TemplateListComboBox.TabIndex = 9
+        Me.c_sptl.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.c_sptl.FormattingEnabled = True
+        Me.c_sptl.Location = New System.Drawing.Point(3, 3)
+        Me.c_sptl.Name = "c_sptl"
+        Me.c_sptl.Size = New System.Drawing.Size(127, 21)
+        Me.c_sptl.TabIndex = 9
         '
-        'TemplateListSaveButton
+        'c_sptl_svu
         '
-        Me.TemplateListSaveButton.Image = CType(resources.GetObject("c_sptl_svu.Image"), System.Drawing.Image)
-        Me.TemplateListSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateListSaveButton.Location = New System.Drawing.Point(165, 30)
-        Me.TemplateListSaveButton.Name = "c_sptl_svu"
-        Me.TemplateListSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateListSaveButton.TabIndex = 8
-        Me.TemplateListSaveButton.Text = "    Svuota"
-        Me.TemplateListSaveButton.UseVisualStyleBackColor = True
+        Me.c_sptl_svu.Image = CType(resources.GetObject("c_sptl_svu.Image"), System.Drawing.Image)
+        Me.c_sptl_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sptl_svu.Location = New System.Drawing.Point(165, 30)
+        Me.c_sptl_svu.Name = "c_sptl_svu"
+        Me.c_sptl_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_sptl_svu.TabIndex = 8
+        Me.c_sptl_svu.Text = "    Svuota"
+        Me.c_sptl_svu.UseVisualStyleBackColor = True
         '
-        'TemplateSaveButton
+        'c_spt_svu
         '
-        Me.TemplateSaveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.TemplateSaveButton.Image = CType(resources.GetObject("c_spt_svu.Image"), System.Drawing.Image)
-        Me.TemplateSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateSaveButton.Location = New System.Drawing.Point(165, 394)
-        Me.TemplateSaveButton.Name = "c_spt_svu"
-        Me.TemplateSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateSaveButton.TabIndex = 7
-        Me.TemplateSaveButton.Text = "    Svuota"
-        Me.TemplateSaveButton.UseVisualStyleBackColor = True
+        Me.c_spt_svu.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_spt_svu.Image = CType(resources.GetObject("c_spt_svu.Image"), System.Drawing.Image)
+        Me.c_spt_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_spt_svu.Location = New System.Drawing.Point(165, 394)
+        Me.c_spt_svu.Name = "c_spt_svu"
+        Me.c_spt_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_spt_svu.TabIndex = 7
+        Me.c_spt_svu.Text = "    Svuota"
+        Me.c_spt_svu.UseVisualStyleBackColor = True
         '
-        'TemplateListAddButton
+        'c_sptl_agg
         '
-        Me.TemplateListAddButton.Image = CType(resources.GetObject("c_sptl_agg.Image"), System.Drawing.Image)
-        Me.TemplateListAddButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateListAddButton.Location = New System.Drawing.Point(3, 30)
-        Me.TemplateListAddButton.Name = "c_sptl_agg"
-        Me.TemplateListAddButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateListAddButton.TabIndex = 5
-        Me.TemplateListAddButton.Text = "    Aggiungi"
-        Me.TemplateListAddButton.UseVisualStyleBackColor = True
+        Me.c_sptl_agg.Image = CType(resources.GetObject("c_sptl_agg.Image"), System.Drawing.Image)
+        Me.c_sptl_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sptl_agg.Location = New System.Drawing.Point(3, 30)
+        Me.c_sptl_agg.Name = "c_sptl_agg"
+        Me.c_sptl_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_sptl_agg.TabIndex = 5
+        Me.c_sptl_agg.Text = "    Aggiungi"
+        Me.c_sptl_agg.UseVisualStyleBackColor = True
         '
-        'TemplateListDeleteButton
+        'c_sptl_eli
         '
-        Me.TemplateListDeleteButton.Image = CType(resources.GetObject("c_sptl_eli.Image"), System.Drawing.Image)
-        Me.TemplateListDeleteButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateListDeleteButton.Location = New System.Drawing.Point(84, 30)
-        Me.TemplateListDeleteButton.Name = "c_sptl_eli"
-        Me.TemplateListDeleteButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateListDeleteButton.TabIndex = 6
-        Me.TemplateListDeleteButton.Text = "    Elimina"
-        Me.TemplateListDeleteButton.UseVisualStyleBackColor = True
+        Me.c_sptl_eli.Image = CType(resources.GetObject("c_sptl_eli.Image"), System.Drawing.Image)
+        Me.c_sptl_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sptl_eli.Location = New System.Drawing.Point(84, 30)
+        Me.c_sptl_eli.Name = "c_sptl_eli"
+        Me.c_sptl_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_sptl_eli.TabIndex = 6
+        Me.c_sptl_eli.Text = "    Elimina"
+        Me.c_sptl_eli.UseVisualStyleBackColor = True
         '
-        'TemplateGrid
+        'c_spt
         '
-        Me.TemplateGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.c_spt.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TemplateGrid.AutoScroll = True
-        Me.TemplateGrid.AutoScrollMinSize = New System.Drawing.Size(41, 21)
-        Me.TemplateGrid.BackColor = System.Drawing.SystemColors.Window
-        Me.TemplateGrid.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.TemplateGrid.GriAttivaCSV = True
-        Me.TemplateGrid.GriBloccaIntestazione = True
-        Me.TemplateGrid.GriStessaUnita = True
-        Me.TemplateGrid.Location = New System.Drawing.Point(3, 253)
-        Me.TemplateGrid.Name = "c_spt"
-        Me.TemplateGrid.Size = New System.Drawing.Size(280, 135)
-        Me.TemplateGrid.TabIndex = 1
+        Me.c_spt.AutoScroll = True
+        Me.c_spt.AutoScrollMinSize = New System.Drawing.Size(41, 21)
+        Me.c_spt.BackColor = System.Drawing.SystemColors.Window
+        Me.c_spt.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.c_spt.GriAttivaCSV = True
+        Me.c_spt.GriBloccaIntestazione = True
+        Me.c_spt.GriStessaUnita = True
+        Me.c_spt.Location = New System.Drawing.Point(3, 253)
+        Me.c_spt.Name = "c_spt"
+        Me.c_spt.Size = New System.Drawing.Size(280, 135)
+        Me.c_spt.TabIndex = 1
         '
-        'TemplateAddButton
+        'c_spt_agg
         '
-        Me.TemplateAddButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.TemplateAddButton.Image = CType(resources.GetObject("c_spt_agg.Image"), System.Drawing.Image)
-        Me.TemplateAddButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateAddButton.Location = New System.Drawing.Point(3, 394)
-        Me.TemplateAddButton.Name = "c_spt_agg"
-        Me.TemplateAddButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateAddButton.TabIndex = 2
-        Me.TemplateAddButton.Text = "    Aggiungi"
-        Me.TemplateAddButton.UseVisualStyleBackColor = True
+        Me.c_spt_agg.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_spt_agg.Image = CType(resources.GetObject("c_spt_agg.Image"), System.Drawing.Image)
+        Me.c_spt_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_spt_agg.Location = New System.Drawing.Point(3, 394)
+        Me.c_spt_agg.Name = "c_spt_agg"
+        Me.c_spt_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_spt_agg.TabIndex = 2
+        Me.c_spt_agg.Text = "    Aggiungi"
+        Me.c_spt_agg.UseVisualStyleBackColor = True
         '
-        'TemplateDeleteButton
+        'c_spt_eli
         '
-        Me.TemplateDeleteButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.TemplateDeleteButton.Image = CType(resources.GetObject("c_spt_eli.Image"), System.Drawing.Image)
-        Me.TemplateDeleteButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.TemplateDeleteButton.Location = New System.Drawing.Point(84, 394)
-        Me.TemplateDeleteButton.Name = "c_spt_eli"
-        Me.TemplateDeleteButton.Size = New System.Drawing.Size(75, 23)
-        Me.TemplateDeleteButton.TabIndex = 3
-        Me.TemplateDeleteButton.Text = "    Elimina"
-        Me.TemplateDeleteButton.UseVisualStyleBackColor = True
+        Me.c_spt_eli.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_spt_eli.Image = CType(resources.GetObject("c_spt_eli.Image"), System.Drawing.Image)
+        Me.c_spt_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_spt_eli.Location = New System.Drawing.Point(84, 394)
+        Me.c_spt_eli.Name = "c_spt_eli"
+        Me.c_spt_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_spt_eli.TabIndex = 3
+        Me.c_spt_eli.Text = "    Elimina"
+        Me.c_spt_eli.UseVisualStyleBackColor = True
         '
         'c_tenpro1
         '
@@ -822,16 +822,16 @@ Partial Class GeoRelForm
         'c_panpro1
         '
         Me.c_panpro1.Controls.Add(Me.c_cpt_ds)
-        Me.c_panpro1.Controls.Add(Me.ConfigListExportButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigListImportButton)
+        Me.c_panpro1.Controls.Add(Me.c_cptl_esp)
+        Me.c_panpro1.Controls.Add(Me.c_cptl_imp)
         Me.c_panpro1.Controls.Add(Me.c_cptl_nome)
-        Me.c_panpro1.Controls.Add(Me.ConfigListComboBox)
-        Me.c_panpro1.Controls.Add(Me.ConfigListSaveButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigSaveButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigListAddButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigListDeleteButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigAddButton)
-        Me.c_panpro1.Controls.Add(Me.ConfigDeleteButton)
+        Me.c_panpro1.Controls.Add(Me.c_cptl)
+        Me.c_panpro1.Controls.Add(Me.c_cptl_svu)
+        Me.c_panpro1.Controls.Add(Me.c_cpt_svu)
+        Me.c_panpro1.Controls.Add(Me.c_cptl_agg)
+        Me.c_panpro1.Controls.Add(Me.c_cptl_eli)
+        Me.c_panpro1.Controls.Add(Me.c_cpt_agg)
+        Me.c_panpro1.Controls.Add(Me.c_cpt_eli)
         Me.c_panpro1.Controls.Add(Me.c_cpt)
         Me.c_panpro1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panpro1.Location = New System.Drawing.Point(0, 20)
@@ -848,27 +848,27 @@ Partial Class GeoRelForm
         Me.c_cpt_ds.Size = New System.Drawing.Size(280, 184)
         Me.c_cpt_ds.TabIndex = 16
         '
-        'ConfigListExportButton
+        'c_cptl_esp
         '
-        Me.ConfigListExportButton.Image = CType(resources.GetObject("c_cptl_esp.Image"), System.Drawing.Image)
-        Me.ConfigListExportButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigListExportButton.Location = New System.Drawing.Point(84, 59)
-        Me.ConfigListExportButton.Name = "c_cptl_esp"
-        Me.ConfigListExportButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigListExportButton.TabIndex = 15
-        Me.ConfigListExportButton.Text = "    Esporta"
-        Me.ConfigListExportButton.UseVisualStyleBackColor = True
+        Me.c_cptl_esp.Image = CType(resources.GetObject("c_cptl_esp.Image"), System.Drawing.Image)
+        Me.c_cptl_esp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cptl_esp.Location = New System.Drawing.Point(84, 59)
+        Me.c_cptl_esp.Name = "c_cptl_esp"
+        Me.c_cptl_esp.Size = New System.Drawing.Size(75, 23)
+        Me.c_cptl_esp.TabIndex = 15
+        Me.c_cptl_esp.Text = "    Esporta"
+        Me.c_cptl_esp.UseVisualStyleBackColor = True
         '
-        'ConfigListImportButton
+        'c_cptl_imp
         '
-        Me.ConfigListImportButton.Image = CType(resources.GetObject("c_cptl_imp.Image"), System.Drawing.Image)
-        Me.ConfigListImportButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigListImportButton.Location = New System.Drawing.Point(3, 59)
-        Me.ConfigListImportButton.Name = "c_cptl_imp"
-        Me.ConfigListImportButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigListImportButton.TabIndex = 14
-        Me.ConfigListImportButton.Text = "    Importa"
-        Me.ConfigListImportButton.UseVisualStyleBackColor = True
+        Me.c_cptl_imp.Image = CType(resources.GetObject("c_cptl_imp.Image"), System.Drawing.Image)
+        Me.c_cptl_imp.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cptl_imp.Location = New System.Drawing.Point(3, 59)
+        Me.c_cptl_imp.Name = "c_cptl_imp"
+        Me.c_cptl_imp.Size = New System.Drawing.Size(75, 23)
+        Me.c_cptl_imp.TabIndex = 14
+        Me.c_cptl_imp.Text = "    Importa"
+        Me.c_cptl_imp.UseVisualStyleBackColor = True
         '
         'c_cptl_nome
         '
@@ -879,83 +879,83 @@ Partial Class GeoRelForm
         Me.c_cptl_nome.Size = New System.Drawing.Size(147, 20)
         Me.c_cptl_nome.TabIndex = 13
         '
-        'ConfigListComboBox
+        'c_cptl
         '
-        Me.ConfigListComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ConfigListComboBox.FormattingEnabled = True
-        Me.ConfigListComboBox.Location = New System.Drawing.Point(3, 3)
-        Me.ConfigListComboBox.Name = "c_cptl"
-        Me.ConfigListComboBox.Size = New System.Drawing.Size(127, 21)
-        Me.ConfigListComboBox.TabIndex = 12
+        Me.c_cptl.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.c_cptl.FormattingEnabled = True
+        Me.c_cptl.Location = New System.Drawing.Point(3, 3)
+        Me.c_cptl.Name = "c_cptl"
+        Me.c_cptl.Size = New System.Drawing.Size(127, 21)
+        Me.c_cptl.TabIndex = 12
         '
-        'ConfigListSaveButton
+        'c_cptl_svu
         '
-        Me.ConfigListSaveButton.Image = CType(resources.GetObject("c_cptl_svu.Image"), System.Drawing.Image)
-        Me.ConfigListSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigListSaveButton.Location = New System.Drawing.Point(165, 30)
-        Me.ConfigListSaveButton.Name = "c_cptl_svu"
-        Me.ConfigListSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigListSaveButton.TabIndex = 11
-        Me.ConfigListSaveButton.Text = "    Svuota"
-        Me.ConfigListSaveButton.UseVisualStyleBackColor = True
+        Me.c_cptl_svu.Image = CType(resources.GetObject("c_cptl_svu.Image"), System.Drawing.Image)
+        Me.c_cptl_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cptl_svu.Location = New System.Drawing.Point(165, 30)
+        Me.c_cptl_svu.Name = "c_cptl_svu"
+        Me.c_cptl_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_cptl_svu.TabIndex = 11
+        Me.c_cptl_svu.Text = "    Svuota"
+        Me.c_cptl_svu.UseVisualStyleBackColor = True
         '
-        'ConfigSaveButton
+        'c_cpt_svu
         '
-        Me.ConfigSaveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ConfigSaveButton.Image = CType(resources.GetObject("c_cpt_svu.Image"), System.Drawing.Image)
-        Me.ConfigSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigSaveButton.Location = New System.Drawing.Point(165, 414)
-        Me.ConfigSaveButton.Name = "c_cpt_svu"
-        Me.ConfigSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigSaveButton.TabIndex = 10
-        Me.ConfigSaveButton.Text = "    Svuota"
-        Me.ConfigSaveButton.UseVisualStyleBackColor = True
+        Me.c_cpt_svu.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_cpt_svu.Image = CType(resources.GetObject("c_cpt_svu.Image"), System.Drawing.Image)
+        Me.c_cpt_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cpt_svu.Location = New System.Drawing.Point(165, 414)
+        Me.c_cpt_svu.Name = "c_cpt_svu"
+        Me.c_cpt_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_cpt_svu.TabIndex = 10
+        Me.c_cpt_svu.Text = "    Svuota"
+        Me.c_cpt_svu.UseVisualStyleBackColor = True
         '
-        'ConfigListAddButton
+        'c_cptl_agg
         '
-        Me.ConfigListAddButton.Image = CType(resources.GetObject("c_cptl_agg.Image"), System.Drawing.Image)
-        Me.ConfigListAddButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigListAddButton.Location = New System.Drawing.Point(3, 30)
-        Me.ConfigListAddButton.Name = "c_cptl_agg"
-        Me.ConfigListAddButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigListAddButton.TabIndex = 8
-        Me.ConfigListAddButton.Text = "    Aggiungi"
-        Me.ConfigListAddButton.UseVisualStyleBackColor = True
+        Me.c_cptl_agg.Image = CType(resources.GetObject("c_cptl_agg.Image"), System.Drawing.Image)
+        Me.c_cptl_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cptl_agg.Location = New System.Drawing.Point(3, 30)
+        Me.c_cptl_agg.Name = "c_cptl_agg"
+        Me.c_cptl_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_cptl_agg.TabIndex = 8
+        Me.c_cptl_agg.Text = "    Aggiungi"
+        Me.c_cptl_agg.UseVisualStyleBackColor = True
         '
-        'ConfigListDeleteButton
+        'c_cptl_eli
         '
-        Me.ConfigListDeleteButton.Image = CType(resources.GetObject("c_cptl_eli.Image"), System.Drawing.Image)
-        Me.ConfigListDeleteButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigListDeleteButton.Location = New System.Drawing.Point(84, 30)
-        Me.ConfigListDeleteButton.Name = "c_cptl_eli"
-        Me.ConfigListDeleteButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigListDeleteButton.TabIndex = 9
-        Me.ConfigListDeleteButton.Text = "    Elimina"
-        Me.ConfigListDeleteButton.UseVisualStyleBackColor = True
+        Me.c_cptl_eli.Image = CType(resources.GetObject("c_cptl_eli.Image"), System.Drawing.Image)
+        Me.c_cptl_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cptl_eli.Location = New System.Drawing.Point(84, 30)
+        Me.c_cptl_eli.Name = "c_cptl_eli"
+        Me.c_cptl_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_cptl_eli.TabIndex = 9
+        Me.c_cptl_eli.Text = "    Elimina"
+        Me.c_cptl_eli.UseVisualStyleBackColor = True
         '
-        'ConfigAddButton
+        'c_cpt_agg
         '
-        Me.ConfigAddButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ConfigAddButton.Image = CType(resources.GetObject("c_cpt_agg.Image"), System.Drawing.Image)
-        Me.ConfigAddButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigAddButton.Location = New System.Drawing.Point(3, 414)
-        Me.ConfigAddButton.Name = "c_cpt_agg"
-        Me.ConfigAddButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigAddButton.TabIndex = 4
-        Me.ConfigAddButton.Text = "    Aggiungi"
-        Me.ConfigAddButton.UseVisualStyleBackColor = True
+        Me.c_cpt_agg.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_cpt_agg.Image = CType(resources.GetObject("c_cpt_agg.Image"), System.Drawing.Image)
+        Me.c_cpt_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cpt_agg.Location = New System.Drawing.Point(3, 414)
+        Me.c_cpt_agg.Name = "c_cpt_agg"
+        Me.c_cpt_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_cpt_agg.TabIndex = 4
+        Me.c_cpt_agg.Text = "    Aggiungi"
+        Me.c_cpt_agg.UseVisualStyleBackColor = True
         '
-        'ConfigDeleteButton
+        'c_cpt_eli
         '
-        Me.ConfigDeleteButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ConfigDeleteButton.Image = CType(resources.GetObject("c_cpt_eli.Image"), System.Drawing.Image)
-        Me.ConfigDeleteButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ConfigDeleteButton.Location = New System.Drawing.Point(84, 414)
-        Me.ConfigDeleteButton.Name = "c_cpt_eli"
-        Me.ConfigDeleteButton.Size = New System.Drawing.Size(75, 23)
-        Me.ConfigDeleteButton.TabIndex = 5
-        Me.ConfigDeleteButton.Text = "    Elimina"
-        Me.ConfigDeleteButton.UseVisualStyleBackColor = True
+        Me.c_cpt_eli.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.c_cpt_eli.Image = CType(resources.GetObject("c_cpt_eli.Image"), System.Drawing.Image)
+        Me.c_cpt_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_cpt_eli.Location = New System.Drawing.Point(84, 414)
+        Me.c_cpt_eli.Name = "c_cpt_eli"
+        Me.c_cpt_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_cpt_eli.TabIndex = 5
+        Me.c_cpt_eli.Text = "    Elimina"
+        Me.c_cpt_eli.UseVisualStyleBackColor = True
         '
         'c_cpt
         '
@@ -1583,7 +1583,7 @@ Partial Class GeoRelForm
         Me.c_splcont.ResumeLayout(False)
         Me.c_tabcad.ResumeLayout(False)
         Me.c_tabcad_cad.ResumeLayout(False)
-        CType(Me.CadControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.c_cad, System.ComponentModel.ISupportInitialize).EndInit()
         Me.c_cmcad.ResumeLayout(False)
         Me.c_cmcad.PerformLayout()
         Me.c_tabcad_rel.ResumeLayout(False)
