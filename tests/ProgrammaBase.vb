@@ -94,10 +94,10 @@ Public MustInherit Class ProgrammaBase(Of TForm As {Form, New}, TDb)
     End Function
 
     ''' <summary>
-    ''' The window's drawing, named c_cad or CadControl.
+    ''' The window's drawing.
     ''' </summary>
     Private Function Cad() As CtrMiniCad
-        Return CType(If(Membro("c_cad"), Membro("CadControl")), CtrMiniCad)
+        Return CType(Membro("c_cad"), CtrMiniCad)
     End Function
 
     ''' <summary>

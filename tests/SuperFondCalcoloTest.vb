@@ -10,7 +10,7 @@ Public Class SuperFondCalcoloTest
 
     Private Sub ApriSenzaSottofondo()
         Apri()
-        Scrivi(f.FonSaNumber, "0")
+        Scrivi(f.c_fon_sa, "0")
     End Sub
 
     ''' <summary>
@@ -36,10 +36,10 @@ Public Class SuperFondCalcoloTest
     Public Sub EccentricitaRiduceLaBase()
         ApriSenzaSottofondo()
         f.c_fon_app.Checked = True
-        Scrivi(f.SolGrid, 0, 2, "20")
-        Scrivi(f.SolGrid, 0, 3, "100")
+        Scrivi(f.c_sol, 0, 2, "20")
+        Scrivi(f.c_sol, 0, 3, "100")
         Assert.Equal({550, 20, 90, -0.16, 1.67}, Valori("Azioni sul piano di posa:", "V", "H", "M", "e", "B'"))
-        f.SolAabCheckBox.Checked = True
+        f.c_sol_aab.Checked = True
         Assert.Equal({100}, Valori("Azioni sul piano di posa:", "M"))
     End Sub
 
@@ -51,9 +51,9 @@ Public Class SuperFondCalcoloTest
     <Fact>
     Public Sub FaldaESottospinta()
         ApriSenzaSottofondo()
-        f.FalAttCheckBox.Checked = True
-        Scrivi(f.FalZ0Number, "0")
-        f.FalSsiCheckBox.Checked = True
+        f.c_fal_att.Checked = True
+        Scrivi(f.c_fal_z0, "0")
+        f.c_fal_ssi.Checked = True
         Assert.Equal({460.76}, Valori("Azioni sul piano di posa:", "V"))
         Assert.Equal({413.99}, Valori("Condizioni drenate:", "qlim"))
         Assert.Equal({390.19}, Valori("Condizioni non drenate:", "qlim"))

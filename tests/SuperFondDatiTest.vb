@@ -11,7 +11,7 @@ Public Class SuperFondDatiTest
     Inherits SuperFondBase
 
     Private Function Disegno() As List(Of CadEntita)
-        Return f.CadControl.CadLivelli.Livello("Disegno").Entita
+        Return f.c_cad.CadLivelli.Livello("Disegno").Entita
     End Function
 
     ''' <summary>
@@ -26,7 +26,7 @@ Public Class SuperFondDatiTest
     <Fact>
     Public Sub TerrenoOgniCampoScriveNelModello()
         Apri()
-        ScriviTutti({f.TefZ0Number, f.TefINumber, f.TefFiNumber, f.c_tef_coe, f.c_tef_su, f.c_tef_gd, f.c_tef_gt, f.c_tef_modg, f.c_tef_d, f.c_tef_alph},
+        ScriviTutti({f.c_tef_z0, f.c_tef_i, f.c_tef_fi, f.c_tef_coe, f.c_tef_su, f.c_tef_gd, f.c_tef_gt, f.c_tef_modg, f.c_tef_d, f.c_tef_alph},
                     {0.5, 10, 32, 5, 60, 17, 19.5, 8000, 0.8, 0.4})
         f.c_tef_alp.Checked = True
         Dim d = Dati()
@@ -35,7 +35,7 @@ Public Class SuperFondDatiTest
         Assert.True(d.TerAttivaResLat)
         ' Refused values leave the model and the box as they were.
         Scrivi(f.c_tef_gd, "0")
-        Scrivi(f.TefFiNumber, "70")
+        Scrivi(f.c_tef_fi, "70")
         Assert.Equal({17, 32}, {d.TerGd, d.TerFi})
         Assert.Equal("17", f.c_tef_gd.Casella.Text)
         ' The ground line rises by tan 10° over the 4.4 m of the drawing right of the centre, and the
@@ -49,7 +49,7 @@ Public Class SuperFondDatiTest
     Public Sub TerrenoInDemoRifiutaResistenzeEModulo()
         Apri(LivelloProtezione.Tutti)
         Dim messaggi As New List(Of String)
-        For Each c In {f.TefFiNumber, f.c_tef_coe, f.c_tef_su, f.c_tef_modg}
+        For Each c In {f.c_tef_fi, f.c_tef_coe, f.c_tef_su, f.c_tef_modg}
             Rispondi(Sub(m)
                          messaggi.Add(TestoMessaggio(m))
                          Premi("OK")(m)
@@ -59,7 +59,7 @@ Public Class SuperFondDatiTest
         Dim d = Dati()
         Assert.Equal({30, 0, 50, 10000}, {d.TerFi, d.TerCoe, d.TerSu, d.TerModG})
         Assert.Equal(4, messaggi.Where(Function(s) s = "Operazione non consentita in modalità DEMO").Count())
-        Assert.Equal("30", f.TefFiNumber.Casella.Text)
+        Assert.Equal("30", f.c_tef_fi.Casella.Text)
         Scrivi(f.c_tef_gd, "17")
         Assert.Equal(17.0, d.TerGd)
     End Sub
@@ -69,31 +69,31 @@ Public Class SuperFondDatiTest
         Apri()
         Dim linee = Function(z As Double) Disegno().OfType(Of CadLinea)().Count(Function(l) l.Punti.All(Function(p) p.y = z))
         Assert.Equal(0, linee(-3))
-        f.FalAttCheckBox.Checked = True
+        f.c_fal_att.Checked = True
         Assert.True(Dati().FalAttiva)
         Assert.Equal(1, linee(-3))
-        Scrivi(f.FalZ0Number, "-2")
-        Scrivi(f.FalGwNumber, "10")
-        Scrivi(f.FalGwNumber, "0")
-        f.FalSsiCheckBox.Checked = True
+        Scrivi(f.c_fal_z0, "-2")
+        Scrivi(f.c_fal_gw, "10")
+        Scrivi(f.c_fal_gw, "0")
+        f.c_fal_ssi.Checked = True
         Assert.Equal({-2, 10}, {Dati().FalZ0, Dati().FalGw})
         Assert.True(Dati().FalSottoSpinta)
         Assert.Equal(1, linee(-2))
-        f.FalAttCheckBox.Checked = False
+        f.c_fal_att.Checked = False
         Assert.Equal(0, linee(-2))
     End Sub
 
     <Fact>
     Public Sub FondazioneGeometriaEPesoProprio()
         Apri()
-        ScriviTutti({f.FonX0Number, f.FonZ0Number, f.FonINumber, f.FonBxNumber, f.FonLyNumber, f.FonHzNumber, f.FonSaNumber, f.FonSfNumber, f.FonGNumber},
+        ScriviTutti({f.c_fon_x0, f.c_fon_z0, f.c_fon_i, f.c_fon_bx, f.c_fon_ly, f.c_fon_hz, f.c_fon_sa, f.c_fon_sf, f.c_fon_g},
                     {1, -1.5, 5, 3, 10, 0.6, 0.2, 0.15, 24})
         f.c_fon_app.Checked = True
         Dim d = Dati()
         Assert.Equal({1, -1.5, 5, 3, 10, 0.6, 0.2, 0.15, 24},
                      {d.FonX0, d.FonZ0, d.FonInclinazione, d.FonBase, d.FonLunghezza, d.FonAltezza, d.FonSottofondoAltezza, d.FonSottofondoFuoriuscita, d.FonGamma})
         Assert.True(d.FonUsaPesoProprio)
-        Scrivi(f.FonBxNumber, "-1")
+        Scrivi(f.c_fon_bx, "-1")
         Assert.Equal(3.0, d.FonBase)
         ' The blinding, 3.3 m wide, is drawn tilted by 5° about the centre of its base.
         Dim a As Double = 5 * Math.PI / 180
@@ -104,28 +104,28 @@ Public Class SuperFondDatiTest
     Public Sub SollecitazioniAggiungiModificaEliminaSvuota()
         Apri()
         f.c_tabctr.SelectedTab = f.c_tabctr_fon
-        f.SolAggButton.PerformClick()
-        Assert.Equal(2, f.SolGrid.GriNumRig)
-        Scrivi(f.SolGrid, 1, 0, "Sisma")
-        Scrivi(f.SolGrid, 1, 1, "650")
-        Scrivi(f.SolGrid, 1, 2, "-30")
-        Scrivi(f.SolGrid, 1, 3, "45")
-        Scrivi(f.SolGrid, 1, 1, "-5")
+        f.c_sol_agg.PerformClick()
+        Assert.Equal(2, f.c_sol.GriNumRig)
+        Scrivi(f.c_sol, 1, 0, "Sisma")
+        Scrivi(f.c_sol, 1, 1, "650")
+        Scrivi(f.c_sol, 1, 2, "-30")
+        Scrivi(f.c_sol, 1, 3, "45")
+        Scrivi(f.c_sol, 1, 1, "-5")
         Assert.Equal("Sisma", Dati().SolNome(1))
         Assert.Equal({650, -30, 45}, {Dati().SolN(1), Dati().SolT(1), Dati().SolM(1)})
-        Scrivi(f.SolX0Number, "0.3")
-        f.SolAabCheckBox.Checked = True
+        Scrivi(f.c_sol_x0, "0.3")
+        f.c_sol_aab.Checked = True
         Assert.Equal(0.3, Dati().SolX0)
         Assert.True(Dati().SolApplicaAllaBase)
         ' The arrow of the first load stands at x = 0.3 on the bearing plane.
         Assert.Contains(Disegno().OfType(Of CadLinea)(), Function(l) l.Punti(1).x = 0.3 AndAlso Math.Abs(l.Punti(1).y + 1.1) < 0.000001)
-        f.SolGrid.Griglia.CurrentCell = f.SolGrid.Griglia(0, 0)
-        f.SolEliButton.PerformClick()
+        f.c_sol.Griglia.CurrentCell = f.c_sol.Griglia(0, 0)
+        f.c_sol_eli.PerformClick()
         Assert.Equal("Sisma", Dati().SolNome(0))
-        f.SolutionSaveButton.PerformClick()
+        f.c_sol_svu.PerformClick()
         Assert.Equal(0, Dati().SolNumero)
-        Assert.Equal(0, f.SolGrid.GriNumRig)
-        f.SolEliButton.PerformClick()
+        Assert.Equal(0, f.c_sol.GriNumRig)
+        f.c_sol_eli.PerformClick()
         Assert.Equal(0, Dati().SolNumero)
     End Sub
 
@@ -133,14 +133,14 @@ Public Class SuperFondDatiTest
     Public Sub SollecitazioniIncollaLaTabella()
         Apri()
         f.c_tabctr.SelectedTab = f.c_tabctr_fon
-        Incolla(f.SolGrid, "G1" & vbTab & "400" & vbTab & "10" & vbTab & "0", "G1+Q" & vbTab & T(620.5) & vbTab & "25" & vbTab & "-12")
+        Incolla(f.c_sol, "G1" & vbTab & "400" & vbTab & "10" & vbTab & "0", "G1+Q" & vbTab & T(620.5) & vbTab & "25" & vbTab & "-12")
         Assert.Equal(2, Dati().SolNumero)
-        Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), f.SolGrid.GriValoreStringa(1, 0)})
-        Assert.Equal({620.5, 25, -12}, {Dati().SolN(1), Dati().SolT(1), f.SolGrid.GriValoreNumero(1, 3)})
+        Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), f.c_sol.GriValoreStringa(1, 0)})
+        Assert.Equal({620.5, 25, -12}, {Dati().SolN(1), Dati().SolT(1), f.c_sol.GriValoreNumero(1, 3)})
         ' A cell that is not a number refuses the block with a message, and the loads stay.
         Dim titoli As New List(Of String)
         Rispondi(Annota(titoli))
-        Incolla(f.SolGrid, "Q;x;0;0")
+        Incolla(f.c_sol, "Q;x;0;0")
         Assert.Single(titoli)
         Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), Dati().SolNome(1)})
         Assert.True(Dati().ControllaOgniDatoInserito)
@@ -180,7 +180,7 @@ Public Class SuperFondDatiTest
     Public Sub Dm88CampiESuggerimentoPerZona()
         Apri()
         f.c_mcalc1.Checked = True
-        ScriviTutti({f.c_dm88_qlim, f.Dm88ChtNumber, f.Dm88KhNumber}, {2.5, 1.5, 0.05})
+        ScriviTutti({f.c_dm88_qlim, f.c_dm88_cht, f.c_dm88_kh}, {2.5, 1.5, 0.05})
         Assert.Equal({2.5, 1.5, 0.05}, {Dati().NormaDM88FsQlim, Dati().NormaDM88FsSlit, Dati().NormaDM88SismaKh})
         f.c_tabctr.SelectedTab = f.c_tabctr_opz
         Rispondi(Sub(d) CType(d, DlgCoefDM88).c_annulla.PerformClick())
@@ -196,17 +196,17 @@ Public Class SuperFondDatiTest
                  End Sub)
         f.c_dm88_sugg.PerformClick()
         Assert.Equal(T(0.07), mostrato)
-        Assert.Equal({3, 1.3, 0.07}, {f.c_dm88_qlim.NumValore, f.Dm88ChtNumber.NumValore, Dati().NormaDM88SismaKh})
+        Assert.Equal({3, 1.3, 0.07}, {f.c_dm88_qlim.NumValore, f.c_dm88_cht.NumValore, Dati().NormaDM88SismaKh})
     End Sub
 
     <Fact>
     Public Sub Ec7Campi()
         Apri()
         f.c_mcalc2.Checked = True
-        ScriviTutti({f.Ec7GaGNumber, f.Ec7GfiNumber, f.Ec7GcoeNumber, f.Ec7GsuNumber, f.Ec7GrvNumber, f.Ec7GrhNumber, f.Ec7GreNumber}, {1.3, 1.25, 1.25, 1.4, 1.2, 1.1, 1.3})
+        ScriviTutti({f.c_ec7_gaG, f.c_ec7_gfi, f.c_ec7_gcoe, f.c_ec7_gsu, f.c_ec7_grv, f.c_ec7_grh, f.c_ec7_gre}, {1.3, 1.25, 1.25, 1.4, 1.2, 1.1, 1.3})
         Dim d = Dati()
         Assert.Equal({1.3, 1.25, 1.25, 1.4, 1.2, 1.1, 1.3}, {d.NormaEC7GammaAzG, d.NormaEC7GammaFi, d.NormaEC7GammaCoe, d.NormaEC7GammaSu, d.NormaEC7GammaRv, d.NormaEC7GammaRh, d.NormaEC7GammaRe})
-        Scrivi(f.Ec7GrvNumber, "0.5")
+        Scrivi(f.c_ec7_grv, "0.5")
         Assert.Equal(1.2, d.NormaEC7GammaRv)
     End Sub
 
@@ -214,7 +214,7 @@ Public Class SuperFondDatiTest
     Public Sub Ntc08CampiEDescrizione()
         Apri()
         f.c_mcalc3.Checked = True
-        ScriviTutti({f.GaG1fNumericField, f.GaG1sNumericField, f.GfiNumericField, f.GcoeNumericField, f.GsuNumericField, f.GgtNumericField, f.GRcpNumericField, f.GRscNumericField, f.Ntc08KhNumber},
+        ScriviTutti({f.c_ntc08_gaG1f, f.c_ntc08_gaG1s, f.c_ntc08_gfi, f.c_ntc08_gcoe, f.c_ntc08_gsu, f.c_ntc08_ggt, f.c_ntc08_gRcp, f.c_ntc08_gRsc, f.c_ntc08_kh},
                     {1.1, 1.5, 1.25, 1.25, 1.4, 1.05, 1.8, 1.1, 0.12})
         f.c_ntc08_desc.Text = "Combinazione propria"
         Evento(f.c_ntc08_desc, "OnKeyDown", New KeyEventArgs(Keys.Enter))
@@ -252,7 +252,7 @@ Public Class SuperFondDatiTest
         Dim dd = Dati()
         Assert.Equal({1, 1, 1.25, 1.25, 1.4, 1, 1.8, 1.1},
                      {dd.NormaNTC08FsAzG1f, dd.NormaNTC08FsAzG1s, dd.NormaNTC08FsMatFi, dd.NormaNTC08FsMatCoe, dd.NormaNTC08FsMatSu, dd.NormaNTC08FsMatGt, dd.NormaNTC08FsResCPo, dd.NormaNTC08FsResSco})
-        Assert.Equal(0.0966, f.Ntc08KhNumber.NumValore, 10)
+        Assert.Equal(0.0966, f.c_ntc08_kh.NumValore, 10)
         Assert.Equal("Approccio 1 - Combinazione 2 (A2+M2+R2) - sisma", f.c_ntc08_desc.Text)
         ' Without the seismic action: approach 2, A1 with G1 unfavourable 1.3.
         Rispondi(Sub(d)
@@ -273,17 +273,17 @@ Public Class SuperFondDatiTest
     Public Sub FattoreSismicoDelTerreno()
         Apri()
         f.c_mcalc1.Checked = True
-        Scrivi(f.Dm88KhNumber, T(0.1))
-        f.MsiMet1Radio.Checked = True
+        Scrivi(f.c_dm88_kh, T(0.1))
+        f.c_msi_met1.Checked = True
         Assert.Equal(Geo.MCalFondSupFattoriSisma.FsSimpNTC14, Dati().MetodoSisma)
         Dim rel As String = Relazione()
         Assert.Contains("Paolucci e Pecker (1997)", rel)
         Assert.Contains(String.Format("<td>{0:0.0000}</td></tr>", 0.9356), rel)
         Assert.Contains(String.Format("<td>{0:0.0000}</td></tr>", 0.968), rel)
-        f.MsiMet2Radio.Checked = True
+        f.c_msi_met2.Checked = True
         Assert.Equal(Geo.MCalFondSupFattoriSisma.FsEurocodice8, Dati().MetodoSisma)
         Assert.Contains(String.Format("<td>{0:0.0000}</td></tr>", 0.7158), Relazione())
-        f.MsiMet0Radio.Checked = True
+        f.c_msi_met0.Checked = True
         Assert.Equal(Geo.MCalFondSupFattoriSisma.FsSimp, Dati().MetodoSisma)
         Assert.DoesNotContain(String.Format("<td>{0:0.0000}</td></tr>", 0.9356), Relazione())
     End Sub

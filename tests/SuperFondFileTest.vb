@@ -15,7 +15,7 @@ Public Class SuperFondFileTest
         Dim righe As Integer
         AvviaProgramma(Of SuperFondForm)(AddressOf SuperFond.Main, Sub(w)
                                                                        titolo = w.Text
-                                                                       righe = w.SolGrid.GriNumRig
+                                                                       righe = w.c_sol.GriNumRig
                                                                    End Sub)
         Assert.Equal("IS SuperFond - Nuovo file - DEMO", titolo)
         Assert.Equal(1, righe)
@@ -28,11 +28,11 @@ Public Class SuperFondFileTest
     Public Sub DietroAlControlloLaFinestraMostraIlModello()
         Apri()
         Assert.Equal("IS SuperFond - Nuovo file", f.Text)
-        Assert.Equal("Condizione 1", f.SolGrid.GriValoreStringa(0, 0))
-        Assert.Equal(500.0, f.SolGrid.GriValoreNumero(0, 1))
-        Assert.Equal({30, 2, -1}, {f.TefFiNumber.NumValore, f.FonBxNumber.NumValore, f.FonZ0Number.NumValore})
+        Assert.Equal("Condizione 1", f.c_sol.GriValoreStringa(0, 0))
+        Assert.Equal(500.0, f.c_sol.GriValoreNumero(0, 1))
+        Assert.Equal({30, 2, -1}, {f.c_tef_fi.NumValore, f.c_fon_bx.NumValore, f.c_fon_z0.NumValore})
         Assert.True(f.c_mcalc0.Checked)
-        Assert.True(f.MsiMet0Radio.Checked)
+        Assert.True(f.c_msi_met0.Checked)
         Assert.Equal(CtrPanTendina.AltezzaTitolo, f.c_tencal1.Height)
     End Sub
 
@@ -46,7 +46,7 @@ Public Class SuperFondFileTest
         Dim nome As String = AvviaFile(dp, "sfd", Sub(fn) db.SalvaFile(fn, dp),
                                        Sub(w)
                                            titolo = w.Text
-                                           base = w.FonBxNumber.NumValore
+                                           base = w.c_fon_bx.NumValore
                                        End Sub)
         Assert.Equal("IS SuperFond - " & nome, titolo)
         Assert.Equal(3.5, base)
@@ -61,12 +61,12 @@ Public Class SuperFondFileTest
     <Fact>
     Public Sub NuovoRiportaIlModelloIniziale()
         Apri()
-        Scrivi(f.FonBxNumber, "3")
+        Scrivi(f.c_fon_bx, "3")
         Assert.Equal(3.0, Dati().FonBase)
         Rispondi(Premi("No"))
         f.c_tool_nuovo.PerformClick()
         Assert.Equal(2.0, Dati().FonBase)
-        Assert.Equal(2.0, f.FonBxNumber.NumValore)
+        Assert.Equal(2.0, f.c_fon_bx.NumValore)
         Assert.Equal("IS SuperFond - Nuovo file", f.Text)
     End Sub
 
@@ -75,32 +75,32 @@ Public Class SuperFondFileTest
         Apri()
         Dim fn As String = NuovoFile("sfd")
         Scrivi(f.c_tef_su, "75")
-        f.FalAttCheckBox.Checked = True
+        f.c_fal_att.Checked = True
         f.c_fon_app.Checked = True
         f.c_tabctr.SelectedTab = f.c_tabctr_fon
-        f.SolAggButton.PerformClick()
-        Scrivi(f.SolGrid, 1, 0, "Sisma")
-        Scrivi(f.SolGrid, 1, 2, "35")
+        f.c_sol_agg.PerformClick()
+        Scrivi(f.c_sol, 1, 0, "Sisma")
+        Scrivi(f.c_sol, 1, 2, "35")
         f.c_mcalc3.Checked = True
         f.c_ntc08_desc.Text = "Approccio scelto"
         Evento(f.c_ntc08_desc, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        f.MsiMet2Radio.Checked = True
+        f.c_msi_met2.Checked = True
         Rispondi(ScegliFile(fn))
         f.c_menu_file_salva_cn.PerformClick()
         Assert.True(File.Exists(fn))
         Assert.Equal("IS SuperFond - " & Path.GetFileName(fn), f.Text)
         ' Save writes to the same file with no dialog.
-        Scrivi(f.FonHzNumber, "0.8")
+        Scrivi(f.c_fon_hz, "0.8")
         f.c_menu_file_salva.PerformClick()
 
         Rispondi(Premi("No"))
         f.c_menu_file_nuovo.PerformClick()
-        Assert.Equal(1, f.SolGrid.GriNumRig)
+        Assert.Equal(1, f.c_sol.GriNumRig)
         Rispondi(Premi("No"), ScegliFile(fn))
         f.c_tool_apri.PerformClick()
-        Assert.Equal({75, 0.8}, {f.c_tef_su.NumValore, f.FonHzNumber.NumValore})
-        Assert.True(f.FalAttCheckBox.Checked AndAlso f.c_fon_app.Checked AndAlso f.c_mcalc3.Checked AndAlso f.MsiMet2Radio.Checked)
-        Assert.Equal({"Sisma", "Approccio scelto"}, {f.SolGrid.GriValoreStringa(1, 0), f.c_ntc08_desc.Text})
+        Assert.Equal({75, 0.8}, {f.c_tef_su.NumValore, f.c_fon_hz.NumValore})
+        Assert.True(f.c_fal_att.Checked AndAlso f.c_fon_app.Checked AndAlso f.c_mcalc3.Checked AndAlso f.c_msi_met2.Checked)
+        Assert.Equal({"Sisma", "Approccio scelto"}, {f.c_sol.GriValoreStringa(1, 0), f.c_ntc08_desc.Text})
         Assert.Equal(35.0, Dati().SolT(1))
     End Sub
 
@@ -182,11 +182,11 @@ Public Class SuperFondFileTest
         Dim esito As New List(Of String)
         Importa("3", Nothing, False, True, esito)
         Assert.Equal("Importazione riuscita", esito(0))
-        Assert.Equal(2, f.SolGrid.GriNumRig)
+        Assert.Equal(2, f.c_sol.GriNumRig)
         Assert.Equal({"GEO 1", "GEO 2"}, {Dati().SolNome(0), Dati().SolNome(1)})
-        Assert.Equal({800, 40, -25, 650.5}, {Dati().SolN(0), Dati().SolT(0), Dati().SolM(0), f.SolGrid.GriValoreNumero(1, 1)})
+        Assert.Equal({800, 40, -25, 650.5}, {Dati().SolN(0), Dati().SolT(0), Dati().SolM(0), f.c_sol.GriValoreNumero(1, 1)})
         ' The soil is the layer of the bearing plane, at -1.1 m; the ground is the top of the first.
-        Assert.Equal({25, 5, 80, 0.5}, {f.TefFiNumber.NumValore, Dati().TerCoe, Dati().TerSu, Dati().TerZ0})
+        Assert.Equal({25, 5, 80, 0.5}, {f.c_tef_fi.NumValore, Dati().TerCoe, Dati().TerSu, Dati().TerZ0})
 
         Importa(Nothing, "Trave T3", True, False, esito)
         Assert.Equal("STR 1", Dati().SolNome(0))

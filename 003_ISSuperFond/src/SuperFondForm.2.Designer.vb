@@ -39,7 +39,7 @@ Partial Class SuperFondForm
     Friend WithEvents c_tool_info As System.Windows.Forms.ToolStripButton
     Friend WithEvents c_tabcad As System.Windows.Forms.TabControl
     Friend WithEvents c_tabcad_cad As System.Windows.Forms.TabPage
-    Friend WithEvents CadControl As OmniaIS.CtrMiniCad
+    Friend WithEvents c_cad As OmniaIS.CtrMiniCad
     Friend WithEvents c_tabcad_rel As System.Windows.Forms.TabPage
     Friend WithEvents c_web As System.Windows.Forms.WebBrowser
     Friend WithEvents c_aprifile As System.Windows.Forms.OpenFileDialog

@@ -104,9 +104,9 @@ Partial Public Class SuperFondForm
         id.UMConvenzioni = g_dp.UnitaMisura
 
         'Crea disegno
-        CadControl.CadLivelli.Attiva("Disegno")
+        c_cad.CadLivelli.Attiva("Disegno")
         ' The "Disegno" layer is activated first so the model is drawn on that layer.
-        AppMod.ModelDisegna(_database.Modello, CadControl, id, rv)
+        AppMod.ModelDisegna(_database.Modello, c_cad, id, rv)
 
     End Sub
 

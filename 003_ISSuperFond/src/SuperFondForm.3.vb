@@ -13,19 +13,19 @@ Partial Public Class SuperFondForm
         c_tool_inp_txt.Visible = False
 
         'Crea il layer Modello
-        CadControl.CadSospendiDisegno = True
-        CadControl.CadLivelli.Crea("Modello", False)
-        CadControl.CadLivelli.StatoIntrappolabile("Modello") = False
-        CadControl.CadLivelli.StatoSelezionabile("Modello") = False
-        CadControl.CadLivelli.StatoLeggibile("Modello") = False
-        CadControl.CadSospendiDisegno = False
+        c_cad.CadSospendiDisegno = True
+        c_cad.CadLivelli.Crea("Modello", False)
+        c_cad.CadLivelli.StatoIntrappolabile("Modello") = False
+        c_cad.CadLivelli.StatoSelezionabile("Modello") = False
+        c_cad.CadLivelli.StatoLeggibile("Modello") = False
+        c_cad.CadSospendiDisegno = False
 
         'Attiva trappola
         CtrlAttivaTrappola(False, 50, 50, 0, 0)
 
         'Imposta le unita di misura per la visualizzazione
         'del terreno
-        TefZ0Number.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_tef_z0.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
         c_tef_coe.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Tensione)
         c_tef_su.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Tensione)
         c_tef_gd.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
@@ -33,60 +33,60 @@ Partial Public Class SuperFondForm
         c_tef_alph.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
 
         'Imposta le unita di misura per la falda
-        FalZ0Number.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FalGwNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
+        c_fal_z0.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fal_gw.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
 
         'Imposta le unita di misura per la fondazione
-        FonX0Number.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonZ0Number.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonBxNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonLyNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonHzNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonSaNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonSfNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
-        FonGNumber.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
+        c_fon_x0.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_z0.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_bx.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_ly.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_hz.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_sa.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_sf.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_fon_g.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Peso)
 
         'Imposta le unita di misura per le soll
-        SolX0Number.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
+        c_sol_x0.NumIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Lunghezza)
 
         'Imposta le dimensioni del griglia delle soll
-        SolGrid.GriTitoloRigAlt = 12
-        SolGrid.GriTitoloColLar = 12
+        c_sol.GriTitoloRigAlt = 12
+        c_sol.GriTitoloColLar = 12
         ' The row count set here is only the initial size. CtrlAggiorna sets GriNumRig again
         ' because the number of load cases changes with new, opened, pasted or imported models.
-        SolGrid.GriImposta(_database.Modello.Dati.SolNumero, 4, False)
+        c_sol.GriImposta(_database.Modello.Dati.SolNumero, 4, False)
 
-        SolGrid.GriTitoloColonne(0).Titolo = "Nome"
-        SolGrid.GriTitoloColonne(0).Descrizione = "Nome della condizione di carico"
-        SolGrid.GriTitoloColonne(0).Larghezza = 80
-        SolGrid.GriTitoloColonne(0).TipoDato = CtrGriStringhe.TabTipoDato.Stringa
+        c_sol.GriTitoloColonne(0).Titolo = "Nome"
+        c_sol.GriTitoloColonne(0).Descrizione = "Nome della condizione di carico"
+        c_sol.GriTitoloColonne(0).Larghezza = 80
+        c_sol.GriTitoloColonne(0).TipoDato = CtrGriStringhe.TabTipoDato.Stringa
 
-        SolGrid.GriTitoloColonne(1).Titolo = "N"
-        SolGrid.GriTitoloColonne(1).Descrizione = "Sforzo normale"
-        SolGrid.GriTitoloColonne(1).Larghezza = 80
-        SolGrid.GriTitoloColonne(1).TipoDato = CtrGriStringhe.TabTipoDato.Numero
-        SolGrid.GriTitoloColonne(1).TipoDatoGrandezza = UMisGrandezza.Forza
-        SolGrid.GriTitoloColonne(1).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-        SolGrid.GriTitoloColonne(1).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
-        SolGrid.GriTitoloColonne(1).TipoDatoOpzioniNumero.OrdineBase = -2
+        c_sol.GriTitoloColonne(1).Titolo = "N"
+        c_sol.GriTitoloColonne(1).Descrizione = "Sforzo normale"
+        c_sol.GriTitoloColonne(1).Larghezza = 80
+        c_sol.GriTitoloColonne(1).TipoDato = CtrGriStringhe.TabTipoDato.Numero
+        c_sol.GriTitoloColonne(1).TipoDatoGrandezza = UMisGrandezza.Forza
+        c_sol.GriTitoloColonne(1).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
+        c_sol.GriTitoloColonne(1).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
+        c_sol.GriTitoloColonne(1).TipoDatoOpzioniNumero.OrdineBase = -2
 
-        SolGrid.GriTitoloColonne(2).Titolo = "T"
-        SolGrid.GriTitoloColonne(2).Descrizione = "Sforzo trasversale"
-        SolGrid.GriTitoloColonne(2).Larghezza = 80
-        SolGrid.GriTitoloColonne(2).TipoDato = CtrGriStringhe.TabTipoDato.Numero
-        SolGrid.GriTitoloColonne(2).TipoDatoGrandezza = UMisGrandezza.Forza
-        SolGrid.GriTitoloColonne(2).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
-        SolGrid.GriTitoloColonne(2).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
-        SolGrid.GriTitoloColonne(2).TipoDatoOpzioniNumero.OrdineBase = -2
+        c_sol.GriTitoloColonne(2).Titolo = "T"
+        c_sol.GriTitoloColonne(2).Descrizione = "Sforzo trasversale"
+        c_sol.GriTitoloColonne(2).Larghezza = 80
+        c_sol.GriTitoloColonne(2).TipoDato = CtrGriStringhe.TabTipoDato.Numero
+        c_sol.GriTitoloColonne(2).TipoDatoGrandezza = UMisGrandezza.Forza
+        c_sol.GriTitoloColonne(2).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Forza)
+        c_sol.GriTitoloColonne(2).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
+        c_sol.GriTitoloColonne(2).TipoDatoOpzioniNumero.OrdineBase = -2
 
-        SolGrid.GriTitoloColonne(3).Titolo = "M"
-        SolGrid.GriTitoloColonne(3).Descrizione = "Momento antiorario"
-        SolGrid.GriTitoloColonne(3).Larghezza = 80
-        SolGrid.GriTitoloColonne(3).TipoDato = CtrGriStringhe.TabTipoDato.Numero
-        SolGrid.GriTitoloColonne(3).TipoDatoGrandezza = UMisGrandezza.Coppia
-        SolGrid.GriTitoloColonne(3).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Coppia)
-        SolGrid.GriTitoloColonne(3).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
-        SolGrid.GriTitoloColonne(3).TipoDatoOpzioniNumero.OrdineBase = -2
+        c_sol.GriTitoloColonne(3).Titolo = "M"
+        c_sol.GriTitoloColonne(3).Descrizione = "Momento antiorario"
+        c_sol.GriTitoloColonne(3).Larghezza = 80
+        c_sol.GriTitoloColonne(3).TipoDato = CtrGriStringhe.TabTipoDato.Numero
+        c_sol.GriTitoloColonne(3).TipoDatoGrandezza = UMisGrandezza.Coppia
+        c_sol.GriTitoloColonne(3).TipoDatoIndiceUnita = g_dp.UnitaMisura.IndiceTipologia(UMisConvenzioni.Tipologia.Coppia)
+        c_sol.GriTitoloColonne(3).TipoDatoOpzioniNumero.Arrotondamento = OpzTestoNumero.MetodoArrotondamento.Significative
+        c_sol.GriTitoloColonne(3).TipoDatoOpzioniNumero.OrdineBase = -2
 
     End Sub
 
@@ -96,9 +96,9 @@ Partial Public Class SuperFondForm
 
         Me.Text = g_dp.IntestazioneProgramma
         'Aggiorna dati del terreno
-        TefZ0Number.NumValore = _database.Modello.Dati.TerZ0
-        TefINumber.NumValore = _database.Modello.Dati.TerInclinazione
-        TefFiNumber.NumValore = _database.Modello.Dati.TerFi
+        c_tef_z0.NumValore = _database.Modello.Dati.TerZ0
+        c_tef_i.NumValore = _database.Modello.Dati.TerInclinazione
+        c_tef_fi.NumValore = _database.Modello.Dati.TerFi
         c_tef_coe.NumValore = _database.Modello.Dati.TerCoe
         c_tef_su.NumValore = _database.Modello.Dati.TerSu
         c_tef_gd.NumValore = _database.Modello.Dati.TerGd
@@ -109,38 +109,38 @@ Partial Public Class SuperFondForm
         c_tef_alph.NumValore = _database.Modello.Dati.TerAttivaResLatHmax
 
         'Agiorna dati della falda
-        FalAttCheckBox.Checked = _database.Modello.Dati.FalAttiva
-        FalZ0Number.NumValore = _database.Modello.Dati.FalZ0
-        FalGwNumber.NumValore = _database.Modello.Dati.FalGw
-        FalSsiCheckBox.Checked = _database.Modello.Dati.FalSottoSpinta
+        c_fal_att.Checked = _database.Modello.Dati.FalAttiva
+        c_fal_z0.NumValore = _database.Modello.Dati.FalZ0
+        c_fal_gw.NumValore = _database.Modello.Dati.FalGw
+        c_fal_ssi.Checked = _database.Modello.Dati.FalSottoSpinta
 
         'Aggiorna dati della fondazione
-        FonX0Number.NumValore = _database.Modello.Dati.FonX0
-        FonZ0Number.NumValore = _database.Modello.Dati.FonZ0
-        FonINumber.NumValore = _database.Modello.Dati.FonInclinazione
-        FonBxNumber.NumValore = _database.Modello.Dati.FonBase
-        FonLyNumber.NumValore = _database.Modello.Dati.FonLunghezza
-        FonHzNumber.NumValore = _database.Modello.Dati.FonAltezza
-        FonSaNumber.NumValore = _database.Modello.Dati.FonSottofondoAltezza
-        FonSfNumber.NumValore = _database.Modello.Dati.FonSottofondoFuoriuscita
-        FonGNumber.NumValore = _database.Modello.Dati.FonGamma
+        c_fon_x0.NumValore = _database.Modello.Dati.FonX0
+        c_fon_z0.NumValore = _database.Modello.Dati.FonZ0
+        c_fon_i.NumValore = _database.Modello.Dati.FonInclinazione
+        c_fon_bx.NumValore = _database.Modello.Dati.FonBase
+        c_fon_ly.NumValore = _database.Modello.Dati.FonLunghezza
+        c_fon_hz.NumValore = _database.Modello.Dati.FonAltezza
+        c_fon_sa.NumValore = _database.Modello.Dati.FonSottofondoAltezza
+        c_fon_sf.NumValore = _database.Modello.Dati.FonSottofondoFuoriuscita
+        c_fon_g.NumValore = _database.Modello.Dati.FonGamma
         c_fon_app.Checked = _database.Modello.Dati.FonUsaPesoProprio
 
         'Aggiorna dati delle soll
-        SolX0Number.NumValore = _database.Modello.Dati.SolX0
-        SolGrid.GriNumRig = _database.Modello.Dati.SolNumero
+        c_sol_x0.NumValore = _database.Modello.Dati.SolX0
+        c_sol.GriNumRig = _database.Modello.Dati.SolNumero
         For i As Integer = 0 To _database.Modello.Dati.SolNumero - 1
             ' Row titles are 1-based: index 0 shows as "1" with the description "Cond. 1".
-            SolGrid.GriTitoloRighe(i).Titolo = (i + 1)
-            SolGrid.GriTitoloRighe(i).Descrizione = "Cond. " & (i + 1)
-            SolGrid.GriValoreStringa(i, 0) = _database.Modello.Dati.SolNome(i)
-            SolGrid.GriValoreNumero(i, 1) = _database.Modello.Dati.SolN(i)
-            SolGrid.GriValoreNumero(i, 2) = _database.Modello.Dati.SolT(i)
-            SolGrid.GriValoreNumero(i, 3) = _database.Modello.Dati.SolM(i)
+            c_sol.GriTitoloRighe(i).Titolo = (i + 1)
+            c_sol.GriTitoloRighe(i).Descrizione = "Cond. " & (i + 1)
+            c_sol.GriValoreStringa(i, 0) = _database.Modello.Dati.SolNome(i)
+            c_sol.GriValoreNumero(i, 1) = _database.Modello.Dati.SolN(i)
+            c_sol.GriValoreNumero(i, 2) = _database.Modello.Dati.SolT(i)
+            c_sol.GriValoreNumero(i, 3) = _database.Modello.Dati.SolM(i)
         Next
 
         'Aggiorna dati del calcolo/verifica
-        SolAabCheckBox.Checked = _database.Modello.Dati.SolApplicaAllaBase
+        c_sol_aab.Checked = _database.Modello.Dati.SolApplicaAllaBase
 
         'Aggiorna el opzioni di calcolo
         Select Case _database.Modello.Dati.Metodo
@@ -178,36 +178,36 @@ Partial Public Class SuperFondForm
             ' A seismic method not listed here leaves all three radio buttons in their previous
             ' state.
             Case Geo.MCalFondSupFattoriSisma.Met0
-                MsiMet0Radio.Checked = True
+                c_msi_met0.Checked = True
             Case Geo.MCalFondSupFattoriSisma.Met1
-                MsiMet1Radio.Checked = True
+                c_msi_met1.Checked = True
             Case Geo.MCalFondSupFattoriSisma.Met2
-                MsiMet2Radio.Checked = True
+                c_msi_met2.Checked = True
         End Select
 
         'Opzioni normative
         c_dm88_qlim.NumValore = _database.Modello.Dati.NormaDM88FsQlim
-        Dm88ChtNumber.NumValore = _database.Modello.Dati.NormaDM88FsSlit
-        Dm88KhNumber.NumValore = _database.Modello.Dati.NormaDM88SismaKh
+        c_dm88_cht.NumValore = _database.Modello.Dati.NormaDM88FsSlit
+        c_dm88_kh.NumValore = _database.Modello.Dati.NormaDM88SismaKh
 
-        Ec7GaGNumber.NumValore = _database.Modello.Dati.NormaEC7GammaAzG
-        Ec7GfiNumber.NumValore = _database.Modello.Dati.NormaEC7GammaFi
-        Ec7GcoeNumber.NumValore = _database.Modello.Dati.NormaEC7GammaCoe
-        Ec7GsuNumber.NumValore = _database.Modello.Dati.NormaEC7GammaSu
-        Ec7GrvNumber.NumValore = _database.Modello.Dati.NormaEC7GammaRv
-        Ec7GrhNumber.NumValore = _database.Modello.Dati.NormaEC7GammaRh
-        Ec7GreNumber.NumValore = _database.Modello.Dati.NormaEC7GammaRe
+        c_ec7_gaG.NumValore = _database.Modello.Dati.NormaEC7GammaAzG
+        c_ec7_gfi.NumValore = _database.Modello.Dati.NormaEC7GammaFi
+        c_ec7_gcoe.NumValore = _database.Modello.Dati.NormaEC7GammaCoe
+        c_ec7_gsu.NumValore = _database.Modello.Dati.NormaEC7GammaSu
+        c_ec7_grv.NumValore = _database.Modello.Dati.NormaEC7GammaRv
+        c_ec7_grh.NumValore = _database.Modello.Dati.NormaEC7GammaRh
+        c_ec7_gre.NumValore = _database.Modello.Dati.NormaEC7GammaRe
 
         c_ntc08_desc.Text = _database.Modello.Dati.NormaNTC08DescrAppr
-        GaG1fNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsAzG1f
-        GaG1sNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsAzG1s
-        GfiNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsMatFi
-        GcoeNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsMatCoe
-        GsuNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsMatSu
-        GgtNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsMatGt
-        GRcpNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsResCPo
-        GRscNumericField.NumValore = _database.Modello.Dati.NormaNTC08FsResSco
-        Ntc08KhNumber.NumValore = _database.Modello.Dati.NormaNTC08SismaKh
+        c_ntc08_gaG1f.NumValore = _database.Modello.Dati.NormaNTC08FsAzG1f
+        c_ntc08_gaG1s.NumValore = _database.Modello.Dati.NormaNTC08FsAzG1s
+        c_ntc08_gfi.NumValore = _database.Modello.Dati.NormaNTC08FsMatFi
+        c_ntc08_gcoe.NumValore = _database.Modello.Dati.NormaNTC08FsMatCoe
+        c_ntc08_gsu.NumValore = _database.Modello.Dati.NormaNTC08FsMatSu
+        c_ntc08_ggt.NumValore = _database.Modello.Dati.NormaNTC08FsMatGt
+        c_ntc08_gRcp.NumValore = _database.Modello.Dati.NormaNTC08FsResCPo
+        c_ntc08_gRsc.NumValore = _database.Modello.Dati.NormaNTC08FsResSco
+        c_ntc08_kh.NumValore = _database.Modello.Dati.NormaNTC08SismaKh
 
     End Sub
 
@@ -447,18 +447,18 @@ Partial Public Class SuperFondForm
         If (px <= 0) Then Exit Sub
         If (py <= 0) Then Exit Sub
 
-        CadControl.CadTrappolaGrigliaPassoX = px
-        CadControl.CadTrappolaGrigliaPassoY = py
-        CadControl.CadTrappolaGrigliaOrigine = New G2dPunto(ox, oy)
+        c_cad.CadTrappolaGrigliaPassoX = px
+        c_cad.CadTrappolaGrigliaPassoY = py
+        c_cad.CadTrappolaGrigliaOrigine = New G2dPunto(ox, oy)
         If (att) Then
             ' All other snap types are switched off first, so the grid is the only active one.
-            CadControl.CadTrappolaAttivaTutti(False)
-            CadControl.CadTrappolaAttivaTipo(CadTipoTrappola.Griglia, True)
-            CadControl.CadTrappolaAttiva = True
+            c_cad.CadTrappolaAttivaTutti(False)
+            c_cad.CadTrappolaAttivaTipo(CadTipoTrappola.Griglia, True)
+            c_cad.CadTrappolaAttiva = True
         Else
             ' Pitch and origin are still stored when snapping is disabled, so enabling it again
             ' later reuses them.
-            CadControl.CadTrappolaAttiva = False
+            c_cad.CadTrappolaAttiva = False
         End If
 
     End Sub
@@ -467,12 +467,12 @@ Partial Public Class SuperFondForm
     Friend Sub CtrlAggiornaMenuCad()
 
         ' The menu shows as checked only if snapping is on and the grid is among the active types.
-        c_cmcad_gri.Checked = CadControl.CadTrappolaAttiva AndAlso _
-                              CadControl.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
-        c_cmcad_grix.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoX)
-        c_cmcad_griy.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaPassoY)
-        c_cmcad_grix0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.x)
-        c_cmcad_griy0.Text = String.Format("{0:R}", CadControl.CadTrappolaGrigliaOrigine.y)
+        c_cmcad_gri.Checked = c_cad.CadTrappolaAttiva AndAlso _
+                              c_cad.CadTrappolaTipoAttivo(CadTipoTrappola.Griglia)
+        c_cmcad_grix.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoX)
+        c_cmcad_griy.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaPassoY)
+        c_cmcad_grix0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.x)
+        c_cmcad_griy0.Text = String.Format("{0:R}", c_cad.CadTrappolaGrigliaOrigine.y)
 
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class SuperFondForm
         ' restored), not on every resize. m_wsold keeps the last state seen.
         If (Me.WindowState = Me.m_wsold) Then Exit Sub
 
-        CadControl.CadVistaOttimizza()
+        c_cad.CadVistaOttimizza()
         m_wsold = Me.WindowState
 
     End Sub
@@ -564,7 +564,7 @@ Partial Public Class SuperFondForm
     End Sub
 
     '********************************************************************
-    Private Sub c_cad_ISCadMouseClick(ByVal sender As Object, ByVal e As CtrMiniCad.ISCadMouseEventArgs) Handles CadControl.ISCadMouseClick
+    Private Sub c_cad_ISCadMouseClick(ByVal sender As Object, ByVal e As CtrMiniCad.ISCadMouseEventArgs) Handles c_cad.ISCadMouseClick
 
         If (m_evoff) Then Exit Sub
 
@@ -574,7 +574,7 @@ Partial Public Class SuperFondForm
     End Sub
 
     '********************************************************************
-    Private Sub c_cad_ISCadMouseMove(ByVal sender As Object, ByVal e As CtrMiniCad.ISCadMouseEventArgs) Handles CadControl.ISCadMouseMove
+    Private Sub c_cad_ISCadMouseMove(ByVal sender As Object, ByVal e As CtrMiniCad.ISCadMouseEventArgs) Handles c_cad.ISCadMouseMove
 
         'Aggiorna posizione cursore
         c_status_mouse.Text = String.Format("{0:N2}", e.TrappolaPuntoReale.x) & ";" & String.Format("{0:N2}", e.TrappolaPuntoReale.y)
@@ -598,7 +598,7 @@ Partial Public Class SuperFondForm
 
     End Sub
 
-    Private Sub c_tef_z0_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles TefZ0Number.ISNumTextChanging
+    Private Sub c_tef_z0_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_tef_z0.ISNumTextChanging
 
         ' ConsentiModifica is set to True only after the model accepts the value. If the setter
         ' throws, the exception is swallowed and the flag is not set to True.
@@ -611,13 +611,13 @@ Partial Public Class SuperFondForm
 
     End Sub
 
-    Private Sub c_tef_z0_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TefZ0Number.ISNumTextChanged
+    Private Sub c_tef_z0_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_tef_z0.ISNumTextChanged
 
         ' Redrawing is not gated by m_evoff. It runs even when the model was not written.
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_tef_i_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles TefINumber.ISNumTextChanging
+    Private Sub c_tef_i_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_tef_i.ISNumTextChanging
 
 
         If (m_evoff) Then Exit Sub
@@ -629,12 +629,12 @@ Partial Public Class SuperFondForm
 
     End Sub
 
-    Private Sub c_tef_i_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TefINumber.ISNumTextChanged
+    Private Sub c_tef_i_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_tef_i.ISNumTextChanged
 
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_tef_fi_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles TefFiNumber.ISNumTextChanging
+    Private Sub c_tef_fi_ISNumTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_tef_fi.ISNumTextChanging
 
         If (m_evoff) Then Exit Sub
         ' In demo mode the friction angle cannot be edited, and the change is explicitly refused.
@@ -652,7 +652,7 @@ Partial Public Class SuperFondForm
 
     End Sub
 
-    Private Sub c_tef_fi_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TefFiNumber.ISNumTextChanged
+    Private Sub c_tef_fi_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_tef_fi.ISNumTextChanged
 
         DisAggiorna(False)
     End Sub

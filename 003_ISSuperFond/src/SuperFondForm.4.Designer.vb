@@ -11,7 +11,7 @@ Partial Class SuperFondForm
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents SolutionSaveButton As System.Windows.Forms.Button
+    Friend WithEvents c_sol_svu As System.Windows.Forms.Button
     Friend WithEvents c_status_info As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents c_status_mouse As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents c_msg_box As OmniaIS.AppMsgMessageBox
@@ -41,20 +41,20 @@ Partial Class SuperFondForm
     Friend WithEvents c_mcalc3 As System.Windows.Forms.RadioButton
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents Label30 As System.Windows.Forms.Label
-    Friend WithEvents GaG1sNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gaG1s As OmniaIS.CtrNumero
     Friend WithEvents Label31 As System.Windows.Forms.Label
-    Friend WithEvents GfiNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gfi As OmniaIS.CtrNumero
     Friend WithEvents Label32 As System.Windows.Forms.Label
-    Friend WithEvents GcoeNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gcoe As OmniaIS.CtrNumero
     Friend WithEvents Label33 As System.Windows.Forms.Label
-    Friend WithEvents GsuNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gsu As OmniaIS.CtrNumero
     Friend WithEvents Label34 As System.Windows.Forms.Label
-    Friend WithEvents GRcpNumericField As OmniaIS.CtrNumero
-    Friend WithEvents GRscNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gRcp As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gRsc As OmniaIS.CtrNumero
     Friend WithEvents Label35 As System.Windows.Forms.Label
-    Friend WithEvents GaG1fNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_gaG1f As OmniaIS.CtrNumero
     Friend WithEvents Label28 As System.Windows.Forms.Label
-    Friend WithEvents GgtNumericField As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_ggt As OmniaIS.CtrNumero
     Friend WithEvents c_panter0 As System.Windows.Forms.Panel
     Friend WithEvents c_panter1 As System.Windows.Forms.Panel
     Friend WithEvents c_panfon0 As System.Windows.Forms.Panel

@@ -118,7 +118,7 @@ Partial Public Class SuperFondForm
   End Sub
 
 
-  Private Sub c_fal_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FalZ0Number.ISNumTextChanging
+  Private Sub c_fal_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fal_z0.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FalZ0 = e.ValoreNuovo
@@ -128,11 +128,11 @@ Partial Public Class SuperFondForm
     End Try
 
   End Sub
-  Private Sub c_fal_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FalZ0Number.ISNumTextChanged
+  Private Sub c_fal_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_z0.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fal_gw_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FalGwNumber.ISNumTextChanging
+  Private Sub c_fal_gw_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fal_gw.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FalGw = e.ValoreNuovo
@@ -141,22 +141,22 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fal_gw_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FalGwNumber.ISNumTextChanged
+  Private Sub c_fal_gw_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_gw.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_fal_att_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FalAttCheckBox.CheckedChanged
+  Private Sub c_fal_att_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_att.CheckedChanged
     If m_evoff Then Exit Sub
-    _database.Modello.Dati.FalAttiva = FalAttCheckBox.Checked
+    _database.Modello.Dati.FalAttiva = c_fal_att.Checked
     DisAggiorna()
   End Sub
-  Private Sub c_fal_ssi_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FalSsiCheckBox.CheckedChanged
+  Private Sub c_fal_ssi_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles c_fal_ssi.CheckedChanged
     If m_evoff Then Exit Sub
     ' This is stored independently of FalAttiva. The two checkboxes do not gate each other here.
-    _database.Modello.Dati.FalSottoSpinta = FalSsiCheckBox.Checked
+    _database.Modello.Dati.FalSottoSpinta = c_fal_ssi.Checked
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonX0Number.ISNumTextChanging
+  Private Sub c_fon_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_x0.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonX0 = e.ValoreNuovo
@@ -165,11 +165,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonX0Number.ISNumTextChanged
+  Private Sub c_fon_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_x0.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonZ0Number.ISNumTextChanging
+  Private Sub c_fon_z0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_z0.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonZ0 = e.ValoreNuovo
@@ -178,11 +178,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonZ0Number.ISNumTextChanged
+  Private Sub c_fon_z0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_z0.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_i_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonINumber.ISNumTextChanging
+  Private Sub c_fon_i_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_i.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonInclinazione = e.ValoreNuovo
@@ -191,11 +191,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_i_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonINumber.ISNumTextChanged
+  Private Sub c_fon_i_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_i.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_bx_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonBxNumber.ISNumTextChanging
+  Private Sub c_fon_bx_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_bx.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonBase = e.ValoreNuovo
@@ -204,11 +204,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_bx_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonBxNumber.ISNumTextChanged
+  Private Sub c_fon_bx_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_bx.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_ly_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonLyNumber.ISNumTextChanging
+  Private Sub c_fon_ly_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_ly.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonLunghezza = e.ValoreNuovo
@@ -217,11 +217,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_ly_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonLyNumber.ISNumTextChanged
+  Private Sub c_fon_ly_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_ly.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_hz_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonHzNumber.ISNumTextChanging
+  Private Sub c_fon_hz_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_hz.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonAltezza = e.ValoreNuovo
@@ -231,11 +231,11 @@ Partial Public Class SuperFondForm
     End Try
 
   End Sub
-  Private Sub c_fon_hz_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonHzNumber.ISNumTextChanged
+  Private Sub c_fon_hz_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_hz.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_sa_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonSaNumber.ISNumTextChanging
+  Private Sub c_fon_sa_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_sa.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonSottofondoAltezza = e.ValoreNuovo
@@ -244,11 +244,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_sa_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonSaNumber.ISNumTextChanged
+  Private Sub c_fon_sa_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_sa.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_sf_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonSfNumber.ISNumTextChanging
+  Private Sub c_fon_sf_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_sf.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonSottofondoFuoriuscita = e.ValoreNuovo
@@ -257,11 +257,11 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_sf_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonSfNumber.ISNumTextChanged
+  Private Sub c_fon_sf_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_sf.ISNumTextChanged
     DisAggiorna()
   End Sub
 
-  Private Sub c_fon_g_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles FonGNumber.ISNumTextChanging
+  Private Sub c_fon_g_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_fon_g.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.FonGamma = e.ValoreNuovo
@@ -270,7 +270,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_fon_g_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles FonGNumber.ISNumTextChanged
+  Private Sub c_fon_g_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_fon_g.ISNumTextChanged
     DisAggiorna()
   End Sub
 
@@ -280,7 +280,7 @@ Partial Public Class SuperFondForm
     _database.Modello.Dati.FonUsaPesoProprio = c_fon_app.Checked
     DisAggiorna()
   End Sub
-  Private Sub c_sol_ISGriTextChanging(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles SolGrid.ISGriTextChanging
+  Private Sub c_sol_ISGriTextChanging(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_sol.ISGriTextChanging
     ' iv holds the numeric cell value before it is assigned to the model.
     Dim iv As Double
     If m_evoff Then Exit Sub
@@ -316,10 +316,10 @@ Partial Public Class SuperFondForm
   ''' This runs after a cell edit has been accepted, and redraws the preview with the updated soil
   ''' rows.
   ''' </summary>
-  Private Sub c_sol_ISGriTextChanged(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles SolGrid.ISGriTextChanged
+  Private Sub c_sol_ISGriTextChanged(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriIndexEventArgs) Handles c_sol.ISGriTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_sol_ISGriSelectedIndexChanged(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriSelectedIndexChangedEventArgs) Handles SolGrid.ISGriSelectedIndexChanged
+  Private Sub c_sol_ISGriSelectedIndexChanged(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriSelectedIndexChangedEventArgs) Handles c_sol.ISGriSelectedIndexChanged
     If m_evoff Then Exit Sub
     ' Changing the selected row refills the controls from the model. The guard keeps that refill
     ' from writing back.
@@ -332,10 +332,10 @@ Partial Public Class SuperFondForm
   ''' The pasted region has already been written to the model by the paste handler, so only a redraw
   ''' is needed here.
   ''' </summary>
-  Private Sub c_sol_ISGriRegionPasted(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles SolGrid.ISGriRegionPasted
+  Private Sub c_sol_ISGriRegionPasted(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriSelectionEventArgs) Handles c_sol.ISGriRegionPasted
     DisAggiorna()
   End Sub
-  Private Sub c_sol_ISGriPaste(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles SolGrid.ISGriPaste
+  Private Sub c_sol_ISGriPaste(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriClipboardEventArgs) Handles c_sol.ISGriPaste
     ' i runs over the pasted rows, from 0 to NumRig-1.
     Dim i As Integer
     If m_evoff Then Exit Sub
@@ -374,7 +374,7 @@ Partial Public Class SuperFondForm
     DisAggiorna(True)
     m_evoff = False
   End Sub
-  Private Sub c_sol_agg_Click(sender As System.Object, e As System.EventArgs) Handles SolAggButton.Click
+  Private Sub c_sol_agg_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_agg.Click
     Try
       _database.Modello.Dati.SolAggiungi()
     Catch ex As Exception
@@ -388,8 +388,8 @@ Partial Public Class SuperFondForm
     DisAggiorna()
     m_evoff = False
   End Sub
-  Private Sub c_sol_eli_Click(sender As System.Object, e As System.EventArgs) Handles SolEliButton.Click
-    Dim irig As Integer = SolGrid.GriSelRig
+  Private Sub c_sol_eli_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_eli.Click
+    Dim irig As Integer = c_sol.GriSelRig
     ' A selection outside 0 to SolNumero-1, such as -1 when no row is selected, falls back to the
     ' last row. For example, with 4 rows and selection -1, row 3 is deleted. With no rows, irig
     ' becomes -1 and nothing happens.
@@ -407,7 +407,7 @@ Partial Public Class SuperFondForm
       m_evoff = False
     End If
   End Sub
-  Private Sub c_sol_svu_Click(sender As System.Object, e As System.EventArgs) Handles SolutionSaveButton.Click
+  Private Sub c_sol_svu_Click(sender As System.Object, e As System.EventArgs) Handles c_sol_svu.Click
     ' With no rows there is nothing to clear, and the refresh is skipped.
     If _database.Modello.Dati.SolNumero > 0 Then
       Try
@@ -422,7 +422,7 @@ Partial Public Class SuperFondForm
       m_evoff = False
     End If
   End Sub
-  Private Sub c_sol_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles SolX0Number.ISNumTextChanging
+  Private Sub c_sol_x0_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_sol_x0.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.SolX0 = e.ValoreNuovo
@@ -431,13 +431,13 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_sol_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles SolX0Number.ISNumTextChanged
+  Private Sub c_sol_x0_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_sol_x0.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_sol_aab_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles SolAabCheckBox.CheckedChanged
+  Private Sub c_sol_aab_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles c_sol_aab.CheckedChanged
     If m_evoff Then Exit Sub
     ' The checkbox state is stored directly in the model, followed by a redraw.
-    _database.Modello.Dati.SolApplicaAllaBase = SolAabCheckBox.Checked
+    _database.Modello.Dati.SolApplicaAllaBase = c_sol_aab.Checked
     DisAggiorna()
   End Sub
   Private Sub c_mcalc0_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles c_mcalc0.CheckedChanged
@@ -507,7 +507,7 @@ Partial Public Class SuperFondForm
   Private Sub c_dm88_qlim_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_qlim.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_dm88_cht_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Dm88ChtNumber.ISNumTextChanging
+  Private Sub c_dm88_cht_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_dm88_cht.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaDM88FsSlit = e.ValoreNuovo
@@ -516,10 +516,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_dm88_cht_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Dm88ChtNumber.ISNumTextChanged
+  Private Sub c_dm88_cht_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_cht.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_dm88_kh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Dm88KhNumber.ISNumTextChanging
+  Private Sub c_dm88_kh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_dm88_kh.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaDM88SismaKh = e.ValoreNuovo
@@ -528,7 +528,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_dm88_kh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Dm88KhNumber.ISNumTextChanged
+  Private Sub c_dm88_kh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_dm88_kh.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_dm88_sugg_Click(sender As System.Object, e As System.EventArgs) Handles c_dm88_sugg.Click
@@ -556,7 +556,7 @@ Partial Public Class SuperFondForm
     m_evoff = False
   End Sub
 
-  Private Sub c_ec7_gaG_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GaGNumber.ISNumTextChanging
+  Private Sub c_ec7_gaG_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gaG.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaAzG = e.ValoreNuovo
@@ -565,10 +565,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gaG_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GaGNumber.ISNumTextChanged
+  Private Sub c_ec7_gaG_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gaG.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gfi_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GfiNumber.ISNumTextChanging
+  Private Sub c_ec7_gfi_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gfi.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaFi = e.ValoreNuovo
@@ -577,10 +577,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gfi_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GfiNumber.ISNumTextChanged
+  Private Sub c_ec7_gfi_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gfi.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gcoe_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GcoeNumber.ISNumTextChanging
+  Private Sub c_ec7_gcoe_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gcoe.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaCoe = e.ValoreNuovo
@@ -589,10 +589,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gcoe_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GcoeNumber.ISNumTextChanged
+  Private Sub c_ec7_gcoe_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gcoe.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gsu_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GsuNumber.ISNumTextChanging
+  Private Sub c_ec7_gsu_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gsu.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaSu = e.ValoreNuovo
@@ -601,10 +601,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gsu_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GsuNumber.ISNumTextChanged
+  Private Sub c_ec7_gsu_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gsu.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_grv_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GrvNumber.ISNumTextChanging
+  Private Sub c_ec7_grv_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_grv.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRv = e.ValoreNuovo
@@ -613,10 +613,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_grv_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GrvNumber.ISNumTextChanged
+  Private Sub c_ec7_grv_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_grv.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_grh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GrhNumber.ISNumTextChanging
+  Private Sub c_ec7_grh_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_grh.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRh = e.ValoreNuovo
@@ -625,10 +625,10 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_grh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GrhNumber.ISNumTextChanged
+  Private Sub c_ec7_grh_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_grh.ISNumTextChanged
     DisAggiorna()
   End Sub
-  Private Sub c_ec7_gre_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles Ec7GreNumber.ISNumTextChanging
+  Private Sub c_ec7_gre_ISNumTextChanging(sender As System.Object, e As OmniaIS.CtrNumero.ISNumTextChangingEventArgs) Handles c_ec7_gre.ISNumTextChanging
     If m_evoff Then Exit Sub
     Try
       _database.Modello.Dati.NormaEC7GammaRe = e.ValoreNuovo
@@ -637,7 +637,7 @@ Partial Public Class SuperFondForm
 
     End Try
   End Sub
-  Private Sub c_ec7_gre_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles Ec7GreNumber.ISNumTextChanged
+  Private Sub c_ec7_gre_ISNumTextChanged(sender As System.Object, e As System.EventArgs) Handles c_ec7_gre.ISNumTextChanged
     DisAggiorna()
   End Sub
   Private Sub c_ntc08_desc_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles c_ntc08_desc.KeyDown

@@ -16,7 +16,7 @@ Partial Public Class SuperFondForm
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gaG1f_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GaG1fNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gaG1f_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gaG1f.ISNumTextChanging
         ' While m_evoff is True, the new value is neither stored nor has ConsentiModifica set.
         If m_evoff Then Exit Sub
         Try
@@ -31,11 +31,11 @@ Partial Public Class SuperFondForm
     ''' This handler has no m_evoff guard, so DisAggiorna also runs while a refresh is writing into
     ''' this control.
     ''' </summary>
-    Private Sub c_ntc08_gaG1f_ISNumTextChanged(sender As Object, e As EventArgs) Handles GaG1fNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gaG1f_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gaG1f.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gaG1s_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GaG1sNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gaG1s_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gaG1s.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsAzG1s = e.ValoreNuovo
@@ -43,11 +43,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gaG1s_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GaG1sNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gaG1s_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_ntc08_gaG1s.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gfi_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GfiNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gfi_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gfi.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatFi = e.ValoreNuovo
@@ -55,11 +55,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gfi_ISNumTextChanged(sender As Object, e As EventArgs) Handles GfiNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gfi_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gfi.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gcoe_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GcoeNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gcoe_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gcoe.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatCoe = e.ValoreNuovo
@@ -67,11 +67,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gcoe_ISNumTextChanged(sender As Object, e As EventArgs) Handles GcoeNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gcoe_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gcoe.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gsu_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GsuNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gsu_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gsu.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatSu = e.ValoreNuovo
@@ -79,11 +79,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gsu_ISNumTextChanged(sender As Object, e As EventArgs) Handles GsuNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gsu_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gsu.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_ggt_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GgtNumericField.ISNumTextChanging
+    Private Sub c_ntc08_ggt_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_ggt.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsMatGt = e.ValoreNuovo
@@ -91,11 +91,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_ggt_ISNumTextChanged(sender As Object, e As EventArgs) Handles GgtNumericField.ISNumTextChanged
+    Private Sub c_ntc08_ggt_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_ggt.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gRcp_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles GRcpNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gRcp_ISNumTextChanging(ByVal sender As Object, ByVal e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gRcp.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsResCPo = e.ValoreNuovo
@@ -103,11 +103,11 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gRcp_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GRcpNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gRcp_ISNumTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles c_ntc08_gRcp.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
-    Private Sub c_ntc08_gRsc_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles GRscNumericField.ISNumTextChanging
+    Private Sub c_ntc08_gRsc_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_gRsc.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08FsResSco = e.ValoreNuovo
@@ -115,12 +115,12 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_gRsc_ISNumTextChanged(sender As Object, e As EventArgs) Handles GRscNumericField.ISNumTextChanged
+    Private Sub c_ntc08_gRsc_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_gRsc.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
     ' Parametro sismico Kh
-    Private Sub c_ntc08_kh_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles Ntc08KhNumber.ISNumTextChanging
+    Private Sub c_ntc08_kh_ISNumTextChanging(sender As Object, e As CtrNumero.ISNumTextChangingEventArgs) Handles c_ntc08_kh.ISNumTextChanging
         If m_evoff Then Exit Sub
         Try
             _database.Modello.Dati.NormaNTC08SismaKh = e.ValoreNuovo
@@ -128,7 +128,7 @@ Partial Public Class SuperFondForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub c_ntc08_kh_ISNumTextChanged(sender As Object, e As EventArgs) Handles Ntc08KhNumber.ISNumTextChanged
+    Private Sub c_ntc08_kh_ISNumTextChanged(sender As Object, e As EventArgs) Handles c_ntc08_kh.ISNumTextChanged
         DisAggiorna(False)
     End Sub
 
@@ -193,28 +193,28 @@ Partial Public Class SuperFondForm
 
 #Region "CONTROLLI DEI CAMPI DI INPUT - Metodo fattori di sisma"
 
-    Private Sub c_msi_met0_CheckedChanged(sender As Object, e As System.EventArgs) Handles MsiMet0Radio.CheckedChanged
+    Private Sub c_msi_met0_CheckedChanged(sender As Object, e As System.EventArgs) Handles c_msi_met0.CheckedChanged
         If m_evoff Then Exit Sub
         ' CheckedChanged fires both on the button being cleared and on the one being selected.
         ' Testing Checked means only the newly selected method is stored and DisAggiorna runs
         ' once.
-        If MsiMet0Radio.Checked Then
+        If c_msi_met0.Checked Then
             _database.Modello.Dati.MetodoSisma = OmniaIS.Geo.MCalFondSupFattoriSisma.FsSimp
             DisAggiorna(False)
         End If
     End Sub
 
-    Private Sub c_msi_met1_CheckedChanged(sender As Object, e As System.EventArgs) Handles MsiMet1Radio.CheckedChanged
+    Private Sub c_msi_met1_CheckedChanged(sender As Object, e As System.EventArgs) Handles c_msi_met1.CheckedChanged
         If m_evoff Then Exit Sub
-        If MsiMet1Radio.Checked Then
+        If c_msi_met1.Checked Then
             _database.Modello.Dati.MetodoSisma = OmniaIS.Geo.MCalFondSupFattoriSisma.FsSimpNTC14
             DisAggiorna(False)
         End If
     End Sub
 
-    Private Sub c_msi_met2_CheckedChanged(sender As Object, e As System.EventArgs) Handles MsiMet2Radio.CheckedChanged
+    Private Sub c_msi_met2_CheckedChanged(sender As Object, e As System.EventArgs) Handles c_msi_met2.CheckedChanged
         If m_evoff Then Exit Sub
-        If MsiMet2Radio.Checked Then
+        If c_msi_met2.Checked Then
             _database.Modello.Dati.MetodoSisma = OmniaIS.Geo.MCalFondSupFattoriSisma.FsEurocodice8
             DisAggiorna(False)
         End If
@@ -420,7 +420,7 @@ Partial Public Class SuperFondForm
         If m_evoff Then Exit Sub
         ' Zoom, pan and optimise go through the command queue, so they show up in its count and
         ' can be cancelled like other commands.
-        c_cmd_coda.Avvia(New AppComandiStandard.CadOttimizza(CadControl))
+        c_cmd_coda.Avvia(New AppComandiStandard.CadOttimizza(c_cad))
     End Sub
 
     Private Sub c_cmcad_rid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_rid.Click
@@ -434,17 +434,17 @@ Partial Public Class SuperFondForm
 
     Private Sub c_cmcad_zoomin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomin.Click
         If m_evoff Then Exit Sub
-        c_cmd_coda.Avvia(New AppComandiStandard.CadZoomIn(CadControl))
+        c_cmd_coda.Avvia(New AppComandiStandard.CadZoomIn(c_cad))
     End Sub
 
     Private Sub c_cmcad_zoomout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_zoomout.Click
         If m_evoff Then Exit Sub
-        c_cmd_coda.Avvia(New AppComandiStandard.CadZoomOut(CadControl))
+        c_cmd_coda.Avvia(New AppComandiStandard.CadZoomOut(c_cad))
     End Sub
 
     Private Sub c_cmcad_tra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c_cmcad_tra.Click
         If m_evoff Then Exit Sub
-        c_cmd_coda.Avvia(New AppComandiStandard.CadPan(CadControl))
+        c_cmd_coda.Avvia(New AppComandiStandard.CadPan(c_cad))
     End Sub
 
     ''' <summary>

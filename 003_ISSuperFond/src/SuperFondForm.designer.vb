@@ -16,7 +16,7 @@ Partial Class SuperFondForm
         Me.c_splcont = New System.Windows.Forms.SplitContainer()
         Me.c_tabcad = New System.Windows.Forms.TabControl()
         Me.c_tabcad_cad = New System.Windows.Forms.TabPage()
-        Me.CadControl = New OmniaIS.CtrMiniCad()
+        Me.c_cad = New OmniaIS.CtrMiniCad()
         Me.c_cmcad = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.c_cmcad_ott = New System.Windows.Forms.ToolStripMenuItem()
         Me.c_cmcad_rid = New System.Windows.Forms.ToolStripMenuItem()
@@ -45,59 +45,59 @@ Partial Class SuperFondForm
         Me.c_tef_alph = New OmniaIS.CtrNumero()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.c_tef_d = New OmniaIS.CtrNumero()
-        Me.TefZ0Number = New OmniaIS.CtrNumero()
+        Me.c_tef_z0 = New OmniaIS.CtrNumero()
         Me.c_tef_gt = New OmniaIS.CtrNumero()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.TefINumber = New OmniaIS.CtrNumero()
+        Me.c_tef_i = New OmniaIS.CtrNumero()
         Me.c_tef_gd = New OmniaIS.CtrNumero()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.TefFiNumber = New OmniaIS.CtrNumero()
+        Me.c_tef_fi = New OmniaIS.CtrNumero()
         Me.c_tef_su = New OmniaIS.CtrNumero()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.c_tef_coe = New OmniaIS.CtrNumero()
         Me.c_tenter1 = New OmniaIS.CtrPanTendina()
         Me.c_panter1 = New System.Windows.Forms.Panel()
-        Me.FalSsiCheckBox = New System.Windows.Forms.CheckBox()
-        Me.FalAttCheckBox = New System.Windows.Forms.CheckBox()
-        Me.FalGwNumber = New OmniaIS.CtrNumero()
+        Me.c_fal_ssi = New System.Windows.Forms.CheckBox()
+        Me.c_fal_att = New System.Windows.Forms.CheckBox()
+        Me.c_fal_gw = New OmniaIS.CtrNumero()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
-        Me.FalZ0Number = New OmniaIS.CtrNumero()
+        Me.c_fal_z0 = New OmniaIS.CtrNumero()
         Me.c_tabctr_fon = New System.Windows.Forms.TabPage()
         Me.c_colfon = New OmniaIS.CtrPanColonna()
         Me.c_tenfon0 = New OmniaIS.CtrPanTendina()
         Me.c_panfon0 = New System.Windows.Forms.Panel()
-        Me.FonSfNumber = New OmniaIS.CtrNumero()
+        Me.c_fon_sf = New OmniaIS.CtrNumero()
         Me.Label42 = New System.Windows.Forms.Label()
-        Me.FonSaNumber = New OmniaIS.CtrNumero()
+        Me.c_fon_sa = New OmniaIS.CtrNumero()
         Me.Label41 = New System.Windows.Forms.Label()
         Me.c_fon_app = New System.Windows.Forms.CheckBox()
         Me.Label11 = New System.Windows.Forms.Label()
-        Me.FonGNumber = New OmniaIS.CtrNumero()
+        Me.c_fon_g = New OmniaIS.CtrNumero()
         Me.Label17 = New System.Windows.Forms.Label()
-        Me.FonHzNumber = New OmniaIS.CtrNumero()
-        Me.FonX0Number = New OmniaIS.CtrNumero()
+        Me.c_fon_hz = New OmniaIS.CtrNumero()
+        Me.c_fon_x0 = New OmniaIS.CtrNumero()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.Label16 = New System.Windows.Forms.Label()
-        Me.FonLyNumber = New OmniaIS.CtrNumero()
-        Me.FonZ0Number = New OmniaIS.CtrNumero()
+        Me.c_fon_ly = New OmniaIS.CtrNumero()
+        Me.c_fon_z0 = New OmniaIS.CtrNumero()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label15 = New System.Windows.Forms.Label()
-        Me.FonBxNumber = New OmniaIS.CtrNumero()
-        Me.FonINumber = New OmniaIS.CtrNumero()
+        Me.c_fon_bx = New OmniaIS.CtrNumero()
+        Me.c_fon_i = New OmniaIS.CtrNumero()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.c_tenfon1 = New OmniaIS.CtrPanTendina()
         Me.c_panfon1 = New System.Windows.Forms.Panel()
-        Me.SolutionSaveButton = New System.Windows.Forms.Button()
+        Me.c_sol_svu = New System.Windows.Forms.Button()
         Me.Label18 = New System.Windows.Forms.Label()
-        Me.SolAggButton = New System.Windows.Forms.Button()
-        Me.SolAabCheckBox = New System.Windows.Forms.CheckBox()
-        Me.SolGrid = New OmniaIS.CtrGriStringhe()
-        Me.SolX0Number = New OmniaIS.CtrNumero()
-        Me.SolEliButton = New System.Windows.Forms.Button()
+        Me.c_sol_agg = New System.Windows.Forms.Button()
+        Me.c_sol_aab = New System.Windows.Forms.CheckBox()
+        Me.c_sol = New OmniaIS.CtrGriStringhe()
+        Me.c_sol_x0 = New OmniaIS.CtrNumero()
+        Me.c_sol_eli = New System.Windows.Forms.Button()
         Me.c_tabctr_opz = New System.Windows.Forms.TabPage()
         Me.c_colcal = New OmniaIS.CtrPanColonna()
         Me.c_tencal0 = New OmniaIS.CtrPanTendina()
@@ -109,57 +109,57 @@ Partial Class SuperFondForm
         Me.c_tencal1 = New OmniaIS.CtrPanTendina()
         Me.c_pancal1 = New System.Windows.Forms.Panel()
         Me.c_dm88_sugg = New System.Windows.Forms.Button()
-        Me.Dm88KhNumber = New OmniaIS.CtrNumero()
+        Me.c_dm88_kh = New OmniaIS.CtrNumero()
         Me.Label38 = New System.Windows.Forms.Label()
         Me.c_dm88_qlim = New OmniaIS.CtrNumero()
         Me.Label19 = New System.Windows.Forms.Label()
-        Me.Dm88ChtNumber = New OmniaIS.CtrNumero()
+        Me.c_dm88_cht = New OmniaIS.CtrNumero()
         Me.Label20 = New System.Windows.Forms.Label()
         Me.c_tencal2 = New OmniaIS.CtrPanTendina()
         Me.c_pancal2 = New System.Windows.Forms.Panel()
         Me.Label27 = New System.Windows.Forms.Label()
         Me.Label21 = New System.Windows.Forms.Label()
-        Me.Ec7GreNumber = New OmniaIS.CtrNumero()
+        Me.c_ec7_gre = New OmniaIS.CtrNumero()
         Me.Label26 = New System.Windows.Forms.Label()
-        Me.Ec7GrhNumber = New OmniaIS.CtrNumero()
-        Me.Ec7GaGNumber = New OmniaIS.CtrNumero()
-        Me.Ec7GrvNumber = New OmniaIS.CtrNumero()
+        Me.c_ec7_grh = New OmniaIS.CtrNumero()
+        Me.c_ec7_gaG = New OmniaIS.CtrNumero()
+        Me.c_ec7_grv = New OmniaIS.CtrNumero()
         Me.Label25 = New System.Windows.Forms.Label()
         Me.Label22 = New System.Windows.Forms.Label()
-        Me.Ec7GfiNumber = New OmniaIS.CtrNumero()
-        Me.Ec7GsuNumber = New OmniaIS.CtrNumero()
+        Me.c_ec7_gfi = New OmniaIS.CtrNumero()
+        Me.c_ec7_gsu = New OmniaIS.CtrNumero()
         Me.Label24 = New System.Windows.Forms.Label()
         Me.Label23 = New System.Windows.Forms.Label()
-        Me.Ec7GcoeNumber = New OmniaIS.CtrNumero()
+        Me.c_ec7_gcoe = New OmniaIS.CtrNumero()
         Me.c_tencal3 = New OmniaIS.CtrPanTendina()
         Me.c_pancal3 = New System.Windows.Forms.Panel()
         Me.c_ntc08_sugg = New System.Windows.Forms.Button()
-        Me.Ntc08KhNumber = New OmniaIS.CtrNumero()
+        Me.c_ntc08_kh = New OmniaIS.CtrNumero()
         Me.Label39 = New System.Windows.Forms.Label()
         Me.Label36 = New System.Windows.Forms.Label()
         Me.c_ntc08_desc = New System.Windows.Forms.TextBox()
         Me.Label28 = New System.Windows.Forms.Label()
         Me.Label35 = New System.Windows.Forms.Label()
-        Me.GgtNumericField = New OmniaIS.CtrNumero()
-        Me.GRscNumericField = New OmniaIS.CtrNumero()
-        Me.GRcpNumericField = New OmniaIS.CtrNumero()
-        Me.GaG1fNumericField = New OmniaIS.CtrNumero()
+        Me.c_ntc08_ggt = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gRsc = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gRcp = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gaG1f = New OmniaIS.CtrNumero()
         Me.Label34 = New System.Windows.Forms.Label()
         Me.Label29 = New System.Windows.Forms.Label()
-        Me.GsuNumericField = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gsu = New OmniaIS.CtrNumero()
         Me.Label30 = New System.Windows.Forms.Label()
         Me.Label33 = New System.Windows.Forms.Label()
-        Me.GaG1sNumericField = New OmniaIS.CtrNumero()
-        Me.GcoeNumericField = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gaG1s = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gcoe = New OmniaIS.CtrNumero()
         Me.Label31 = New System.Windows.Forms.Label()
         Me.Label32 = New System.Windows.Forms.Label()
-        Me.GfiNumericField = New OmniaIS.CtrNumero()
+        Me.c_ntc08_gfi = New OmniaIS.CtrNumero()
         Me.c_tencal4 = New OmniaIS.CtrPanTendina()
         Me.c_pancal4 = New System.Windows.Forms.Panel()
-        Me.MsiMet0Radio = New System.Windows.Forms.RadioButton()
+        Me.c_msi_met0 = New System.Windows.Forms.RadioButton()
         Me.Label40 = New System.Windows.Forms.Label()
-        Me.MsiMet1Radio = New System.Windows.Forms.RadioButton()
-        Me.MsiMet2Radio = New System.Windows.Forms.RadioButton()
+        Me.c_msi_met1 = New System.Windows.Forms.RadioButton()
+        Me.c_msi_met2 = New System.Windows.Forms.RadioButton()
         Me.c_menu = New System.Windows.Forms.MenuStrip()
         Me.c_menu_file = New System.Windows.Forms.ToolStripMenuItem()
         Me.c_menu_file_nuovo = New System.Windows.Forms.ToolStripMenuItem()
@@ -221,7 +221,7 @@ Partial Class SuperFondForm
         Me.c_splcont.SuspendLayout()
         Me.c_tabcad.SuspendLayout()
         Me.c_tabcad_cad.SuspendLayout()
-        CType(Me.CadControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.c_cad, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.c_cmcad.SuspendLayout()
         Me.c_tabcad_rel.SuspendLayout()
         Me.c_tabctr.SuspendLayout()
@@ -329,7 +329,7 @@ Partial Class SuperFondForm
         '
         'c_tabcad_cad
         '
-        Me.c_tabcad_cad.Controls.Add(Me.CadControl)
+        Me.c_tabcad_cad.Controls.Add(Me.c_cad)
         Me.c_tabcad_cad.Location = New System.Drawing.Point(4, 22)
         Me.c_tabcad_cad.Name = "c_tabcad_cad"
         Me.c_tabcad_cad.Padding = New System.Windows.Forms.Padding(3)
@@ -338,18 +338,18 @@ Partial Class SuperFondForm
         Me.c_tabcad_cad.Text = "Modello"
         Me.c_tabcad_cad.UseVisualStyleBackColor = True
         '
-        'CadControl
+        'c_cad
         '
-        Me.CadControl.BackColor = System.Drawing.Color.White
-        Me.CadControl.CadNodiDistanza = 15
-        Me.CadControl.CadSoloLimitiTZ = False
-        Me.CadControl.CadTrappolaDistanza = 15
-        Me.CadControl.ContextMenuStrip = Me.c_cmcad
-        Me.CadControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.CadControl.Location = New System.Drawing.Point(3, 3)
-        Me.CadControl.Name = "c_cad"
-        Me.CadControl.Size = New System.Drawing.Size(619, 539)
-        Me.CadControl.TabIndex = 0
+        Me.c_cad.BackColor = System.Drawing.Color.White
+        Me.c_cad.CadNodiDistanza = 15
+        Me.c_cad.CadSoloLimitiTZ = False
+        Me.c_cad.CadTrappolaDistanza = 15
+        Me.c_cad.ContextMenuStrip = Me.c_cmcad
+        Me.c_cad.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.c_cad.Location = New System.Drawing.Point(3, 3)
+        Me.c_cad.Name = "c_cad"
+        Me.c_cad.Size = New System.Drawing.Size(619, 539)
+        Me.c_cad.TabIndex = 0
         '
         'c_cmcad
         '
@@ -516,15 +516,15 @@ Partial Class SuperFondForm
         Me.c_panter0.Controls.Add(Me.c_tef_alph)
         Me.c_panter0.Controls.Add(Me.Label8)
         Me.c_panter0.Controls.Add(Me.c_tef_d)
-        Me.c_panter0.Controls.Add(Me.TefZ0Number)
+        Me.c_panter0.Controls.Add(Me.c_tef_z0)
         Me.c_panter0.Controls.Add(Me.c_tef_gt)
         Me.c_panter0.Controls.Add(Me.Label7)
         Me.c_panter0.Controls.Add(Me.Label2)
-        Me.c_panter0.Controls.Add(Me.TefINumber)
+        Me.c_panter0.Controls.Add(Me.c_tef_i)
         Me.c_panter0.Controls.Add(Me.c_tef_gd)
         Me.c_panter0.Controls.Add(Me.Label6)
         Me.c_panter0.Controls.Add(Me.Label3)
-        Me.c_panter0.Controls.Add(Me.TefFiNumber)
+        Me.c_panter0.Controls.Add(Me.c_tef_fi)
         Me.c_panter0.Controls.Add(Me.c_tef_su)
         Me.c_panter0.Controls.Add(Me.Label5)
         Me.c_panter0.Controls.Add(Me.Label4)
@@ -600,15 +600,15 @@ Partial Class SuperFondForm
         Me.c_tef_d.Size = New System.Drawing.Size(134, 20)
         Me.c_tef_d.TabIndex = 7
         '
-        'TefZ0Number
+        'c_tef_z0
         '
-        Me.TefZ0Number.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_tef_z0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TefZ0Number.Location = New System.Drawing.Point(145, 5)
-        Me.TefZ0Number.Name = "c_tef_z0"
-        Me.TefZ0Number.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.TefZ0Number.Size = New System.Drawing.Size(134, 20)
-        Me.TefZ0Number.TabIndex = 0
+        Me.c_tef_z0.Location = New System.Drawing.Point(145, 5)
+        Me.c_tef_z0.Name = "c_tef_z0"
+        Me.c_tef_z0.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_tef_z0.Size = New System.Drawing.Size(134, 20)
+        Me.c_tef_z0.TabIndex = 0
         '
         'c_tef_gt
         '
@@ -637,15 +637,15 @@ Partial Class SuperFondForm
         Me.Label2.TabIndex = 10
         Me.Label2.Text = "Inclinazione:"
         '
-        'TefINumber
+        'c_tef_i
         '
-        Me.TefINumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_tef_i.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TefINumber.Location = New System.Drawing.Point(145, 31)
-        Me.TefINumber.Name = "c_tef_i"
-        Me.TefINumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.TefINumber.Size = New System.Drawing.Size(134, 20)
-        Me.TefINumber.TabIndex = 1
+        Me.c_tef_i.Location = New System.Drawing.Point(145, 31)
+        Me.c_tef_i.Name = "c_tef_i"
+        Me.c_tef_i.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_tef_i.Size = New System.Drawing.Size(134, 20)
+        Me.c_tef_i.TabIndex = 1
         '
         'c_tef_gd
         '
@@ -674,15 +674,15 @@ Partial Class SuperFondForm
         Me.Label3.TabIndex = 11
         Me.Label3.Text = "Angolo di res. al taglio:"
         '
-        'TefFiNumber
+        'c_tef_fi
         '
-        Me.TefFiNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_tef_fi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TefFiNumber.Location = New System.Drawing.Point(145, 57)
-        Me.TefFiNumber.Name = "c_tef_fi"
-        Me.TefFiNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.TefFiNumber.Size = New System.Drawing.Size(134, 20)
-        Me.TefFiNumber.TabIndex = 2
+        Me.c_tef_fi.Location = New System.Drawing.Point(145, 57)
+        Me.c_tef_fi.Name = "c_tef_fi"
+        Me.c_tef_fi.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_tef_fi.Size = New System.Drawing.Size(134, 20)
+        Me.c_tef_fi.TabIndex = 2
         '
         'c_tef_su
         '
@@ -734,46 +734,46 @@ Partial Class SuperFondForm
         '
         'c_panter1
         '
-        Me.c_panter1.Controls.Add(Me.FalSsiCheckBox)
-        Me.c_panter1.Controls.Add(Me.FalAttCheckBox)
-        Me.c_panter1.Controls.Add(Me.FalGwNumber)
+        Me.c_panter1.Controls.Add(Me.c_fal_ssi)
+        Me.c_panter1.Controls.Add(Me.c_fal_att)
+        Me.c_panter1.Controls.Add(Me.c_fal_gw)
         Me.c_panter1.Controls.Add(Me.Label10)
         Me.c_panter1.Controls.Add(Me.Label9)
-        Me.c_panter1.Controls.Add(Me.FalZ0Number)
+        Me.c_panter1.Controls.Add(Me.c_fal_z0)
         Me.c_panter1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panter1.Location = New System.Drawing.Point(0, 20)
         Me.c_panter1.Name = "c_panter1"
         Me.c_panter1.Size = New System.Drawing.Size(284, 102)
         Me.c_panter1.TabIndex = 1
         '
-        'FalSsiCheckBox
+        'c_fal_ssi
         '
-        Me.FalSsiCheckBox.Location = New System.Drawing.Point(6, 78)
-        Me.FalSsiCheckBox.Name = "c_fal_ssi"
-        Me.FalSsiCheckBox.Size = New System.Drawing.Size(272, 17)
-        Me.FalSsiCheckBox.TabIndex = 5
-        Me.FalSsiCheckBox.Text = "Considera la sottospinta idraulica (verifiche drenate)"
-        Me.FalSsiCheckBox.UseVisualStyleBackColor = True
+        Me.c_fal_ssi.Location = New System.Drawing.Point(6, 78)
+        Me.c_fal_ssi.Name = "c_fal_ssi"
+        Me.c_fal_ssi.Size = New System.Drawing.Size(272, 17)
+        Me.c_fal_ssi.TabIndex = 5
+        Me.c_fal_ssi.Text = "Considera la sottospinta idraulica (verifiche drenate)"
+        Me.c_fal_ssi.UseVisualStyleBackColor = True
         '
-        'FalAttCheckBox
+        'c_fal_att
         '
-        Me.FalAttCheckBox.Location = New System.Drawing.Point(6, 3)
-        Me.FalAttCheckBox.Name = "c_fal_att"
-        Me.FalAttCheckBox.Size = New System.Drawing.Size(272, 17)
-        Me.FalAttCheckBox.TabIndex = 0
-        Me.FalAttCheckBox.Text = "Attiva la falda"
-        Me.FalAttCheckBox.UseVisualStyleBackColor = True
+        Me.c_fal_att.Location = New System.Drawing.Point(6, 3)
+        Me.c_fal_att.Name = "c_fal_att"
+        Me.c_fal_att.Size = New System.Drawing.Size(272, 17)
+        Me.c_fal_att.TabIndex = 0
+        Me.c_fal_att.Text = "Attiva la falda"
+        Me.c_fal_att.UseVisualStyleBackColor = True
         '
-        'FalGwNumber
+        'c_fal_gw
         '
-        Me.FalGwNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fal_gw.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FalGwNumber.Location = New System.Drawing.Point(142, 52)
-        Me.FalGwNumber.Name = "c_fal_gw"
-        Me.FalGwNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.PesoSpecifico, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FalGwNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.CifreSignificative, 2, 6, -5, 0)
-        Me.FalGwNumber.Size = New System.Drawing.Size(136, 20)
-        Me.FalGwNumber.TabIndex = 2
+        Me.c_fal_gw.Location = New System.Drawing.Point(142, 52)
+        Me.c_fal_gw.Name = "c_fal_gw"
+        Me.c_fal_gw.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.PesoSpecifico, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fal_gw.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.CifreSignificative, 2, 6, -5, 0)
+        Me.c_fal_gw.Size = New System.Drawing.Size(136, 20)
+        Me.c_fal_gw.TabIndex = 2
         '
         'Label10
         '
@@ -791,15 +791,15 @@ Partial Class SuperFondForm
         Me.Label9.TabIndex = 3
         Me.Label9.Text = "Quota della falda"
         '
-        'FalZ0Number
+        'c_fal_z0
         '
-        Me.FalZ0Number.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fal_z0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FalZ0Number.Location = New System.Drawing.Point(142, 26)
-        Me.FalZ0Number.Name = "c_fal_z0"
-        Me.FalZ0Number.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FalZ0Number.Size = New System.Drawing.Size(136, 20)
-        Me.FalZ0Number.TabIndex = 1
+        Me.c_fal_z0.Location = New System.Drawing.Point(142, 26)
+        Me.c_fal_z0.Name = "c_fal_z0"
+        Me.c_fal_z0.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fal_z0.Size = New System.Drawing.Size(136, 20)
+        Me.c_fal_z0.TabIndex = 1
         '
         'c_tabctr_fon
         '
@@ -837,24 +837,24 @@ Partial Class SuperFondForm
         '
         'c_panfon0
         '
-        Me.c_panfon0.Controls.Add(Me.FonSfNumber)
+        Me.c_panfon0.Controls.Add(Me.c_fon_sf)
         Me.c_panfon0.Controls.Add(Me.Label42)
-        Me.c_panfon0.Controls.Add(Me.FonSaNumber)
+        Me.c_panfon0.Controls.Add(Me.c_fon_sa)
         Me.c_panfon0.Controls.Add(Me.Label41)
         Me.c_panfon0.Controls.Add(Me.c_fon_app)
         Me.c_panfon0.Controls.Add(Me.Label11)
-        Me.c_panfon0.Controls.Add(Me.FonGNumber)
+        Me.c_panfon0.Controls.Add(Me.c_fon_g)
         Me.c_panfon0.Controls.Add(Me.Label17)
-        Me.c_panfon0.Controls.Add(Me.FonHzNumber)
-        Me.c_panfon0.Controls.Add(Me.FonX0Number)
+        Me.c_panfon0.Controls.Add(Me.c_fon_hz)
+        Me.c_panfon0.Controls.Add(Me.c_fon_x0)
         Me.c_panfon0.Controls.Add(Me.Label12)
         Me.c_panfon0.Controls.Add(Me.Label16)
-        Me.c_panfon0.Controls.Add(Me.FonLyNumber)
-        Me.c_panfon0.Controls.Add(Me.FonZ0Number)
+        Me.c_panfon0.Controls.Add(Me.c_fon_ly)
+        Me.c_panfon0.Controls.Add(Me.c_fon_z0)
         Me.c_panfon0.Controls.Add(Me.Label13)
         Me.c_panfon0.Controls.Add(Me.Label15)
-        Me.c_panfon0.Controls.Add(Me.FonBxNumber)
-        Me.c_panfon0.Controls.Add(Me.FonINumber)
+        Me.c_panfon0.Controls.Add(Me.c_fon_bx)
+        Me.c_panfon0.Controls.Add(Me.c_fon_i)
         Me.c_panfon0.Controls.Add(Me.Label14)
         Me.c_panfon0.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panfon0.Location = New System.Drawing.Point(0, 20)
@@ -862,15 +862,15 @@ Partial Class SuperFondForm
         Me.c_panfon0.Size = New System.Drawing.Size(284, 262)
         Me.c_panfon0.TabIndex = 1
         '
-        'FonSfNumber
+        'c_fon_sf
         '
-        Me.FonSfNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_sf.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonSfNumber.Location = New System.Drawing.Point(145, 188)
-        Me.FonSfNumber.Name = "c_fon_sf"
-        Me.FonSfNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonSfNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonSfNumber.TabIndex = 16
+        Me.c_fon_sf.Location = New System.Drawing.Point(145, 188)
+        Me.c_fon_sf.Name = "c_fon_sf"
+        Me.c_fon_sf.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_sf.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_sf.TabIndex = 16
         '
         'Label42
         '
@@ -880,15 +880,15 @@ Partial Class SuperFondForm
         Me.Label42.TabIndex = 18
         Me.Label42.Text = "Fuoriuscita sottofondo:"
         '
-        'FonSaNumber
+        'c_fon_sa
         '
-        Me.FonSaNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_sa.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonSaNumber.Location = New System.Drawing.Point(145, 162)
-        Me.FonSaNumber.Name = "c_fon_sa"
-        Me.FonSaNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonSaNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonSaNumber.TabIndex = 15
+        Me.c_fon_sa.Location = New System.Drawing.Point(145, 162)
+        Me.c_fon_sa.Name = "c_fon_sa"
+        Me.c_fon_sa.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_sa.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_sa.TabIndex = 15
         '
         'Label41
         '
@@ -915,16 +915,16 @@ Partial Class SuperFondForm
         Me.Label11.TabIndex = 7
         Me.Label11.Text = "X centrale:"
         '
-        'FonGNumber
+        'c_fon_g
         '
-        Me.FonGNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_g.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonGNumber.Location = New System.Drawing.Point(145, 214)
-        Me.FonGNumber.Name = "c_fon_g"
-        Me.FonGNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.PesoSpecifico, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonGNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.CifreSignificative, 2, 6, -5, 0)
-        Me.FonGNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonGNumber.TabIndex = 6
+        Me.c_fon_g.Location = New System.Drawing.Point(145, 214)
+        Me.c_fon_g.Name = "c_fon_g"
+        Me.c_fon_g.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.PesoSpecifico, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_g.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.CifreSignificative, 2, 6, -5, 0)
+        Me.c_fon_g.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_g.TabIndex = 6
         '
         'Label17
         '
@@ -934,25 +934,25 @@ Partial Class SuperFondForm
         Me.Label17.TabIndex = 13
         Me.Label17.Text = "Peso di volume:"
         '
-        'FonHzNumber
+        'c_fon_hz
         '
-        Me.FonHzNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_hz.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonHzNumber.Location = New System.Drawing.Point(145, 136)
-        Me.FonHzNumber.Name = "c_fon_hz"
-        Me.FonHzNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonHzNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonHzNumber.TabIndex = 5
+        Me.c_fon_hz.Location = New System.Drawing.Point(145, 136)
+        Me.c_fon_hz.Name = "c_fon_hz"
+        Me.c_fon_hz.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_hz.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_hz.TabIndex = 5
         '
-        'FonX0Number
+        'c_fon_x0
         '
-        Me.FonX0Number.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_x0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonX0Number.Location = New System.Drawing.Point(145, 6)
-        Me.FonX0Number.Name = "c_fon_x0"
-        Me.FonX0Number.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonX0Number.Size = New System.Drawing.Size(134, 20)
-        Me.FonX0Number.TabIndex = 0
+        Me.c_fon_x0.Location = New System.Drawing.Point(145, 6)
+        Me.c_fon_x0.Name = "c_fon_x0"
+        Me.c_fon_x0.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_x0.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_x0.TabIndex = 0
         '
         'Label12
         '
@@ -970,25 +970,25 @@ Partial Class SuperFondForm
         Me.Label16.TabIndex = 12
         Me.Label16.Text = "Altezza:"
         '
-        'FonLyNumber
+        'c_fon_ly
         '
-        Me.FonLyNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_ly.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonLyNumber.Location = New System.Drawing.Point(145, 110)
-        Me.FonLyNumber.Name = "c_fon_ly"
-        Me.FonLyNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonLyNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonLyNumber.TabIndex = 4
+        Me.c_fon_ly.Location = New System.Drawing.Point(145, 110)
+        Me.c_fon_ly.Name = "c_fon_ly"
+        Me.c_fon_ly.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_ly.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_ly.TabIndex = 4
         '
-        'FonZ0Number
+        'c_fon_z0
         '
-        Me.FonZ0Number.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_z0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonZ0Number.Location = New System.Drawing.Point(145, 32)
-        Me.FonZ0Number.Name = "c_fon_z0"
-        Me.FonZ0Number.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonZ0Number.Size = New System.Drawing.Size(134, 20)
-        Me.FonZ0Number.TabIndex = 1
+        Me.c_fon_z0.Location = New System.Drawing.Point(145, 32)
+        Me.c_fon_z0.Name = "c_fon_z0"
+        Me.c_fon_z0.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_z0.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_z0.TabIndex = 1
         '
         'Label13
         '
@@ -1006,25 +1006,25 @@ Partial Class SuperFondForm
         Me.Label15.TabIndex = 11
         Me.Label15.Text = "Lunghezza:"
         '
-        'FonBxNumber
+        'c_fon_bx
         '
-        Me.FonBxNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_bx.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonBxNumber.Location = New System.Drawing.Point(145, 84)
-        Me.FonBxNumber.Name = "c_fon_bx"
-        Me.FonBxNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonBxNumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonBxNumber.TabIndex = 3
+        Me.c_fon_bx.Location = New System.Drawing.Point(145, 84)
+        Me.c_fon_bx.Name = "c_fon_bx"
+        Me.c_fon_bx.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_bx.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_bx.TabIndex = 3
         '
-        'FonINumber
+        'c_fon_i
         '
-        Me.FonINumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_fon_i.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.FonINumber.Location = New System.Drawing.Point(145, 58)
-        Me.FonINumber.Name = "c_fon_i"
-        Me.FonINumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.FonINumber.Size = New System.Drawing.Size(134, 20)
-        Me.FonINumber.TabIndex = 2
+        Me.c_fon_i.Location = New System.Drawing.Point(145, 58)
+        Me.c_fon_i.Name = "c_fon_i"
+        Me.c_fon_i.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Angolo, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_fon_i.Size = New System.Drawing.Size(134, 20)
+        Me.c_fon_i.TabIndex = 2
         '
         'Label14
         '
@@ -1048,29 +1048,29 @@ Partial Class SuperFondForm
         '
         'c_panfon1
         '
-        Me.c_panfon1.Controls.Add(Me.SolutionSaveButton)
+        Me.c_panfon1.Controls.Add(Me.c_sol_svu)
         Me.c_panfon1.Controls.Add(Me.Label18)
-        Me.c_panfon1.Controls.Add(Me.SolAggButton)
-        Me.c_panfon1.Controls.Add(Me.SolAabCheckBox)
-        Me.c_panfon1.Controls.Add(Me.SolGrid)
-        Me.c_panfon1.Controls.Add(Me.SolX0Number)
-        Me.c_panfon1.Controls.Add(Me.SolEliButton)
+        Me.c_panfon1.Controls.Add(Me.c_sol_agg)
+        Me.c_panfon1.Controls.Add(Me.c_sol_aab)
+        Me.c_panfon1.Controls.Add(Me.c_sol)
+        Me.c_panfon1.Controls.Add(Me.c_sol_x0)
+        Me.c_panfon1.Controls.Add(Me.c_sol_eli)
         Me.c_panfon1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_panfon1.Location = New System.Drawing.Point(0, 20)
         Me.c_panfon1.Name = "c_panfon1"
         Me.c_panfon1.Size = New System.Drawing.Size(284, 225)
         Me.c_panfon1.TabIndex = 1
         '
-        'SolutionSaveButton
+        'c_sol_svu
         '
-        Me.SolutionSaveButton.Image = CType(resources.GetObject("c_sol_svu.Image"), System.Drawing.Image)
-        Me.SolutionSaveButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.SolutionSaveButton.Location = New System.Drawing.Point(168, 173)
-        Me.SolutionSaveButton.Name = "c_sol_svu"
-        Me.SolutionSaveButton.Size = New System.Drawing.Size(75, 23)
-        Me.SolutionSaveButton.TabIndex = 16
-        Me.SolutionSaveButton.Text = "    Svuota"
-        Me.SolutionSaveButton.UseVisualStyleBackColor = True
+        Me.c_sol_svu.Image = CType(resources.GetObject("c_sol_svu.Image"), System.Drawing.Image)
+        Me.c_sol_svu.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sol_svu.Location = New System.Drawing.Point(168, 173)
+        Me.c_sol_svu.Name = "c_sol_svu"
+        Me.c_sol_svu.Size = New System.Drawing.Size(75, 23)
+        Me.c_sol_svu.TabIndex = 16
+        Me.c_sol_svu.Text = "    Svuota"
+        Me.c_sol_svu.UseVisualStyleBackColor = True
         '
         'Label18
         '
@@ -1080,62 +1080,62 @@ Partial Class SuperFondForm
         Me.Label18.TabIndex = 9
         Me.Label18.Text = "X applicazione:"
         '
-        'SolAggButton
+        'c_sol_agg
         '
-        Me.SolAggButton.Image = CType(resources.GetObject("c_sol_agg.Image"), System.Drawing.Image)
-        Me.SolAggButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.SolAggButton.Location = New System.Drawing.Point(6, 173)
-        Me.SolAggButton.Name = "c_sol_agg"
-        Me.SolAggButton.Size = New System.Drawing.Size(75, 23)
-        Me.SolAggButton.TabIndex = 11
-        Me.SolAggButton.Text = "    Aggiungi"
-        Me.SolAggButton.UseVisualStyleBackColor = True
+        Me.c_sol_agg.Image = CType(resources.GetObject("c_sol_agg.Image"), System.Drawing.Image)
+        Me.c_sol_agg.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sol_agg.Location = New System.Drawing.Point(6, 173)
+        Me.c_sol_agg.Name = "c_sol_agg"
+        Me.c_sol_agg.Size = New System.Drawing.Size(75, 23)
+        Me.c_sol_agg.TabIndex = 11
+        Me.c_sol_agg.Text = "    Aggiungi"
+        Me.c_sol_agg.UseVisualStyleBackColor = True
         '
-        'SolAabCheckBox
+        'c_sol_aab
         '
-        Me.SolAabCheckBox.Location = New System.Drawing.Point(6, 202)
-        Me.SolAabCheckBox.Name = "c_sol_aab"
-        Me.SolAabCheckBox.Size = New System.Drawing.Size(275, 17)
-        Me.SolAabCheckBox.TabIndex = 15
-        Me.SolAabCheckBox.Text = "Applica alla base della fondazione (o sottofondo)"
-        Me.SolAabCheckBox.UseVisualStyleBackColor = True
+        Me.c_sol_aab.Location = New System.Drawing.Point(6, 202)
+        Me.c_sol_aab.Name = "c_sol_aab"
+        Me.c_sol_aab.Size = New System.Drawing.Size(275, 17)
+        Me.c_sol_aab.TabIndex = 15
+        Me.c_sol_aab.Text = "Applica alla base della fondazione (o sottofondo)"
+        Me.c_sol_aab.UseVisualStyleBackColor = True
         '
-        'SolGrid
+        'c_sol
         '
-        Me.SolGrid.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_sol.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SolGrid.AutoScroll = True
-        Me.SolGrid.AutoScrollMinSize = New System.Drawing.Size(41, 21)
-        Me.SolGrid.BackColor = System.Drawing.SystemColors.Window
-        Me.SolGrid.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.SolGrid.GriAttivaCSV = True
-        Me.SolGrid.GriBloccaIntestazione = True
-        Me.SolGrid.GriStessaUnita = True
-        Me.SolGrid.Location = New System.Drawing.Point(6, 32)
-        Me.SolGrid.Name = "c_sol"
-        Me.SolGrid.Size = New System.Drawing.Size(272, 135)
-        Me.SolGrid.TabIndex = 10
+        Me.c_sol.AutoScroll = True
+        Me.c_sol.AutoScrollMinSize = New System.Drawing.Size(41, 21)
+        Me.c_sol.BackColor = System.Drawing.SystemColors.Window
+        Me.c_sol.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.c_sol.GriAttivaCSV = True
+        Me.c_sol.GriBloccaIntestazione = True
+        Me.c_sol.GriStessaUnita = True
+        Me.c_sol.Location = New System.Drawing.Point(6, 32)
+        Me.c_sol.Name = "c_sol"
+        Me.c_sol.Size = New System.Drawing.Size(272, 135)
+        Me.c_sol.TabIndex = 10
         '
-        'SolX0Number
+        'c_sol_x0
         '
-        Me.SolX0Number.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_sol_x0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SolX0Number.Location = New System.Drawing.Point(145, 5)
-        Me.SolX0Number.Name = "c_sol_x0"
-        Me.SolX0Number.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.SolX0Number.Size = New System.Drawing.Size(133, 20)
-        Me.SolX0Number.TabIndex = 8
+        Me.c_sol_x0.Location = New System.Drawing.Point(145, 5)
+        Me.c_sol_x0.Name = "c_sol_x0"
+        Me.c_sol_x0.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Lunghezza, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_sol_x0.Size = New System.Drawing.Size(133, 20)
+        Me.c_sol_x0.TabIndex = 8
         '
-        'SolEliButton
+        'c_sol_eli
         '
-        Me.SolEliButton.Image = CType(resources.GetObject("c_sol_eli.Image"), System.Drawing.Image)
-        Me.SolEliButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.SolEliButton.Location = New System.Drawing.Point(87, 173)
-        Me.SolEliButton.Name = "c_sol_eli"
-        Me.SolEliButton.Size = New System.Drawing.Size(75, 23)
-        Me.SolEliButton.TabIndex = 12
-        Me.SolEliButton.Text = "    Elimina"
-        Me.SolEliButton.UseVisualStyleBackColor = True
+        Me.c_sol_eli.Image = CType(resources.GetObject("c_sol_eli.Image"), System.Drawing.Image)
+        Me.c_sol_eli.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.c_sol_eli.Location = New System.Drawing.Point(87, 173)
+        Me.c_sol_eli.Name = "c_sol_eli"
+        Me.c_sol_eli.Size = New System.Drawing.Size(75, 23)
+        Me.c_sol_eli.TabIndex = 12
+        Me.c_sol_eli.Text = "    Elimina"
+        Me.c_sol_eli.UseVisualStyleBackColor = True
         '
         'c_tabctr_opz
         '
@@ -1242,11 +1242,11 @@ Partial Class SuperFondForm
         'c_pancal1
         '
         Me.c_pancal1.Controls.Add(Me.c_dm88_sugg)
-        Me.c_pancal1.Controls.Add(Me.Dm88KhNumber)
+        Me.c_pancal1.Controls.Add(Me.c_dm88_kh)
         Me.c_pancal1.Controls.Add(Me.Label38)
         Me.c_pancal1.Controls.Add(Me.c_dm88_qlim)
         Me.c_pancal1.Controls.Add(Me.Label19)
-        Me.c_pancal1.Controls.Add(Me.Dm88ChtNumber)
+        Me.c_pancal1.Controls.Add(Me.c_dm88_cht)
         Me.c_pancal1.Controls.Add(Me.Label20)
         Me.c_pancal1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_pancal1.Location = New System.Drawing.Point(0, 20)
@@ -1267,16 +1267,16 @@ Partial Class SuperFondForm
         Me.c_dm88_sugg.Text = "Suggerisci i coefficienti da adottare"
         Me.c_dm88_sugg.UseVisualStyleBackColor = True
         '
-        'Dm88KhNumber
+        'c_dm88_kh
         '
-        Me.Dm88KhNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_dm88_kh.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Dm88KhNumber.Location = New System.Drawing.Point(133, 56)
-        Me.Dm88KhNumber.Name = "c_dm88_kh"
-        Me.Dm88KhNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Dm88KhNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 4, 6, -1, 0)
-        Me.Dm88KhNumber.Size = New System.Drawing.Size(131, 20)
-        Me.Dm88KhNumber.TabIndex = 9
+        Me.c_dm88_kh.Location = New System.Drawing.Point(133, 56)
+        Me.c_dm88_kh.Name = "c_dm88_kh"
+        Me.c_dm88_kh.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_dm88_kh.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 4, 6, -1, 0)
+        Me.c_dm88_kh.Size = New System.Drawing.Size(131, 20)
+        Me.c_dm88_kh.TabIndex = 9
         '
         'Label38
         '
@@ -1305,16 +1305,16 @@ Partial Class SuperFondForm
         Me.Label19.TabIndex = 4
         Me.Label19.Text = "Coeff. Carico limite"
         '
-        'Dm88ChtNumber
+        'c_dm88_cht
         '
-        Me.Dm88ChtNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_dm88_cht.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Dm88ChtNumber.Location = New System.Drawing.Point(133, 30)
-        Me.Dm88ChtNumber.Name = "c_dm88_cht"
-        Me.Dm88ChtNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Dm88ChtNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Dm88ChtNumber.Size = New System.Drawing.Size(131, 20)
-        Me.Dm88ChtNumber.TabIndex = 7
+        Me.c_dm88_cht.Location = New System.Drawing.Point(133, 30)
+        Me.c_dm88_cht.Name = "c_dm88_cht"
+        Me.c_dm88_cht.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_dm88_cht.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_dm88_cht.Size = New System.Drawing.Size(131, 20)
+        Me.c_dm88_cht.TabIndex = 7
         '
         'Label20
         '
@@ -1340,18 +1340,18 @@ Partial Class SuperFondForm
         '
         Me.c_pancal2.Controls.Add(Me.Label27)
         Me.c_pancal2.Controls.Add(Me.Label21)
-        Me.c_pancal2.Controls.Add(Me.Ec7GreNumber)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_gre)
         Me.c_pancal2.Controls.Add(Me.Label26)
-        Me.c_pancal2.Controls.Add(Me.Ec7GrhNumber)
-        Me.c_pancal2.Controls.Add(Me.Ec7GaGNumber)
-        Me.c_pancal2.Controls.Add(Me.Ec7GrvNumber)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_grh)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_gaG)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_grv)
         Me.c_pancal2.Controls.Add(Me.Label25)
         Me.c_pancal2.Controls.Add(Me.Label22)
-        Me.c_pancal2.Controls.Add(Me.Ec7GfiNumber)
-        Me.c_pancal2.Controls.Add(Me.Ec7GsuNumber)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_gfi)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_gsu)
         Me.c_pancal2.Controls.Add(Me.Label24)
         Me.c_pancal2.Controls.Add(Me.Label23)
-        Me.c_pancal2.Controls.Add(Me.Ec7GcoeNumber)
+        Me.c_pancal2.Controls.Add(Me.c_ec7_gcoe)
         Me.c_pancal2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_pancal2.Location = New System.Drawing.Point(0, 20)
         Me.c_pancal2.Name = "c_pancal2"
@@ -1374,16 +1374,16 @@ Partial Class SuperFondForm
         Me.Label21.TabIndex = 15
         Me.Label21.Text = "Coeff. gamma G"
         '
-        'Ec7GreNumber
+        'c_ec7_gre
         '
-        Me.Ec7GreNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_gre.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GreNumber.Location = New System.Drawing.Point(133, 160)
-        Me.Ec7GreNumber.Name = "c_ec7_gre"
-        Me.Ec7GreNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GreNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GreNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GreNumber.TabIndex = 14
+        Me.c_ec7_gre.Location = New System.Drawing.Point(133, 160)
+        Me.c_ec7_gre.Name = "c_ec7_gre"
+        Me.c_ec7_gre.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_gre.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_gre.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_gre.TabIndex = 14
         '
         'Label26
         '
@@ -1393,38 +1393,38 @@ Partial Class SuperFondForm
         Me.Label26.TabIndex = 20
         Me.Label26.Text = "Coeff. gamma R,h"
         '
-        'Ec7GrhNumber
+        'c_ec7_grh
         '
-        Me.Ec7GrhNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_grh.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GrhNumber.Location = New System.Drawing.Point(133, 134)
-        Me.Ec7GrhNumber.Name = "c_ec7_grh"
-        Me.Ec7GrhNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GrhNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GrhNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GrhNumber.TabIndex = 13
+        Me.c_ec7_grh.Location = New System.Drawing.Point(133, 134)
+        Me.c_ec7_grh.Name = "c_ec7_grh"
+        Me.c_ec7_grh.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_grh.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_grh.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_grh.TabIndex = 13
         '
-        'Ec7GaGNumber
+        'c_ec7_gaG
         '
-        Me.Ec7GaGNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_gaG.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GaGNumber.Location = New System.Drawing.Point(133, 4)
-        Me.Ec7GaGNumber.Name = "c_ec7_gaG"
-        Me.Ec7GaGNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GaGNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GaGNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GaGNumber.TabIndex = 8
+        Me.c_ec7_gaG.Location = New System.Drawing.Point(133, 4)
+        Me.c_ec7_gaG.Name = "c_ec7_gaG"
+        Me.c_ec7_gaG.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_gaG.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_gaG.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_gaG.TabIndex = 8
         '
-        'Ec7GrvNumber
+        'c_ec7_grv
         '
-        Me.Ec7GrvNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_grv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GrvNumber.Location = New System.Drawing.Point(133, 108)
-        Me.Ec7GrvNumber.Name = "c_ec7_grv"
-        Me.Ec7GrvNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GrvNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GrvNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GrvNumber.TabIndex = 12
+        Me.c_ec7_grv.Location = New System.Drawing.Point(133, 108)
+        Me.c_ec7_grv.Name = "c_ec7_grv"
+        Me.c_ec7_grv.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_grv.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_grv.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_grv.TabIndex = 12
         '
         'Label25
         '
@@ -1442,27 +1442,27 @@ Partial Class SuperFondForm
         Me.Label22.TabIndex = 16
         Me.Label22.Text = "Coeff. gamma fi"
         '
-        'Ec7GfiNumber
+        'c_ec7_gfi
         '
-        Me.Ec7GfiNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_gfi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GfiNumber.Location = New System.Drawing.Point(133, 30)
-        Me.Ec7GfiNumber.Name = "c_ec7_gfi"
-        Me.Ec7GfiNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GfiNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GfiNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GfiNumber.TabIndex = 9
+        Me.c_ec7_gfi.Location = New System.Drawing.Point(133, 30)
+        Me.c_ec7_gfi.Name = "c_ec7_gfi"
+        Me.c_ec7_gfi.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_gfi.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_gfi.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_gfi.TabIndex = 9
         '
-        'Ec7GsuNumber
+        'c_ec7_gsu
         '
-        Me.Ec7GsuNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_gsu.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GsuNumber.Location = New System.Drawing.Point(133, 82)
-        Me.Ec7GsuNumber.Name = "c_ec7_gsu"
-        Me.Ec7GsuNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GsuNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GsuNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GsuNumber.TabIndex = 11
+        Me.c_ec7_gsu.Location = New System.Drawing.Point(133, 82)
+        Me.c_ec7_gsu.Name = "c_ec7_gsu"
+        Me.c_ec7_gsu.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_gsu.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_gsu.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_gsu.TabIndex = 11
         '
         'Label24
         '
@@ -1480,16 +1480,16 @@ Partial Class SuperFondForm
         Me.Label23.TabIndex = 17
         Me.Label23.Text = "Coeff. gamma c'"
         '
-        'Ec7GcoeNumber
+        'c_ec7_gcoe
         '
-        Me.Ec7GcoeNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ec7_gcoe.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ec7GcoeNumber.Location = New System.Drawing.Point(133, 56)
-        Me.Ec7GcoeNumber.Name = "c_ec7_gcoe"
-        Me.Ec7GcoeNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ec7GcoeNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.Ec7GcoeNumber.Size = New System.Drawing.Size(130, 20)
-        Me.Ec7GcoeNumber.TabIndex = 10
+        Me.c_ec7_gcoe.Location = New System.Drawing.Point(133, 56)
+        Me.c_ec7_gcoe.Name = "c_ec7_gcoe"
+        Me.c_ec7_gcoe.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ec7_gcoe.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ec7_gcoe.Size = New System.Drawing.Size(130, 20)
+        Me.c_ec7_gcoe.TabIndex = 10
         '
         'c_tencal3
         '
@@ -1506,26 +1506,26 @@ Partial Class SuperFondForm
         'c_pancal3
         '
         Me.c_pancal3.Controls.Add(Me.c_ntc08_sugg)
-        Me.c_pancal3.Controls.Add(Me.Ntc08KhNumber)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_kh)
         Me.c_pancal3.Controls.Add(Me.Label39)
         Me.c_pancal3.Controls.Add(Me.Label36)
         Me.c_pancal3.Controls.Add(Me.c_ntc08_desc)
         Me.c_pancal3.Controls.Add(Me.Label28)
         Me.c_pancal3.Controls.Add(Me.Label35)
-        Me.c_pancal3.Controls.Add(Me.GgtNumericField)
-        Me.c_pancal3.Controls.Add(Me.GRscNumericField)
-        Me.c_pancal3.Controls.Add(Me.GRcpNumericField)
-        Me.c_pancal3.Controls.Add(Me.GaG1fNumericField)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_ggt)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gRsc)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gRcp)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gaG1f)
         Me.c_pancal3.Controls.Add(Me.Label34)
         Me.c_pancal3.Controls.Add(Me.Label29)
-        Me.c_pancal3.Controls.Add(Me.GsuNumericField)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gsu)
         Me.c_pancal3.Controls.Add(Me.Label30)
         Me.c_pancal3.Controls.Add(Me.Label33)
-        Me.c_pancal3.Controls.Add(Me.GaG1sNumericField)
-        Me.c_pancal3.Controls.Add(Me.GcoeNumericField)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gaG1s)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gcoe)
         Me.c_pancal3.Controls.Add(Me.Label31)
         Me.c_pancal3.Controls.Add(Me.Label32)
-        Me.c_pancal3.Controls.Add(Me.GfiNumericField)
+        Me.c_pancal3.Controls.Add(Me.c_ntc08_gfi)
         Me.c_pancal3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_pancal3.Location = New System.Drawing.Point(0, 20)
         Me.c_pancal3.Name = "c_pancal3"
@@ -1545,16 +1545,16 @@ Partial Class SuperFondForm
         Me.c_ntc08_sugg.Text = "Suggerisci i coefficienti da adottare"
         Me.c_ntc08_sugg.UseVisualStyleBackColor = True
         '
-        'Ntc08KhNumber
+        'c_ntc08_kh
         '
-        Me.Ntc08KhNumber.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_kh.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Ntc08KhNumber.Location = New System.Drawing.Point(133, 237)
-        Me.Ntc08KhNumber.Name = "c_ntc08_kh"
-        Me.Ntc08KhNumber.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.Ntc08KhNumber.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 4, 6, -1, 0)
-        Me.Ntc08KhNumber.Size = New System.Drawing.Size(131, 20)
-        Me.Ntc08KhNumber.TabIndex = 43
+        Me.c_ntc08_kh.Location = New System.Drawing.Point(133, 237)
+        Me.c_ntc08_kh.Name = "c_ntc08_kh"
+        Me.c_ntc08_kh.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_kh.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 4, 6, -1, 0)
+        Me.c_ntc08_kh.Size = New System.Drawing.Size(131, 20)
+        Me.c_ntc08_kh.TabIndex = 43
         '
         'Label39
         '
@@ -1597,49 +1597,49 @@ Partial Class SuperFondForm
         Me.Label35.TabIndex = 37
         Me.Label35.Text = "Coeff. gamma G1,f"
         '
-        'GgtNumericField
+        'c_ntc08_ggt
         '
-        Me.GgtNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_ggt.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GgtNumericField.Location = New System.Drawing.Point(134, 159)
-        Me.GgtNumericField.Name = "c_ntc08_ggt"
-        Me.GgtNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GgtNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GgtNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GgtNumericField.TabIndex = 38
+        Me.c_ntc08_ggt.Location = New System.Drawing.Point(134, 159)
+        Me.c_ntc08_ggt.Name = "c_ntc08_ggt"
+        Me.c_ntc08_ggt.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_ggt.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_ggt.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_ggt.TabIndex = 38
         '
-        'GRscNumericField
+        'c_ntc08_gRsc
         '
-        Me.GRscNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gRsc.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GRscNumericField.Location = New System.Drawing.Point(134, 211)
-        Me.GRscNumericField.Name = "c_ntc08_gRsc"
-        Me.GRscNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GRscNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GRscNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GRscNumericField.TabIndex = 27
+        Me.c_ntc08_gRsc.Location = New System.Drawing.Point(134, 211)
+        Me.c_ntc08_gRsc.Name = "c_ntc08_gRsc"
+        Me.c_ntc08_gRsc.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gRsc.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gRsc.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gRsc.TabIndex = 27
         '
-        'GRcpNumericField
+        'c_ntc08_gRcp
         '
-        Me.GRcpNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gRcp.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GRcpNumericField.Location = New System.Drawing.Point(134, 185)
-        Me.GRcpNumericField.Name = "c_ntc08_gRcp"
-        Me.GRcpNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GRcpNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GRcpNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GRcpNumericField.TabIndex = 26
+        Me.c_ntc08_gRcp.Location = New System.Drawing.Point(134, 185)
+        Me.c_ntc08_gRcp.Name = "c_ntc08_gRcp"
+        Me.c_ntc08_gRcp.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gRcp.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gRcp.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gRcp.TabIndex = 26
         '
-        'GaG1fNumericField
+        'c_ntc08_gaG1f
         '
-        Me.GaG1fNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gaG1f.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GaG1fNumericField.Location = New System.Drawing.Point(134, 29)
-        Me.GaG1fNumericField.Name = "c_ntc08_gaG1f"
-        Me.GaG1fNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GaG1fNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GaG1fNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GaG1fNumericField.TabIndex = 36
+        Me.c_ntc08_gaG1f.Location = New System.Drawing.Point(134, 29)
+        Me.c_ntc08_gaG1f.Name = "c_ntc08_gaG1f"
+        Me.c_ntc08_gaG1f.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gaG1f.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gaG1f.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gaG1f.TabIndex = 36
         '
         'Label34
         '
@@ -1657,16 +1657,16 @@ Partial Class SuperFondForm
         Me.Label29.TabIndex = 29
         Me.Label29.Text = "Coeff. gamma G1,s"
         '
-        'GsuNumericField
+        'c_ntc08_gsu
         '
-        Me.GsuNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gsu.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GsuNumericField.Location = New System.Drawing.Point(134, 133)
-        Me.GsuNumericField.Name = "c_ntc08_gsu"
-        Me.GsuNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GsuNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GsuNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GsuNumericField.TabIndex = 25
+        Me.c_ntc08_gsu.Location = New System.Drawing.Point(134, 133)
+        Me.c_ntc08_gsu.Name = "c_ntc08_gsu"
+        Me.c_ntc08_gsu.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gsu.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gsu.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gsu.TabIndex = 25
         '
         'Label30
         '
@@ -1684,27 +1684,27 @@ Partial Class SuperFondForm
         Me.Label33.TabIndex = 31
         Me.Label33.Text = "Coeff. gamma c'"
         '
-        'GaG1sNumericField
+        'c_ntc08_gaG1s
         '
-        Me.GaG1sNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gaG1s.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GaG1sNumericField.Location = New System.Drawing.Point(134, 55)
-        Me.GaG1sNumericField.Name = "c_ntc08_gaG1s"
-        Me.GaG1sNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GaG1sNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GaG1sNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GaG1sNumericField.TabIndex = 22
+        Me.c_ntc08_gaG1s.Location = New System.Drawing.Point(134, 55)
+        Me.c_ntc08_gaG1s.Name = "c_ntc08_gaG1s"
+        Me.c_ntc08_gaG1s.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gaG1s.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gaG1s.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gaG1s.TabIndex = 22
         '
-        'GcoeNumericField
+        'c_ntc08_gcoe
         '
-        Me.GcoeNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gcoe.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GcoeNumericField.Location = New System.Drawing.Point(134, 107)
-        Me.GcoeNumericField.Name = "c_ntc08_gcoe"
-        Me.GcoeNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GcoeNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GcoeNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GcoeNumericField.TabIndex = 24
+        Me.c_ntc08_gcoe.Location = New System.Drawing.Point(134, 107)
+        Me.c_ntc08_gcoe.Name = "c_ntc08_gcoe"
+        Me.c_ntc08_gcoe.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gcoe.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gcoe.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gcoe.TabIndex = 24
         '
         'Label31
         '
@@ -1722,16 +1722,16 @@ Partial Class SuperFondForm
         Me.Label32.TabIndex = 32
         Me.Label32.Text = "Coeff. gamma su"
         '
-        'GfiNumericField
+        'c_ntc08_gfi
         '
-        Me.GfiNumericField.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.c_ntc08_gfi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GfiNumericField.Location = New System.Drawing.Point(134, 81)
-        Me.GfiNumericField.Name = "c_ntc08_gfi"
-        Me.GfiNumericField.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
-        Me.GfiNumericField.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
-        Me.GfiNumericField.Size = New System.Drawing.Size(129, 20)
-        Me.GfiNumericField.TabIndex = 23
+        Me.c_ntc08_gfi.Location = New System.Drawing.Point(134, 81)
+        Me.c_ntc08_gfi.Name = "c_ntc08_gfi"
+        Me.c_ntc08_gfi.NumGrandezza = New OmniaIS.UMisGrandezza("", OmniaIS.Units.Dimensione.Adimensionale, OmniaIS.Units.TipoDimensione.Lineare, 1.0R)
+        Me.c_ntc08_gfi.NumOpzioni = New OmniaIS.Units.OpzTestoNumero(OmniaIS.Units.OpzTestoNumero.MetodoArrotondamento.Intorno, 2, 6, -1, 0)
+        Me.c_ntc08_gfi.Size = New System.Drawing.Size(129, 20)
+        Me.c_ntc08_gfi.TabIndex = 23
         '
         'c_tencal4
         '
@@ -1747,25 +1747,25 @@ Partial Class SuperFondForm
         '
         'c_pancal4
         '
-        Me.c_pancal4.Controls.Add(Me.MsiMet0Radio)
+        Me.c_pancal4.Controls.Add(Me.c_msi_met0)
         Me.c_pancal4.Controls.Add(Me.Label40)
-        Me.c_pancal4.Controls.Add(Me.MsiMet1Radio)
-        Me.c_pancal4.Controls.Add(Me.MsiMet2Radio)
+        Me.c_pancal4.Controls.Add(Me.c_msi_met1)
+        Me.c_pancal4.Controls.Add(Me.c_msi_met2)
         Me.c_pancal4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.c_pancal4.Location = New System.Drawing.Point(0, 20)
         Me.c_pancal4.Name = "c_pancal4"
         Me.c_pancal4.Size = New System.Drawing.Size(267, 90)
         Me.c_pancal4.TabIndex = 1
         '
-        'MsiMet0Radio
+        'c_msi_met0
         '
-        Me.MsiMet0Radio.Location = New System.Drawing.Point(3, 19)
-        Me.MsiMet0Radio.Name = "c_msi_met0"
-        Me.MsiMet0Radio.Size = New System.Drawing.Size(261, 17)
-        Me.MsiMet0Radio.TabIndex = 4
-        Me.MsiMet0Radio.TabStop = True
-        Me.MsiMet0Radio.Text = "Nessuno"
-        Me.MsiMet0Radio.UseVisualStyleBackColor = True
+        Me.c_msi_met0.Location = New System.Drawing.Point(3, 19)
+        Me.c_msi_met0.Name = "c_msi_met0"
+        Me.c_msi_met0.Size = New System.Drawing.Size(261, 17)
+        Me.c_msi_met0.TabIndex = 4
+        Me.c_msi_met0.TabStop = True
+        Me.c_msi_met0.Text = "Nessuno"
+        Me.c_msi_met0.UseVisualStyleBackColor = True
         '
         'Label40
         '
@@ -1776,25 +1776,25 @@ Partial Class SuperFondForm
         Me.Label40.TabIndex = 3
         Me.Label40.Text = "Fattore per inerzia del terreno (effetto cinematico):"
         '
-        'MsiMet1Radio
+        'c_msi_met1
         '
-        Me.MsiMet1Radio.Location = New System.Drawing.Point(3, 42)
-        Me.MsiMet1Radio.Name = "c_msi_met1"
-        Me.MsiMet1Radio.Size = New System.Drawing.Size(259, 17)
-        Me.MsiMet1Radio.TabIndex = 1
-        Me.MsiMet1Radio.TabStop = True
-        Me.MsiMet1Radio.Text = "Paolucci e Pecker (1997)"
-        Me.MsiMet1Radio.UseVisualStyleBackColor = True
+        Me.c_msi_met1.Location = New System.Drawing.Point(3, 42)
+        Me.c_msi_met1.Name = "c_msi_met1"
+        Me.c_msi_met1.Size = New System.Drawing.Size(259, 17)
+        Me.c_msi_met1.TabIndex = 1
+        Me.c_msi_met1.TabStop = True
+        Me.c_msi_met1.Text = "Paolucci e Pecker (1997)"
+        Me.c_msi_met1.UseVisualStyleBackColor = True
         '
-        'MsiMet2Radio
+        'c_msi_met2
         '
-        Me.MsiMet2Radio.Location = New System.Drawing.Point(3, 65)
-        Me.MsiMet2Radio.Name = "c_msi_met2"
-        Me.MsiMet2Radio.Size = New System.Drawing.Size(261, 17)
-        Me.MsiMet2Radio.TabIndex = 2
-        Me.MsiMet2Radio.TabStop = True
-        Me.MsiMet2Radio.Text = "Maugeri e Novità (2004)"
-        Me.MsiMet2Radio.UseVisualStyleBackColor = True
+        Me.c_msi_met2.Location = New System.Drawing.Point(3, 65)
+        Me.c_msi_met2.Name = "c_msi_met2"
+        Me.c_msi_met2.Size = New System.Drawing.Size(261, 17)
+        Me.c_msi_met2.TabIndex = 2
+        Me.c_msi_met2.TabStop = True
+        Me.c_msi_met2.Text = "Maugeri e Novità (2004)"
+        Me.c_msi_met2.UseVisualStyleBackColor = True
         '
         'c_menu
         '
@@ -2156,7 +2156,7 @@ Partial Class SuperFondForm
         Me.c_splcont.ResumeLayout(False)
         Me.c_tabcad.ResumeLayout(False)
         Me.c_tabcad_cad.ResumeLayout(False)
-        CType(Me.CadControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.c_cad, System.ComponentModel.ISupportInitialize).EndInit()
         Me.c_cmcad.ResumeLayout(False)
         Me.c_cmcad.PerformLayout()
         Me.c_tabcad_rel.ResumeLayout(False)

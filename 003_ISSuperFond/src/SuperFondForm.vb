@@ -23,26 +23,26 @@ Partial Public Class SuperFondForm
     Friend WithEvents c_menu_imp_cmdanntut As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents c_menu_imp_cmdannult As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Dm88KhNumber As OmniaIS.CtrNumero
+    Friend WithEvents c_dm88_kh As OmniaIS.CtrNumero
     Friend WithEvents Label38 As System.Windows.Forms.Label
-    Friend WithEvents Ntc08KhNumber As OmniaIS.CtrNumero
+    Friend WithEvents c_ntc08_kh As OmniaIS.CtrNumero
     Friend WithEvents Label39 As System.Windows.Forms.Label
     Friend WithEvents c_dm88_sugg As System.Windows.Forms.Button
     Friend WithEvents c_ntc08_sugg As System.Windows.Forms.Button
-    Friend WithEvents FonSfNumber As OmniaIS.CtrNumero
+    Friend WithEvents c_fon_sf As OmniaIS.CtrNumero
     Friend WithEvents Label42 As System.Windows.Forms.Label
-    Friend WithEvents FonSaNumber As OmniaIS.CtrNumero
+    Friend WithEvents c_fon_sa As OmniaIS.CtrNumero
     Friend WithEvents Label41 As System.Windows.Forms.Label
     Friend WithEvents c_tencal4 As OmniaIS.CtrPanTendina
     Friend WithEvents c_pancal4 As System.Windows.Forms.Panel
     ''' <summary>
-    ''' MsiMet0Radio, MsiMet1Radio and MsiMet2Radio exclude each other only while they share a
+    ''' c_msi_met0, c_msi_met1 and c_msi_met2 exclude each other only while they share a
     ''' parent container.
     ''' </summary>
-    Friend WithEvents MsiMet0Radio As System.Windows.Forms.RadioButton
+    Friend WithEvents c_msi_met0 As System.Windows.Forms.RadioButton
     Friend WithEvents Label40 As System.Windows.Forms.Label
-    Friend WithEvents MsiMet1Radio As System.Windows.Forms.RadioButton
-    Friend WithEvents MsiMet2Radio As System.Windows.Forms.RadioButton
+    Friend WithEvents c_msi_met1 As System.Windows.Forms.RadioButton
+    Friend WithEvents c_msi_met2 As System.Windows.Forms.RadioButton
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents c_menu_mod_tefimp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents c_menu_mod_tefesp As System.Windows.Forms.ToolStripMenuItem
