@@ -65,4 +65,55 @@ Partial Class GeoRelForm
     Friend WithEvents c_cmcad_zoomout As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents c_cmcad_tra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents c_cmcad_gri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents c_cmcad_grix As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_grix0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_cmcad_griy0 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents c_salvafile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents c_cmd_coda As OmniaIS.AppCodaComandi
+    Friend WithEvents c_aprifile As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents c_colstr As OmniaIS.CtrPanColonna
+    Friend WithEvents c_tenstr0 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panstr0 As System.Windows.Forms.Panel
+    Friend WithEvents c_str_esp As System.Windows.Forms.Button
+    Friend WithEvents c_str_imp As System.Windows.Forms.Button
+    Friend WithEvents c_str_svu As System.Windows.Forms.Button
+    Friend WithEvents c_stra As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_str_agg As System.Windows.Forms.Button
+    Friend WithEvents c_str_eli As System.Windows.Forms.Button
+    Friend WithEvents c_tenstr1 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panstr1 As System.Windows.Forms.Panel
+    Friend WithEvents c_fal_svu As System.Windows.Forms.Button
+    Friend WithEvents c_fal_agg As System.Windows.Forms.Button
+    Friend WithEvents c_fal_eli As System.Windows.Forms.Button
+    Friend WithEvents c_fald As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_colpro As OmniaIS.CtrPanColonna
+    Friend WithEvents c_tenpro0 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panpro0 As System.Windows.Forms.Panel
+    Friend WithEvents c_sptl_esp As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_imp As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_nome As System.Windows.Forms.TextBox
+    Friend WithEvents c_sptl As System.Windows.Forms.ComboBox
+    Friend WithEvents c_sptl_svu As System.Windows.Forms.Button
+    Friend WithEvents c_spt_svu As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_agg As System.Windows.Forms.Button
+    Friend WithEvents c_sptl_eli As System.Windows.Forms.Button
+    Friend WithEvents c_spt As OmniaIS.CtrGriStringhe
+    Friend WithEvents c_spt_agg As System.Windows.Forms.Button
+    Friend WithEvents c_spt_eli As System.Windows.Forms.Button
+    Friend WithEvents c_tenpro1 As OmniaIS.CtrPanTendina
+    Friend WithEvents c_panpro1 As System.Windows.Forms.Panel
+    Friend WithEvents c_cptl_esp As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_imp As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_nome As System.Windows.Forms.TextBox
+    Friend WithEvents c_cptl As System.Windows.Forms.ComboBox
+    Friend WithEvents c_cptl_svu As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_svu As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_agg As System.Windows.Forms.Button
+    Friend WithEvents c_cptl_eli As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_agg As System.Windows.Forms.Button
+    Friend WithEvents c_cpt_eli As System.Windows.Forms.Button
+
 End Class
