@@ -396,7 +396,6 @@ Partial Public Class SpintaMuroForm
 
     Private Sub c_stra_ISGriTextChanging(ByVal sender As Object, ByVal e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_stra.ISGriTextChanging
         If m_evoff Then Return
-        Dim vnum As Double
         Select Case e.ICol
             Case 0
                 ' A value the model rejects is dropped without a message and the edit is refused.
@@ -407,22 +406,19 @@ Partial Public Class SpintaMuroForm
                 End Try
             Case 1
                 Try
-                    vnum = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrQuota(e.IRig) = vnum
+                    m_db.Modello.Dati.StrQuota(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 2
                 Try
-                    vnum = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrGd(e.IRig) = vnum
+                    m_db.Modello.Dati.StrGd(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
-                    vnum = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrGt(e.IRig) = vnum
+                    m_db.Modello.Dati.StrGt(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
@@ -434,15 +430,13 @@ Partial Public Class SpintaMuroForm
                     Return
                 End If
                 Try
-                    vnum = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrFi(e.IRig) = vnum
+                    m_db.Modello.Dati.StrFi(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
-                    vnum = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrKid(e.IRig) = vnum
+                    m_db.Modello.Dati.StrKid(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try

@@ -406,45 +406,37 @@ Partial Public Class GeoRelForm
                 End Try
             Case 2
                 Try
-                    ' The value is read into a local first, so a failed conversion is caught by
-                    ' the same Try as the assignment.
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrZ0(e.IRig) = v
+                    m_db.Modello.Dati.StrZ0(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 3
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrZ1(e.IRig) = v
+                    m_db.Modello.Dati.StrZ1(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 4
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrGd(e.IRig) = v
+                    m_db.Modello.Dati.StrGd(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrGt(e.IRig) = v
+                    m_db.Modello.Dati.StrGt(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 6
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrOCR(e.IRig) = v
+                    m_db.Modello.Dati.StrOCR(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.StrD50(e.IRig) = v
+                    m_db.Modello.Dati.StrD50(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try

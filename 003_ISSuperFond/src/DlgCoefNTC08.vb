@@ -26,7 +26,7 @@ Public Class DlgCoefNTC08
             .Items.Add(NorNTC14gen08.NomeCategoria(NorNTC14gen08.CategoriaTopografica.T3))
             .Items.Add(NorNTC14gen08.NomeCategoria(NorNTC14gen08.CategoriaTopografica.T4))
             ' Fifth entry, index 4, is mapped back by Case 4 of NTC08CategoriaTopografica.
-            .Items.Add(NorNTC14gen08.NomeCategoria(CType(4, NorNTC14gen08.CategoriaTopografica)))
+            .Items.Add(NorNTC14gen08.NomeCategoria(NorNTC14gen08.CategoriaTopografica.NonDefinita))
             .SelectedIndex = 0
             .EndUpdate()
         End With
@@ -105,7 +105,7 @@ Public Class DlgCoefNTC08
                 Case 3
                     Return NorNTC14gen08.CategoriaTopografica.T4
                 Case 4
-                    Return CType(4, NorNTC14gen08.CategoriaTopografica)
+                    Return NorNTC14gen08.CategoriaTopografica.NonDefinita
                 Case Else
                     ' la restituisco come T1
                     Return NorNTC14gen08.CategoriaTopografica.T1

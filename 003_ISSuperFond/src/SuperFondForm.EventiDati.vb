@@ -281,8 +281,6 @@ Partial Public Class SuperFondForm
     DisAggiorna()
   End Sub
   Private Sub c_sol_ISGriTextChanging(sender As System.Object, e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_sol.ISGriTextChanging
-    ' iv holds the numeric cell value before it is assigned to the model.
-    Dim iv As Double
     If m_evoff Then Exit Sub
     ' Only the numeric columns catch setter errors, and refuse the edit. A failing name write in
     ' column 0 propagates to the grid.
@@ -298,15 +296,13 @@ Partial Public Class SuperFondForm
         End Try
       Case 2
         Try
-          iv = e.ValoreNumeroNuovo
-          _database.Modello.Dati.SolT(e.IRig) = iv
+          _database.Modello.Dati.SolT(e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
           e.ConsentiModifica = False
         End Try
       Case 3
         Try
-          iv = e.ValoreNumeroNuovo
-          _database.Modello.Dati.SolM(e.IRig) = iv
+          _database.Modello.Dati.SolM(e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
           e.ConsentiModifica = False
         End Try
@@ -341,7 +337,7 @@ Partial Public Class SuperFondForm
     If m_evoff Then Exit Sub
     ' Per-value checking is off while the whole pasted block is written, and is turned back on
     ' after the loop.
-    CType(_database.Modello.Dati, ModDati).ControllaOgniDatoInserito = False
+    _database.Modello.Dati.ControllaOgniDatoInserito = False
     ' The row count is set before the loop so that rows 0 to NumRig-1 exist for the indexed
     ' writes. For example, pasting 3 rows writes rows 0, 1 and 2, and a paste of 0 rows leaves the
     ' list empty.
@@ -354,7 +350,7 @@ Partial Public Class SuperFondForm
         Next
       Next
       _database.Modello.Dati.SolNumero = e.NumRig
-      For i = 0 To 0 + e.NumRig - 1
+      For i = 0 To e.NumRig - 1
         _database.Modello.Dati.SolNome(i) = e.Matrice(i, 0)
         ' Matrix columns map to the grid columns: 0 is the name, and 1, 2 and 3 are N, T and M. CDbl
         ' throws on text that is not numeric.
@@ -365,7 +361,7 @@ Partial Public Class SuperFondForm
     Catch ex As Exception
       MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
-      CType(_database.Modello.Dati, ModDati).ControllaOgniDatoInserito = True
+      _database.Modello.Dati.ControllaOgniDatoInserito = True
     End Try
     ' The grid is refilled from the model with model writes suppressed, so the refill does not go
     ' back through the per-cell handlers.

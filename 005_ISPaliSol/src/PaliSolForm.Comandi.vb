@@ -327,8 +327,7 @@ Partial Public Class PaliSolForm
                     Exit Sub
                 End If
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalDiametro(e.IRig) = v
+                    m_db.Modello.Dati.PalDiametro(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
@@ -339,36 +338,31 @@ Partial Public Class PaliSolForm
                     Exit Sub
                 End If
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalLunghezza(e.IRig) = v
+                    m_db.Modello.Dati.PalLunghezza(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 5
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalBeta(e.IRig) = v
+                    m_db.Modello.Dati.PalBeta(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 6
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalTeta(e.IRig) = v
+                    m_db.Modello.Dati.PalTeta(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 7
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalModEl(e.IRig) = v
+                    m_db.Modello.Dati.PalModEl(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 8
                 Try
-                    Dim v As Double = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.PalCoeffPoisson(e.IRig) = v
+                    m_db.Modello.Dati.PalCoeffPoisson(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try

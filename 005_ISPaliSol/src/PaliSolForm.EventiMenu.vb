@@ -31,59 +31,44 @@ Partial Public Class PaliSolForm
 
         If (m_evoff) Then Exit Sub
 
-        Dim valore As Double
-
         Select Case e.ICol
             Case 0
-                ' IRig is read through the index-args view of e; the same pattern is repeated in
-                ' every column below.
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
-                m_db.Modello.Dati.SolNome(p.IRig) = e.ValoreStringaNuovo
+                m_db.Modello.Dati.SolNome(e.IRig) = e.ValoreStringaNuovo
             Case 1
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 ' Any exception from reading the number or from the model setter is caught here and
                 ' refuses the edit, so the handler carries on.
                 Try
-                    m_db.Modello.Dati.SolNz(p.IRig) = e.ValoreNumeroNuovo
+                    m_db.Modello.Dati.SolNz(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 2
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
-                    valore = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.SolTx(p.IRig) = valore
+                    m_db.Modello.Dati.SolTx(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 3
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
-                    valore = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.SolTy(p.IRig) = valore
+                    m_db.Modello.Dati.SolTy(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 4
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
-                    m_db.Modello.Dati.SolMx(p.IRig) = e.ValoreNumeroNuovo
+                    m_db.Modello.Dati.SolMx(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 5
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
-                    valore = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.SolMy(p.IRig) = valore
+                    m_db.Modello.Dati.SolMy(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try
             Case 6
-                Dim p As CtrGriStringhe.ISGriIndexEventArgs = e
                 Try
-                    valore = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.SolMz(p.IRig) = valore
+                    m_db.Modello.Dati.SolMz(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     e.ConsentiModifica = False
                 End Try

@@ -29,7 +29,7 @@ Partial Public Class PaliSolForm
         ind.StiTabAltezzaTesto = PaliSol.g_dp.ParGlo(PaliSol.ParGloIdx.Relazione).ParInteger(PaliSol.PargloRel.StiTabHFont)
         ind.StiTabNomeFont = PaliSol.g_dp.ParGlo(PaliSol.ParGloIdx.Relazione).ParString(PaliSol.PargloRel.StiTabFont)
         ' DirectCast throws InvalidCastException if Modello is not a ModModello.
-        Return DirectCast(m_db.Modello, OmniaIS.ModModello).CreaRelazione(ind)
+        Return m_db.Modello.CreaRelazione(ind)
     End Function
     ''' <summary>
     ''' Fills the same report settings as CreaRelazione, field for field. A setting changed in one

@@ -100,7 +100,7 @@ Partial Public Class CedoEdoForm
          If g_dp.ApriGestioneParametriGlobali(My.Application.Info.AssemblyName, Me, Me.c_msg_box) Then
             ' Options are reloaded into the model only when the dialog reports a change; the
             ' interface refresh below runs in every case, including after an error.
-            CType(m_db.Modello.Opzioni, ModOpzioni).LeggiValori(g_dp.ParGlo(0), Nothing)
+            m_db.Modello.Opzioni.LeggiValori(g_dp.ParGlo(0), Nothing)
          End If
       Catch ex As Exception
          MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -331,7 +331,6 @@ Partial Public Class CedoEdoForm
    End Sub
 
    Private Sub c_stra_ISGriTextChanging(ByVal sender As Object, ByVal e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_stra.ISGriTextChanging
-      Dim val As Double
       If m_evoff Then Exit Sub
       ' cambiati i dati
       Select Case e.ICol
@@ -348,8 +347,7 @@ Partial Public Class CedoEdoForm
          Case 1
             ' quota
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrQuota(e.IRig) = val
+               m_db.Modello.Dati.StrQuota(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -357,8 +355,7 @@ Partial Public Class CedoEdoForm
          Case 2
             ' gd
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrGd(e.IRig) = val
+               m_db.Modello.Dati.StrGd(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -366,8 +363,7 @@ Partial Public Class CedoEdoForm
          Case 3
             ' gt
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrGt(e.IRig) = val
+               m_db.Modello.Dati.StrGt(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -375,8 +371,7 @@ Partial Public Class CedoEdoForm
          Case 4
             ' ocr
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrOCR(e.IRig) = val
+               m_db.Modello.Dati.StrOCR(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -384,8 +379,7 @@ Partial Public Class CedoEdoForm
          Case 5
             ' e
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrE(e.IRig) = val
+               m_db.Modello.Dati.StrE(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -398,8 +392,7 @@ Partial Public Class CedoEdoForm
                Exit Sub
             End If
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrMv0Mv(e.IRig) = val
+               m_db.Modello.Dati.StrMv0Mv(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -412,8 +405,7 @@ Partial Public Class CedoEdoForm
                Exit Sub
             End If
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrMv1RR(e.IRig) = val
+               m_db.Modello.Dati.StrMv1RR(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -426,8 +418,7 @@ Partial Public Class CedoEdoForm
                Exit Sub
             End If
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrMv1CR(e.IRig) = val
+               m_db.Modello.Dati.StrMv1CR(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -440,8 +431,7 @@ Partial Public Class CedoEdoForm
                Exit Sub
             End If
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrMv2cr(e.IRig) = val
+               m_db.Modello.Dati.StrMv2cr(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -454,8 +444,7 @@ Partial Public Class CedoEdoForm
                Exit Sub
             End If
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.StrMv2cc(e.IRig) = val
+               m_db.Modello.Dati.StrMv2cc(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False
@@ -626,7 +615,6 @@ Partial Public Class CedoEdoForm
    End Sub
 
    Private Sub c_car_ISGriTextChanging(ByVal sender As Object, ByVal e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_car.ISGriTextChanging
-      Dim val As Double
       If m_evoff Then Exit Sub
       ' cambiati i dati
       Select Case e.ICol
@@ -641,8 +629,7 @@ Partial Public Class CedoEdoForm
          Case 1
             ' valore
             Try
-               val = e.ValoreNumeroNuovo
-               m_db.Modello.Dati.CarValore(e.IRig) = val
+               m_db.Modello.Dati.CarValore(e.IRig) = e.ValoreNumeroNuovo
             Catch ex As Exception
                ' niente modifica ai dati
                e.ConsentiModifica = False

@@ -18,10 +18,10 @@ Partial Public Class CedoGranForm
         ' m_evoff is raised while CtrlAggiorna refills the controls from the model, so values
         ' written by the program are not sent back into the model.
         If m_evoff Then Return
-        Select Case CType(e, ISGriIndexEventArgs).ICol
+        Select Case e.ICol
             Case 0  'z
                 Try
-                    m_db.Modello.Dati.CptZ(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreNumeroNuovo
+                    m_db.Modello.Dati.CptZ(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     ' gestione errori
                     e.ConsentiModifica = False
@@ -35,7 +35,7 @@ Partial Public Class CedoGranForm
                     Exit Sub
                 End If
                 Try
-                    m_db.Modello.Dati.CptQc(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreNumeroNuovo
+                    m_db.Modello.Dati.CptQc(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     ' gestione errori
                     e.ConsentiModifica = False
@@ -363,19 +363,17 @@ Partial Public Class CedoGranForm
     ''' </summary>
     Private Sub c_sol_ISGriTextChanging(ByVal sender As Object, ByVal e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_sol.ISGriTextChanging
         If m_evoff Then Exit Sub
-        Dim n As Double
-        Select Case CType(e, ISGriIndexEventArgs).ICol
+        Select Case e.ICol
             Case 0  'nome
                 Try
-                    m_db.Modello.Dati.SolNome(CType(e, ISGriIndexEventArgs).IRig) = e.ValoreStringaNuovo
+                    m_db.Modello.Dati.SolNome(e.IRig) = e.ValoreStringaNuovo
                 Catch ex As Exception
                     ' gestione errori
                     e.ConsentiModifica = False
                 End Try
             Case 1  'N
                 Try
-                    n = e.ValoreNumeroNuovo
-                    m_db.Modello.Dati.SolN(CType(e, ISGriIndexEventArgs).IRig) = n
+                    m_db.Modello.Dati.SolN(e.IRig) = e.ValoreNumeroNuovo
                 Catch ex As Exception
                     ' gestione errori
                     e.ConsentiModifica = False
@@ -385,11 +383,11 @@ Partial Public Class CedoGranForm
                     ' List entry 1 maps to Breve and 2 to Lunga. Any other entry, including 0,
                     ' maps to Temporanea.
                     If e.ValoreElencoStringheNuovo = 1 Then
-                        m_db.Modello.Dati.SolDurata(CType(e, ISGriIndexEventArgs).IRig) = DurataCarico.Breve
+                        m_db.Modello.Dati.SolDurata(e.IRig) = DurataCarico.Breve
                     ElseIf e.ValoreElencoStringheNuovo = 2 Then
-                        m_db.Modello.Dati.SolDurata(CType(e, ISGriIndexEventArgs).IRig) = DurataCarico.Lunga
+                        m_db.Modello.Dati.SolDurata(e.IRig) = DurataCarico.Lunga
                     Else
-                        m_db.Modello.Dati.SolDurata(CType(e, ISGriIndexEventArgs).IRig) = DurataCarico.Temporanea
+                        m_db.Modello.Dati.SolDurata(e.IRig) = DurataCarico.Temporanea
                     End If
                 Catch ex As Exception
                     ' gestione errori

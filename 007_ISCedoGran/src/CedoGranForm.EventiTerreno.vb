@@ -17,7 +17,6 @@ Inherits Form
 
 Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_stra.ISGriTextChanging
   If m_evoff Then Return
-  Dim valtmp As Double
   Select Case e.ICol
     Case 0 ' Nome
       Try
@@ -27,15 +26,13 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
       End Try
     Case 2 ' Z0
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.StrZ0(e.IRig) = valtmp
+        m_db.Modello.Dati.StrZ0(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
     Case 3 ' Z1
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.StrZ1(e.IRig) = valtmp
+        m_db.Modello.Dati.StrZ1(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
@@ -48,8 +45,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         Exit Sub
       End If
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.StrGd(e.IRig) = valtmp
+        m_db.Modello.Dati.StrGd(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
@@ -60,8 +56,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         Exit Sub
       End If
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.StrGt(e.IRig) = valtmp
+        m_db.Modello.Dati.StrGt(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
@@ -72,8 +67,7 @@ Private Sub c_stra_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
         Exit Sub
       End If
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.StrOCR(e.IRig) = valtmp
+        m_db.Modello.Dati.StrOCR(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
@@ -249,12 +243,10 @@ Private Sub c_fal_svu_Click(sender As Object, e As EventArgs) Handles c_fal_svu.
 End Sub
 Private Sub c_fald_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_fald.ISGriTextChanging
   If m_evoff Then Return
-  Dim valtmp As Double
   Select Case e.ICol
     Case 0
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.FalZ0(e.IRig) = valtmp
+        m_db.Modello.Dati.FalZ0(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         ' If the model setter rejects a value, the grid edit is cancelled too, so the cell
         ' keeps showing what the model holds.
@@ -262,15 +254,13 @@ Private Sub c_fald_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
       End Try
     Case 1
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.FalZ1(e.IRig) = valtmp
+        m_db.Modello.Dati.FalZ1(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
     Case 2
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.FalGw(e.IRig) = valtmp
+        m_db.Modello.Dati.FalGw(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try
@@ -298,8 +288,7 @@ Private Sub c_fald_ISGriTextChanging(sender As Object, e As CtrGriStringhe.ISGri
       End Try
     Case 5
       Try
-        valtmp = e.ValoreNumeroNuovo
-        m_db.Modello.Dati.FalZp(e.IRig) = valtmp
+        m_db.Modello.Dati.FalZp(e.IRig) = e.ValoreNumeroNuovo
       Catch ex As Exception
         e.ConsentiModifica = False
       End Try

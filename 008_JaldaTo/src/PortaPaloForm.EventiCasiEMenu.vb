@@ -145,28 +145,24 @@ Partial Public Class PortaPaloForm
   Private Sub c_cas_pro_coe_ISGriTextChanging(ByVal sender As Object, ByVal e As OmniaIS.CtrGriStringhe.ISGriTextChangingEventArgs) Handles c_cas_pro_coe.ISGriTextChanging
     If m_evoff Then Exit Sub
     If c_cas.GriSelRig < 0 Then Exit Sub
-    Dim v As Double
     ' The event arguments are also index arguments; ICol picks which per-row quantity is edited
     ' and IRig picks the row. Columns other than 0 to 2 are ignored.
-    Select Case CType(e, CtrGriStringhe.ISGriIndexEventArgs).ICol
+    Select Case e.ICol
       Case 0
         Try
-          v = e.ValoreNumeroNuovo
-          m_db.Modello.Dati.CasFsProN(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
+          m_db.Modello.Dati.CasFsProN(c_cas.GriSelRig, e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
           e.ConsentiModifica = False
         End Try
       Case 1
         Try
-          v = e.ValoreNumeroNuovo
-          m_db.Modello.Dati.CasFsProCsiMin(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
+          m_db.Modello.Dati.CasFsProCsiMin(c_cas.GriSelRig, e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
           e.ConsentiModifica = False
         End Try
       Case 2
         Try
-          v = e.ValoreNumeroNuovo
-          m_db.Modello.Dati.CasFsProCsiMed(c_cas.GriSelRig, CType(e, CtrGriStringhe.ISGriIndexEventArgs).IRig) = v
+          m_db.Modello.Dati.CasFsProCsiMed(c_cas.GriSelRig, e.IRig) = e.ValoreNumeroNuovo
         Catch ex As Exception
           e.ConsentiModifica = False
         End Try
