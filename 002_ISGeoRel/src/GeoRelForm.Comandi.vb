@@ -338,7 +338,7 @@ Partial Public Class GeoRelForm
             ' Options are read into the model only when the dialog returns True.
             If g_dp.ApriGestioneParametriGlobali("IS_GeoRel", Me, c_msg_box) Then
                 'Aggiorna il modello con il modello contenuto nel programma
-                m_db.Modello.Opzioni.LeggiValori(g_dp.ParGlo(0), Nothing)
+                m_db.Modello.Opzioni.LeggiValori(g_dp.ParGlo(GEOREL_PARGLO_ENTE_RICHIEDENTE), Nothing)
             End If
         Catch ex As Exception
             ' Errors are shown and not rethrown, and the refresh below runs either way.

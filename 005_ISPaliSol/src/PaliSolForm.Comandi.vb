@@ -131,7 +131,7 @@ Partial Public Class PaliSolForm
     Private Sub CtrlOpzioni()
         Try
             If g_dp.ApriGestioneParametriGlobali("IS_PaliSol", Me, c_msg_box) Then
-                m_db.Modello.Opzioni.LeggiValori(g_dp.ParGlo(0), Nothing)
+                m_db.Modello.Opzioni.LeggiValori(g_dp.ParGlo(ParGloIdx.Opzioni), Nothing)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, g_dp.TitoloProg, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -35,7 +35,7 @@ Partial Public Class PaliSolForm
         m_db = New DBPaliSol()
         Try
             ' This loads the model options from the first global parameter entry.
-            m_db.Modello.Opzioni.LeggiValori(PaliSol.g_dp.ParGlo(0), Nothing)
+            m_db.Modello.Opzioni.LeggiValori(PaliSol.g_dp.ParGlo(PaliSol.ParGloIdx.Opzioni), Nothing)
         Catch ex As Exception
             ' On a read failure only a message is shown; the form still opens with the options as
             ' they were before the call.
