@@ -93,10 +93,7 @@ Public Class CedoEdoDatiTest
         Assert.Equal(-4.0, Dati().StrQuota(1))
         Assert.Equal(0.0003, f.c_stra.GriValoreNumero(0, 6))
         ' A cell that is not a number refuses the block with a message, and the layers stay.
-        Dim titoli As New List(Of String)
-        Rispondi(Annota(titoli))
-        Incolla(f.c_stra, "Limo;x;19;21;1;0.6;0.0001;0.01;0.1;0.02;0.2")
-        Assert.Single(titoli)
+        IncollaRifiutato(f.c_stra, "Limo;x;19;21;1;0.6;0.0001;0.01;0.1;0.02;0.2")
         Assert.Equal({"Riporto", "Sabbia"}, {Dati().StrNome(0), Dati().StrNome(1)})
         Assert.True(Dati().ControllaOgniDatoInserito)
     End Sub

@@ -111,10 +111,7 @@ Public Class GeoRelDatiTest
         Clic(f.c_fal_svu)
         Assert.Equal(0, d.FalNumero)
         ' A cell that is not a number refuses the block with a message, and the layers stay.
-        Dim titoli As New List(Of String)
-        Rispondi(Annota(titoli))
-        Incolla(f.c_stra, "C;;x;-5;17;19;1;0.0001;")
-        Assert.Single(titoli)
+        IncollaRifiutato(f.c_stra, "C;;x;-5;17;19;1;0.0001;")
         Assert.Equal({"A", "B"}, {d.StrNome(0), d.StrNome(1)})
         Assert.True(d.ControllaOgniDatoInserito)
     End Sub

@@ -82,10 +82,7 @@ Public Class PaliSolDatiTest
         Assert.Equal(180.0, Dati().PalTeta(1))
         Assert.Equal(50.0, CDbl(f.c_pal.TestoCella(1, 3)))
         ' A cell that is not a number refuses the block with a message, and the piles stay.
-        Dim titoli As New List(Of String)
-        Rispondi(Annota(titoli))
-        Incolla(f.c_pal, "1;2;0;x;10;0;0;20000000;0.2;True")
-        Assert.Single(titoli)
+        IncollaRifiutato(f.c_pal, "1;2;0;x;10;0;0;20000000;0.2;True")
         Assert.Equal({2, 180}, {Dati().PalNumero, Dati().PalTeta(1)})
     End Sub
 

@@ -129,6 +129,16 @@ Public MustInherit Class ProgrammaBase(Of TForm As {Form, New}, TDb)
     End Sub
 
     ''' <summary>
+    ''' Pastes one row that the program refuses with a single message box, and clicks its OK.
+    ''' </summary>
+    Protected Shared Sub IncollaRifiutato(c As CtrGriStringhe, riga As String)
+        Dim titoli As New List(Of String)
+        Rispondi(Annota(titoli))
+        Incolla(c, riga)
+        Assert.Single(titoli)
+    End Sub
+
+    ''' <summary>
     ''' Raises a control's own input event, as the user's mouse or keyboard does.
     ''' </summary>
     Protected Shared Sub Evento(c As Object, nome As String, e As EventArgs)

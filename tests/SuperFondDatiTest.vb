@@ -138,10 +138,7 @@ Public Class SuperFondDatiTest
         Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), f.c_sol.GriValoreStringa(1, 0)})
         Assert.Equal({620.5, 25, -12}, {Dati().SolN(1), Dati().SolT(1), f.c_sol.GriValoreNumero(1, 3)})
         ' A cell that is not a number refuses the block with a message, and the loads stay.
-        Dim titoli As New List(Of String)
-        Rispondi(Annota(titoli))
-        Incolla(f.c_sol, "Q;x;0;0")
-        Assert.Single(titoli)
+        IncollaRifiutato(f.c_sol, "Q;x;0;0")
         Assert.Equal({"G1", "G1+Q"}, {Dati().SolNome(0), Dati().SolNome(1)})
         Assert.True(Dati().ControllaOgniDatoInserito)
     End Sub
