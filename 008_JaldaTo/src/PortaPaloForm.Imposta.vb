@@ -321,7 +321,7 @@ Partial Public Class PortaPaloForm
 
     c_cas.GriTitoloRigAlt = 12
     c_cas.GriTitoloColLar = 50
-    c_cas.GriImposta(m_db.Modello.Dati.StrNumero, 1, False)
+    c_cas.GriImposta(m_db.Modello.Dati.CasNumero, 1, False)
 
     c_cas.GriTitoloColonne(0).Titolo = "Descrizione"
     c_cas.GriTitoloColonne(0).Descrizione = "Descrizione del caso di carico"
