@@ -199,6 +199,10 @@ Public Class CedoGranFileTest
         Clic(f.c_fal_agg)
         Incolla(f.c_cpt, "-1 3000", "-10 8000")
         Clic(f.c_mber_usa)
+        ' New with a save asked for and then cancelled keeps the data.
+        Rispondi(Premi("Yes"), Premi("Cancel"))
+        f.c_menu_file_nuovo.PerformClick()
+        Assert.Equal(-2.0, Dati().FonZ0)
         Rispondi(ScegliFile(fn))
         f.c_menu_file_salva_cn.PerformClick()
         Assert.Equal("IS CedoGran - " & Path.GetFileName(fn), f.Text)

@@ -152,10 +152,10 @@ Partial Public Class SpintaMuroForm
         ' The flag is forced to True whatever has been edited, so the helper always receives the
         ' data as modified.
         g_dp.DatiModificati = True
-        g_dp.ProgNuovoFile( _
+        If Not g_dp.ProgNuovoFile( _
             c_salvafile, _
             AddressOf SalvaFile, _
-            True, True)
+            True, True) Then Exit Sub
         ' ---- azzera dati
         m_db = New ProGeo.DBSpintaMuro
         ' ---- aggiorna controlli

@@ -218,8 +218,8 @@ Partial Public Class GeoRelForm
     Private Sub CtrlNuovoFile()
         ' This is set to True before the call whatever edits were made so far.
         g_dp.DatiModificati = True
-        g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True)
-        ' The model is replaced only after ProgNuovoFile returns. Controls and drawing are then
+        If Not g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True) Then Exit Sub
+        ' The model is replaced only when ProgNuovoFile returns True. Controls and drawing are then
         ' rebuilt from the new DBCarTer.
         m_db = New DBCarTer
         CtrlAggiorna()

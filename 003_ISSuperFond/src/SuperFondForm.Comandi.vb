@@ -218,7 +218,7 @@ Partial Public Class SuperFondForm
         ' The data are flagged as modified whatever their real state, so the following file
         ' routine always treats them as changed.
         g_dp.DatiModificati = True
-        g_dp.ProgNuovoFile(c_salvafile, AddressOf Me.SalvaFile, True, True)
+        If Not g_dp.ProgNuovoFile(c_salvafile, AddressOf Me.SalvaFile, True, True) Then Exit Sub
 
         'Crea il nuovo modello
         _database = New ProGeo.DBSuperFond

@@ -57,9 +57,8 @@ Partial Public Class PaliSolForm
         ' The modified flag is raised unconditionally before the file command, whatever has been
         ' edited.
         g_dp.DatiModificati = True
-        g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True)
-        ' A fresh model replaces the current one after ProgNuovoFile returns, whatever that call
-        ' did.
+        If Not g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True) Then Exit Sub
+        ' A fresh model replaces the current one once ProgNuovoFile returns True.
         m_db = New DBPaliSol
         m_evoff = True
         CtrlAggiorna()

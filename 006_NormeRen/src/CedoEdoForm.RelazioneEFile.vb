@@ -286,7 +286,7 @@ Partial Public Class CedoEdoForm
     Private Sub CtrlNuovoFile()
         ' Set before the Prog call so the call sees the current data as modified.
         g_dp.DatiModificati = True
-        g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True)
+        If Not g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True) Then Exit Sub
         m_db = New OmniaIS.ProGeo.DBCedoEdo
         ' Assigning Checked and NumValore below raises the controls' change events. m_evoff stays
         ' True until the grids, fields and drawing are refilled, so handlers that test it can

@@ -162,8 +162,8 @@ Partial Public Class CedoGranForm
         '====================================================================================
         CedoGran.g_dp.DatiModificati = True
         ' DatiModificati is set to True before the call, so ProgNuovoFile sees the current data as
-        ' modified. The model is replaced only after the call returns.
-        CedoGran.g_dp.ProgNuovoFile(c_salvafile, New Deleg.SubStr(AddressOf SalvaFile), True, True)
+        ' modified. The model is replaced only when the call returns True.
+        If Not CedoGran.g_dp.ProgNuovoFile(c_salvafile, New Deleg.SubStr(AddressOf SalvaFile), True, True) Then Exit Sub
         m_db = New DBCedoGran
         ' m_evoff is True while the controls are rewritten, so handlers that test it skip their
         ' work. Otherwise the programmatic changes would be handled as user input. The same

@@ -348,8 +348,8 @@ Partial Public Class PortaPaloForm
         ' Reset contenuto archivio
         g_dp.DatiModificati = True
         ' The flag is set to True before the call, whatever the real state of the data. The new
-        ' archive is created only after ProgNuovoFile returns.
-        g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True)
+        ' archive is created only when ProgNuovoFile returns True.
+        If Not g_dp.ProgNuovoFile(c_salvafile, AddressOf SalvaFile, True, True) Then Exit Sub
         m_db = New DBPortaPal
         ' A new project starts with the cases added by CasAggiungiNTC18Approccio2, and the
         ' controls are filled only after they exist.

@@ -168,21 +168,24 @@ Namespace OmniaIS
         End Function
 
         ''' <summary>
-        ''' When the data are modified, asks whether to save them and saves on Yes.
+        ''' When the data are modified, asks whether to save them and saves on Yes. False when the
+        ''' save asked for did not happen.
         ''' </summary>
-        Private Sub ChiediSalvataggio(ByVal dlg As SaveFileDialog, ByVal salva As Deleg.SubStr)
-            If Not DatiModificati Then Return
+        Private Function ChiediSalvataggio(ByVal dlg As SaveFileDialog, ByVal salva As Deleg.SubStr) As Boolean
+            If Not DatiModificati Then Return True
             If MessageBox.Show("Salvare le modifiche al file corrente?", m_titolo, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                ProgSalvaFile(dlg, salva, True)
+                Return ProgSalvaFile(dlg, salva, True)
             End If
-        End Sub
+            Return True
+        End Function
 
         ''' <summary>
         ''' Starts a new file, after asking to save the current one when chiedi is True. azzera
-        ''' forgets the current file name. The caller then builds the new model.
+        ''' forgets the current file name. The caller then builds the new model. False, with
+        ''' nothing changed, when the save asked for did not happen.
         ''' </summary>
         Public Function ProgNuovoFile(ByVal dlg As SaveFileDialog, ByVal salva As Deleg.SubStr, ByVal chiedi As Boolean, ByVal azzera As Boolean) As Boolean
-            If chiedi Then ChiediSalvataggio(dlg, salva)
+            If chiedi AndAlso Not ChiediSalvataggio(dlg, salva) Then Return False
             If azzera Then NomeFile = String.Empty
             DatiModificati = False
             Return True
@@ -190,10 +193,11 @@ Namespace OmniaIS
 
         ''' <summary>
         ''' Asks to save the current file when chiedi is True, then for the file to open, which apri
-        ''' loads. memorizza makes it the current file. False when no file was chosen.
+        ''' loads. memorizza makes it the current file. False when no file was chosen, or when the
+        ''' save asked for did not happen.
         ''' </summary>
         Public Function ProgApriFile(ByVal dlgApri As OpenFileDialog, ByVal dlgSalva As SaveFileDialog, ByVal apri As Deleg.SubStr, ByVal salva As Deleg.SubStr, ByVal chiedi As Boolean, ByVal memorizza As Boolean) As Boolean
-            If chiedi Then ChiediSalvataggio(dlgSalva, salva)
+            If chiedi AndAlso Not ChiediSalvataggio(dlgSalva, salva) Then Return False
             dlgApri.Filter = FiltroFile()
             dlgApri.DefaultExt = m_estensione
             dlgApri.FileName = String.Empty
